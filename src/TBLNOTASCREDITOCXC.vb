@@ -1,0 +1,13 @@
+Imports System.Data.SqlClient
+Imports MyGeneration.dOOdads
+
+
+''' <summary>
+''' Entity class for the note table; its behavior comes from _nc_cxc1_2000.
+''' </summary>
+Public Class TBLNOTASCREDITOCXC
+    Inherits _nc_cxc1_2000
+    Public Sub New()
+        MyBase.New()
+    End Sub
+End Class
