@@ -3461,6 +3461,7 @@ Public MustInherit Class _TBLFACTURASN
 		''' Only its Query is used.
 		''' </summary>
 		Private _entity As BusinessEntity
+		Private _tearOff As TearOffAggregateParameter
     End Class	
 #End Region
 
