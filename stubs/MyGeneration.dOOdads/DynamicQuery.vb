@@ -73,9 +73,15 @@ Namespace MyGeneration.dOOdads
                 End While
                 names.Add(name)
 
-                Dim p As New SqlParameter(name, wp.Parameter.SqlDbType, wp.Parameter.Size)
+                Dim type As SqlDbType = wp.Parameter.SqlDbType
+                ' A fixed-width pattern would be padded with blanks, which LIKE does not ignore.
+                If wp.Operator = WhereParameter.Operand.Like AndAlso type = SqlDbType.Char Then type = SqlDbType.VarChar
+                If wp.Operator = WhereParameter.Operand.Like AndAlso type = SqlDbType.NChar Then type = SqlDbType.NVarChar
+                Dim p As New SqlParameter(name, type, wp.Parameter.Size)
                 p.Precision = wp.Parameter.Precision
                 p.Scale = wp.Parameter.Scale
+                ' The value is never cut to the column's width, so a longer value cannot match a
+                ' shorter stored one.
                 Dim text As String = TryCast(wp.Value, String)
                 If text IsNot Nothing AndAlso text.Length > p.Size Then p.Size = text.Length
                 parameters.Add(p, wp.Value)
