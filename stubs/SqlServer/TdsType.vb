@@ -198,8 +198,6 @@ Friend Class TdsType
                 c.MaxLength = If(IsPlp OrElse IsLong, -1, Size)
             Case TdsKind.Unicode
                 c.MaxLength = If(IsPlp OrElse IsLong, -1, Size \ 2)
-            Case TdsKind.Dec
-                c.MaxLength = Size
             Case Else
                 c.MaxLength = Size
         End Select
