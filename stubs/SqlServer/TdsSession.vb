@@ -297,7 +297,15 @@ Friend Class TdsSession
                 Case SqlOutcomeKind.ResultSet
                     Dim rs = o.ResultSet
                     If rs Is Nothing OrElse rs.Columns.Count = 0 Then Continue For
-                    Dim types = rs.Columns.Select(Function(c) TdsType.FromColumn(c)).ToList()
+                    Dim types As New List(Of TdsType)
+                    For i = 0 To rs.Columns.Count - 1
+                        Dim t = TdsType.FromColumn(rs.Columns(i))
+                        Dim at = i
+                        If Not rs.Columns(i).Nullable AndAlso Not rs.Rows.Any(Function(row) at >= row.Length OrElse row(at) Is Nothing OrElse TypeOf row(at) Is DBNull) Then
+                            t = t.NotNullable()
+                        End If
+                        types.Add(t)
+                    Next
                     w.ColMetadata(rs.Columns, types)
                     For Each row In rs.Rows
                         w.Row(types, row)

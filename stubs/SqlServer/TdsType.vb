@@ -101,6 +101,25 @@ Friend Class TdsType
         End Select
     End Function
 
+    ''' <summary>The type for a column that holds no NULL: SqlClient reads a column whose
+    ''' nullable flag is off in the fixed-length form (INT4, FLT8, DATETIME, ...), as SQL
+    ''' Server sends it; the other types stay as they are.</summary>
+    Public Function NotNullable() As TdsType
+        Dim fixedToken As Integer = 0
+        Select Case Kind
+            Case TdsKind.Int : fixedToken = If(Size = 1, &H30, If(Size = 2, &H34, If(Size = 4, &H38, &H7F)))
+            Case TdsKind.Bit : fixedToken = &H32
+            Case TdsKind.Flt : fixedToken = If(Size = 4, &H3B, &H3E)
+            Case TdsKind.Money : fixedToken = If(Size = 4, &H7A, &H3C)
+            Case TdsKind.DateTime : fixedToken = If(Size = 4, &H3A, &H3D)
+        End Select
+        If fixedToken <> 0 Then
+            Token = CByte(fixedToken)
+            IsFixed = True
+        End If
+        Return Me
+    End Function
+
     Private Shared Function LongType(token As Byte, kind As TdsKind, name As String) As TdsType
         Dim t = Make(token, kind, If(token = &H63, &H7FFFFFFE, &H7FFFFFFF), name)
         t.IsLong = True
@@ -207,6 +226,7 @@ Friend Class TdsType
     ''' <summary>TYPE_INFO; text/ntext/image in COLMETADATA carry a table name.</summary>
     Public Sub WriteInfo(w As TdsWriter, inColMetadata As Boolean)
         w.WriteByte(Token)
+        If IsFixed Then Return
         Select Case Kind
             Case TdsKind.Int, TdsKind.Bit, TdsKind.Flt, TdsKind.Money, TdsKind.DateTime, TdsKind.Guid
                 w.WriteByte(Size)
@@ -248,17 +268,17 @@ Friend Class TdsType
         Select Case Kind
             Case TdsKind.Int
                 Dim b = BitConverter.GetBytes(Convert.ToInt64(value, CultureInfo.InvariantCulture))
-                w.WriteByte(Size)
+                If Not IsFixed Then w.WriteByte(Size)
                 For i = 0 To Size - 1
                     w.WriteByte(b(i))
                 Next
             Case TdsKind.Bit
-                w.WriteByte(1)
+                If Not IsFixed Then w.WriteByte(1)
                 w.WriteByte(If(ToBool(value), 1, 0))
             Case TdsKind.Dec
                 WriteDecimal(w, Convert.ToDecimal(value, CultureInfo.InvariantCulture))
             Case TdsKind.Flt
-                w.WriteByte(Size)
+                If Not IsFixed Then w.WriteByte(Size)
                 If Size = 4 Then
                     w.WriteBytes(BitConverter.GetBytes(Convert.ToSingle(value, CultureInfo.InvariantCulture)))
                 Else
@@ -266,7 +286,7 @@ Friend Class TdsType
                 End If
             Case TdsKind.Money
                 Dim m = CLng(Decimal.Round(Convert.ToDecimal(value, CultureInfo.InvariantCulture) * 10000D, MidpointRounding.AwayFromZero))
-                w.WriteByte(Size)
+                If Not IsFixed Then w.WriteByte(Size)
                 If Size = 4 Then
                     w.WriteInt32(CInt(m))
                 Else
@@ -275,7 +295,7 @@ Friend Class TdsType
                 End If
             Case TdsKind.DateTime
                 Dim d = ToDate(value)
-                w.WriteByte(Size)
+                If Not IsFixed Then w.WriteByte(Size)
                 If Size = 4 Then
                     Dim minutes = CInt(Math.Round(d.TimeOfDay.TotalSeconds / 60.0, MidpointRounding.AwayFromZero))
                     Dim days = CInt((d.Date - SqlBaseDate).TotalDays)
