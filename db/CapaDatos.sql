@@ -97,6 +97,26 @@ CREATE TABLE [compras1_2000] (
 )
 GO
 
+-- compras2_2000 (_compras2_2000)
+CREATE TABLE [compras2_2000] (
+    [id] int IDENTITY(1,1) NOT NULL,
+    [anulado] int NULL,
+    [numero] char(12) NULL,
+    [referencia] char(20) NULL,
+    [descripcion] varchar(40) NULL,
+    [valor] decimal(18,2) NULL,
+    [cantidad] decimal(18,2) NULL,
+    [descuento] decimal(18,2) NULL,
+    [tarifaiva] decimal(18,2) NULL,
+    [numeropedido] varchar(12) NULL,
+    [numeroentrada] varchar(12) NULL,
+    [ccostos] varchar(20) NULL,
+    [UNIDADMEDIDA] char(15) NULL,
+    [ENSAMBLADO] int NULL,
+    CONSTRAINT [PK_compras2_2000] PRIMARY KEY ([id])
+)
+GO
+
 -- ConfigPlanCredito (_ConfigPlanCredito)
 CREATE TABLE [ConfigPlanCredito] (
     [Codigo] varchar(2) NOT NULL,
@@ -140,6 +160,14 @@ CREATE TABLE [control10] (
     [anomescomienzo] char(6) NULL,
     [id] int IDENTITY(1,1) NOT NULL,
     CONSTRAINT [PK_control10] PRIMARY KEY ([id])
+)
+GO
+
+-- ControlDiarioOperarios (_ControlDiarioOperarios)
+CREATE TABLE [ControlDiarioOperarios] (
+    [Consecutivo] int IDENTITY(1,1) NOT NULL,
+    [Fecha] datetime NULL,
+    CONSTRAINT [PK_ControlDiarioOperarios] PRIMARY KEY ([Consecutivo])
 )
 GO
 
@@ -264,6 +292,14 @@ CREATE TABLE [CotizacionesClientes] (
 )
 GO
 
+-- CuotasPlanSepare (_CuotasPlanSepare)
+CREATE TABLE [CuotasPlanSepare] (
+    [Id] int IDENTITY(1,1) NOT NULL,
+    [Numero] varchar(20) NULL,
+    CONSTRAINT [PK_CuotasPlanSepare] PRIMARY KEY ([Id])
+)
+GO
+
 -- DetallesContactoFotoCelda (_DetallesContactoFotoCelda)
 CREATE TABLE [DetallesContactoFotoCelda] (
     [Id] int IDENTITY(1,1) NOT NULL,
@@ -330,6 +366,14 @@ CREATE TABLE [DetallesCotizacionesClientes] (
     [Semestre1] decimal(18,2) NULL,
     [Semestre2] decimal(18,2) NULL,
     CONSTRAINT [PK_DetallesCotizacionesClientes] PRIMARY KEY ([Id])
+)
+GO
+
+-- DetallesEncuestaSatisfaccionClientes (_DetallesEncuestaSatisfaccionClientes)
+CREATE TABLE [DetallesEncuestaSatisfaccionClientes] (
+    [Id] int IDENTITY(1,1) NOT NULL,
+    [Consecutivo] int NULL,
+    CONSTRAINT [PK_DetallesEncuestaSatisfaccionClientes] PRIMARY KEY ([Id])
 )
 GO
 
@@ -437,6 +481,14 @@ CREATE TABLE [DetallesPlanillaControlFotoCelda] (
     [NumeroCajas] decimal(18,2) NULL,
     [Firma] varchar(4000) NULL,
     CONSTRAINT [PK_DetallesPlanillaControlFotoCelda] PRIMARY KEY ([Id])
+)
+GO
+
+-- DetallesPlanSepare (_DetallesPlanSepare)
+CREATE TABLE [DetallesPlanSepare] (
+    [Id] int IDENTITY(1,1) NOT NULL,
+    [Numero] varchar(20) NULL,
+    CONSTRAINT [PK_DetallesPlanSepare] PRIMARY KEY ([Id])
 )
 GO
 
@@ -696,6 +748,14 @@ CREATE TABLE [empresas] (
     [carteraclientesfacturacion] int NULL,
     [enviarfacturacioncartera] int NULL,
     CONSTRAINT [PK_empresas] PRIMARY KEY ([CODIGO_EMP])
+)
+GO
+
+-- EncuestaSatisfaccionClientes (_EncuestaSatisfaccionClientes)
+CREATE TABLE [EncuestaSatisfaccionClientes] (
+    [Consecutivo] int IDENTITY(1,1) NOT NULL,
+    [Fecha] datetime NULL,
+    CONSTRAINT [PK_EncuestaSatisfaccionClientes] PRIMARY KEY ([Consecutivo])
 )
 GO
 
@@ -1054,6 +1114,24 @@ CREATE TABLE [nc_cxc2_2000] (
 )
 GO
 
+-- nc_cxp1_2000 (_nc_cxp1_2000)
+CREATE TABLE [nc_cxp1_2000] (
+    [numero] char(12) NOT NULL,
+    [mes] char(6) NULL,
+    [anulado] int NULL,
+    [espera] int NULL,
+    [fecha] datetime NULL,
+    [nit] char(20) NULL,
+    [valor] decimal(18,2) NULL,
+    [cuentacontable] varchar(20) NULL,
+    [FECHACREACION] datetime NULL,
+    [CLAVEUSUARIO] char(8) NULL,
+    [TRASLADO_PYG] int NULL,
+    [NUM_DOC_ESPERA] varchar(12) NULL,
+    CONSTRAINT [PK_nc_cxp1_2000] PRIMARY KEY ([numero])
+)
+GO
+
 -- nc_cxp2_2000 (_nc_cxp2_2000)
 CREATE TABLE [nc_cxp2_2000] (
     [numero] char(12) NULL,
@@ -1396,6 +1474,61 @@ CREATE TABLE [OrdenProduccionInyeccion] (
 )
 GO
 
+-- pedidosc1_2000 (_pedidosc1_2000)
+CREATE TABLE [pedidosc1_2000] (
+    [numero] char(12) NOT NULL,
+    [mes] char(6) NULL,
+    [anulado] int NULL,
+    [factura] char(12) NULL,
+    [fecha] datetime NULL,
+    [nit] char(20) NULL,
+    [valor] decimal(18,2) NULL,
+    [iva] decimal(18,2) NULL,
+    [descuento] decimal(18,2) NULL,
+    [FECHACREACION] datetime NULL,
+    [CLAVEUSUARIO] char(20) NULL,
+    [DESDOS] decimal(18,2) NULL,
+    [REQUISICION] char(5) NULL,
+    [OBSERVACIONES] char(4000) NULL,
+    [ELABORADOPOR] char(20) NULL,
+    [PUERTOEMB] char(30) NULL,
+    [PUERTODES] char(60) NULL,
+    [INCOTERM] char(15) NULL,
+    [MONEDA] char(10) NULL,
+    [FORMAPAGO] char(30) NULL,
+    [BODEGA] char(3) NULL,
+    [PLAZO] decimal(18,2) NULL,
+    [TASACAMBIO] decimal(18,2) NULL,
+    [ZONA] char(3) NULL,
+    [nocartera] int NULL,
+    CONSTRAINT [PK_pedidosc1_2000] PRIMARY KEY ([numero])
+)
+GO
+
+-- pedidosc2_2000 (_pedidosc2_2000)
+CREATE TABLE [pedidosc2_2000] (
+    [id] int IDENTITY(1,1) NOT NULL,
+    [numero] char(12) NULL,
+    [referencia] char(40) NULL,
+    [descripcion] varchar(40) NULL,
+    [valor] decimal(18,2) NULL,
+    [cantidad] decimal(18,2) NULL,
+    [cantidad2] decimal(18,2) NULL,
+    [cantidad3] decimal(18,2) NULL,
+    [descuento] decimal(18,2) NULL,
+    [tarifaiva] decimal(18,2) NULL,
+    [anulado] int NULL,
+    [ccostos] varchar(20) NULL,
+    [FECHAREQUERIDA] datetime NULL,
+    [DESPACHOS] char(3) NULL,
+    [UNIDADMEDIDA] char(15) NULL,
+    [DOLARES] decimal(18,2) NULL,
+    [CODIGOPEDIDO] char(15) NULL,
+    [ENSAMBLADO] int NULL,
+    CONSTRAINT [PK_pedidosc2_2000] PRIMARY KEY ([id])
+)
+GO
+
 -- pedidosp1_2000 (_pedidosp1_2000)
 CREATE TABLE [pedidosp1_2000] (
     [numero] char(12) NOT NULL,
@@ -1448,6 +1581,14 @@ CREATE TABLE [pedidosp2_2000] (
     [CODIGOPEDIDO] char(15) NULL,
     [ENSAMBLADO] int NULL,
     CONSTRAINT [PK_pedidosp2_2000] PRIMARY KEY ([id])
+)
+GO
+
+-- PeticionesQuejasReclamos (_PeticionesQuejasReclamos)
+CREATE TABLE [PeticionesQuejasReclamos] (
+    [Consecutivo] int IDENTITY(1,1) NOT NULL,
+    [Fecha] datetime NULL,
+    CONSTRAINT [PK_PeticionesQuejasReclamos] PRIMARY KEY ([Consecutivo])
 )
 GO
 
@@ -1506,6 +1647,14 @@ CREATE TABLE [PlanCredito] (
 )
 GO
 
+-- PlanillaControlFotoCelda (_PlanillaControlFotoCelda)
+CREATE TABLE [PlanillaControlFotoCelda] (
+    [Consecutivo] int IDENTITY(1,1) NOT NULL,
+    [Fecha] datetime NULL,
+    CONSTRAINT [PK_PlanillaControlFotoCelda] PRIMARY KEY ([Consecutivo])
+)
+GO
+
 -- PlanSepare (_PlanSepare)
 CREATE TABLE [PlanSepare] (
     [Numero] varchar(20) NOT NULL,
@@ -1549,6 +1698,24 @@ CREATE TABLE [recibos1_2000] (
     [ZONA] char(3) NULL,
     [DOCUMENTO] char(12) NULL,
     CONSTRAINT [PK_recibos1_2000] PRIMARY KEY ([numero])
+)
+GO
+
+-- recibos2_2000 (_recibos2_2000)
+CREATE TABLE [recibos2_2000] (
+    [numero] varchar(20) NULL,
+    [anulado] int NULL,
+    [nit] char(20) NULL,
+    [factura] varchar(12) NULL,
+    [descripcion] varchar(40) NULL,
+    [valor] decimal(18,2) NULL,
+    [cuentacontable] varchar(20) NULL,
+    [naturaleza] int NULL,
+    [id] int IDENTITY(1,1) NOT NULL,
+    [ordenpago] varchar(12) NULL,
+    [CCOSTOS] char(20) NULL,
+    [CANTIDAD] decimal(18,2) NULL,
+    CONSTRAINT [PK_recibos2_2000] PRIMARY KEY ([id])
 )
 GO
 
@@ -1760,6 +1927,22 @@ CREATE TABLE [TBLBANCOS] (
     [REQUIEREDOSXMIL] varchar(4) NULL,
     [ARCHIVOFORMATO] varchar(70) NULL,
     CONSTRAINT [PK_TBLBANCOS] PRIMARY KEY ([CODIGO])
+)
+GO
+
+-- TBLBODEGAS (_TBLBODEGAS)
+CREATE TABLE [TBLBODEGAS] (
+    [CODIGO] varchar(3) NOT NULL,
+    [NOMBRE] varchar(30) NULL,
+    CONSTRAINT [PK_TBLBODEGAS] PRIMARY KEY ([CODIGO])
+)
+GO
+
+-- TBLCENTROSCOSTOS (_TBLCENTROSCOSTOS)
+CREATE TABLE [TBLCENTROSCOSTOS] (
+    [CODIGO] varchar(20) NOT NULL,
+    [NOMBRE] varchar(30) NULL,
+    CONSTRAINT [PK_TBLCENTROSCOSTOS] PRIMARY KEY ([CODIGO])
 )
 GO
 
@@ -2124,6 +2307,37 @@ CREATE TABLE [TBLDETALLESSALIDASESPECIALES] (
 )
 GO
 
+-- TBLDOMICILIOS (_TBLDOMICILIOS)
+CREATE TABLE [TBLDOMICILIOS] (
+    [CODIGO] varchar(6) NOT NULL,
+    [NOMBRE] varchar(30) NULL,
+    CONSTRAINT [PK_TBLDOMICILIOS] PRIMARY KEY ([CODIGO])
+)
+GO
+
+-- TBLENTRADASESPECIALES (_TBLENTRADASESPECIALES)
+CREATE TABLE [TBLENTRADASESPECIALES] (
+    [NUMERO] int IDENTITY(1,1) NOT NULL,
+    [MES] varchar(6) NULL,
+    [ANULADO] int NULL,
+    [FECHA] datetime NULL,
+    [ESPERA] int NULL,
+    [OBSERVACIONES] varchar(80) NULL,
+    [BODEGA] char(3) NULL,
+    [CUENTADEBITO] varchar(20) NULL,
+    [CUENTACREDITO] varchar(20) NULL,
+    [VALOR] decimal(18,2) NULL,
+    [FECHACREACION] datetime NULL,
+    [CLAVEUSUARIO] varchar(50) NULL,
+    [TRASLADO_PYG] int NULL,
+    [CODIGOPROD] char(10) NULL,
+    [PLANPROD] char(10) NULL,
+    [NUM_DOC_ESPERA] varchar(12) NULL,
+    [ZONA] char(3) NULL,
+    CONSTRAINT [PK_TBLENTRADASESPECIALES] PRIMARY KEY ([NUMERO])
+)
+GO
+
 -- TBLEQUIVALENCIAS (_TBLEQUIVALENCIAS)
 CREATE TABLE [TBLEQUIVALENCIAS] (
     [REFERENCIA] varchar(20) NOT NULL,
@@ -2425,19 +2639,20 @@ CREATE TABLE [TBLMOVIMIENTOSBANCOS] (
 )
 GO
 
--- TBLMOVIMIENTOSPRODUCCION (the project SQL only)
+-- TBLMOVIMIENTOSPRODUCCION (_TBLMOVIMIENTOSPRODUCCION)
 CREATE TABLE [TBLMOVIMIENTOSPRODUCCION] (
-    [REFERENCIA] varchar(20) NULL,
-    [BODEGA] varchar(20) NULL,
-    [LOTE] varchar(20) NULL,
-    [ROLLO] varchar(20) NULL,
-    [CCOSTOS] varchar(20) NULL,
-    [MES] varchar(20) NULL,
+    [BODEGA] varchar(3) NOT NULL,
+    [MES] varchar(6) NOT NULL,
+    [CCOSTOS] varchar(20) NOT NULL,
+    [REFERENCIA] varchar(20) NOT NULL,
+    [LOTE] varchar(20) NOT NULL,
+    [ROLLO] varchar(4000) NOT NULL,
     [SALDOINICIAL] decimal(18,2) NULL,
+    [VENTAS] decimal(18,2) NULL,
     [COMPRAS] decimal(18,2) NULL,
     [ENTRADASESPECIALES] decimal(18,2) NULL,
-    [VENTAS] decimal(18,2) NULL,
-    [SALIDASESPECIALES] decimal(18,2) NULL
+    [SALIDASESPECIALES] decimal(18,2) NULL,
+    CONSTRAINT [PK_TBLMOVIMIENTOSPRODUCCION] PRIMARY KEY ([BODEGA], [MES], [CCOSTOS], [REFERENCIA], [LOTE], [ROLLO])
 )
 GO
 
@@ -2496,6 +2711,14 @@ CREATE TABLE [TBLPRODUCTOSN] (
 )
 GO
 
+-- TBLPROVEEDORESN (_TBLPROVEEDORESN)
+CREATE TABLE [TBLPROVEEDORESN] (
+    [NIT] varchar(20) NOT NULL,
+    [RAZONSOCIAL] varchar(60) NULL,
+    CONSTRAINT [PK_TBLPROVEEDORESN] PRIMARY KEY ([NIT])
+)
+GO
+
 -- TBLPUCCLASES (_TBLPUCCLASES)
 CREATE TABLE [TBLPUCCLASES] (
     [CODIGO] char(1) NOT NULL,
@@ -2517,6 +2740,14 @@ CREATE TABLE [TBLPUCGRUPOS] (
     [CODIGO] char(2) NOT NULL,
     [NOMBRE] char(4000) NULL,
     CONSTRAINT [PK_TBLPUCGRUPOS] PRIMARY KEY ([CODIGO])
+)
+GO
+
+-- TBLPUCSUBCUENTAS (_TBLPUCSUBCUENTAS)
+CREATE TABLE [TBLPUCSUBCUENTAS] (
+    [CODIGO] char(6) NOT NULL,
+    [NOMBRE] char(4000) NULL,
+    CONSTRAINT [PK_TBLPUCSUBCUENTAS] PRIMARY KEY ([CODIGO])
 )
 GO
 
@@ -2561,6 +2792,22 @@ CREATE TABLE [TBLSEXOS] (
     [CODIGO] varchar(1) NOT NULL,
     [NOMBRE] varchar(50) NULL,
     CONSTRAINT [PK_TBLSEXOS] PRIMARY KEY ([CODIGO])
+)
+GO
+
+-- TBLSUBGRUPOS (_TBLSUBGRUPOS)
+CREATE TABLE [TBLSUBGRUPOS] (
+    [CODIGO] varchar(6) NOT NULL,
+    [NOMBRE] varchar(30) NULL,
+    CONSTRAINT [PK_TBLSUBGRUPOS] PRIMARY KEY ([CODIGO])
+)
+GO
+
+-- TBLTARIFASIVA (_TBLTARIFASIVA)
+CREATE TABLE [TBLTARIFASIVA] (
+    [CODIGO] varchar(1) NOT NULL,
+    [NOMBRE] varchar(30) NULL,
+    CONSTRAINT [PK_TBLTARIFASIVA] PRIMARY KEY ([CODIGO])
 )
 GO
 
@@ -2671,6 +2918,24 @@ CREATE TABLE [traslados1_2000] (
     [VALOR] decimal(18,2) NULL,
     [DOCUMENTO] char(12) NULL,
     CONSTRAINT [PK_traslados1_2000] PRIMARY KEY ([numero])
+)
+GO
+
+-- traslados2_2000 (_traslados2_2000)
+CREATE TABLE [traslados2_2000] (
+    [Id] int IDENTITY(1,1) NOT NULL,
+    [Numero] char(12) NULL,
+    [Referencia] char(20) NULL,
+    [Descripcion] varchar(40) NULL,
+    [Valor] decimal(18,2) NULL,
+    [Cantidad] decimal(18,2) NULL,
+    [Descuento] decimal(18,2) NULL,
+    [Tarifaiva] decimal(18,2) NULL,
+    [Ensamblado] int NULL,
+    [Anulado] int NULL,
+    [Ccostos] char(20) NULL,
+    [UNIDADMEDIDA] char(15) NULL,
+    CONSTRAINT [PK_traslados2_2000] PRIMARY KEY ([Id])
 )
 GO
 
@@ -3196,6 +3461,104 @@ BEGIN
 END
 GO
 
+-- proc_compras2_2000LoadAll: LoadAll of compras2_2000 (_compras2_2000)
+CREATE PROCEDURE [proc_compras2_2000LoadAll]
+AS
+BEGIN
+    SELECT [id], [anulado], [numero], [referencia], [descripcion], [valor], [cantidad], [descuento], [tarifaiva], [numeropedido], [numeroentrada], [ccostos], [UNIDADMEDIDA], [ENSAMBLADO]
+    FROM [compras2_2000]
+END
+GO
+
+-- proc_compras2_2000LoadByPrimaryKey: LoadByPrimaryKey of compras2_2000 (_compras2_2000)
+CREATE PROCEDURE [proc_compras2_2000LoadByPrimaryKey]
+(
+    @Id int
+)
+AS
+BEGIN
+    SELECT [id], [anulado], [numero], [referencia], [descripcion], [valor], [cantidad], [descuento], [tarifaiva], [numeropedido], [numeroentrada], [ccostos], [UNIDADMEDIDA], [ENSAMBLADO]
+    FROM [compras2_2000]
+    WHERE [id] = @Id
+END
+GO
+
+-- proc_compras2_2000Insert: Insert of compras2_2000 (_compras2_2000)
+CREATE PROCEDURE [proc_compras2_2000Insert]
+(
+    @Id int OUTPUT,
+    @Anulado int,
+    @Numero char(12),
+    @Referencia char(20),
+    @Descripcion varchar(40),
+    @Valor decimal(18,2),
+    @Cantidad decimal(18,2),
+    @Descuento decimal(18,2),
+    @Tarifaiva decimal(18,2),
+    @Numeropedido varchar(12),
+    @Numeroentrada varchar(12),
+    @Ccostos varchar(20),
+    @UNIDADMEDIDA char(15),
+    @ENSAMBLADO int
+)
+AS
+BEGIN
+    INSERT INTO [compras2_2000] ([anulado], [numero], [referencia], [descripcion], [valor], [cantidad], [descuento], [tarifaiva], [numeropedido], [numeroentrada], [ccostos], [UNIDADMEDIDA], [ENSAMBLADO])
+    VALUES (@Anulado, @Numero, @Referencia, @Descripcion, @Valor, @Cantidad, @Descuento, @Tarifaiva, @Numeropedido, @Numeroentrada, @Ccostos, @UNIDADMEDIDA, @ENSAMBLADO)
+    SET @Id = SCOPE_IDENTITY()
+END
+GO
+
+-- proc_compras2_2000Update: Update of compras2_2000 (_compras2_2000)
+CREATE PROCEDURE [proc_compras2_2000Update]
+(
+    @Id int,
+    @Anulado int,
+    @Numero char(12),
+    @Referencia char(20),
+    @Descripcion varchar(40),
+    @Valor decimal(18,2),
+    @Cantidad decimal(18,2),
+    @Descuento decimal(18,2),
+    @Tarifaiva decimal(18,2),
+    @Numeropedido varchar(12),
+    @Numeroentrada varchar(12),
+    @Ccostos varchar(20),
+    @UNIDADMEDIDA char(15),
+    @ENSAMBLADO int
+)
+AS
+BEGIN
+    UPDATE [compras2_2000]
+    SET [anulado] = @Anulado,
+        [numero] = @Numero,
+        [referencia] = @Referencia,
+        [descripcion] = @Descripcion,
+        [valor] = @Valor,
+        [cantidad] = @Cantidad,
+        [descuento] = @Descuento,
+        [tarifaiva] = @Tarifaiva,
+        [numeropedido] = @Numeropedido,
+        [numeroentrada] = @Numeroentrada,
+        [ccostos] = @Ccostos,
+        [UNIDADMEDIDA] = @UNIDADMEDIDA,
+        [ENSAMBLADO] = @ENSAMBLADO
+    WHERE [id] = @Id
+END
+GO
+
+-- proc_compras2_2000Delete: Delete of compras2_2000 (_compras2_2000)
+CREATE PROCEDURE [proc_compras2_2000Delete]
+(
+    @Id int
+)
+AS
+BEGIN
+    DELETE FROM [compras2_2000]
+    WHERE [id] = @Id
+END
+GO
+
 -- proc_ConfigPlanCreditoLoadAll: LoadAll of ConfigPlanCredito (_ConfigPlanCredito)
 CREATE PROCEDURE [proc_ConfigPlanCreditoLoadAll]
 AS
@@ -3481,6 +3844,68 @@ AS
 BEGIN
     DELETE FROM [control10]
     WHERE [id] = @Id
+END
+GO
+
+-- proc_ControlDiarioOperariosLoadAll: LoadAll of ControlDiarioOperarios (_ControlDiarioOperarios)
+CREATE PROCEDURE [proc_ControlDiarioOperariosLoadAll]
+AS
+BEGIN
+    SELECT [Consecutivo], [Fecha]
+    FROM [ControlDiarioOperarios]
+END
+GO
+
+-- proc_ControlDiarioOperariosLoadByPrimaryKey: LoadByPrimaryKey of ControlDiarioOperarios (_ControlDiarioOperarios)
+CREATE PROCEDURE [proc_ControlDiarioOperariosLoadByPrimaryKey]
+(
+    @Consecutivo int
+)
+AS
+BEGIN
+    SELECT [Consecutivo], [Fecha]
+    FROM [ControlDiarioOperarios]
+    WHERE [Consecutivo] = @Consecutivo
+END
+GO
+
+-- proc_ControlDiarioOperariosInsert: Insert of ControlDiarioOperarios (_ControlDiarioOperarios)
+CREATE PROCEDURE [proc_ControlDiarioOperariosInsert]
+(
+    @Consecutivo int OUTPUT,
+    @Fecha datetime
+)
+AS
+BEGIN
+    INSERT INTO [ControlDiarioOperarios] ([Fecha])
+    VALUES (@Fecha)
+    SET @Consecutivo = SCOPE_IDENTITY()
+END
+GO
+
+-- proc_ControlDiarioOperariosUpdate: Update of ControlDiarioOperarios (_ControlDiarioOperarios)
+CREATE PROCEDURE [proc_ControlDiarioOperariosUpdate]
+(
+    @Consecutivo int,
+    @Fecha datetime
+)
+AS
+BEGIN
+    UPDATE [ControlDiarioOperarios]
+    SET [Fecha] = @Fecha
+    WHERE [Consecutivo] = @Consecutivo
+END
+GO
+
+-- proc_ControlDiarioOperariosDelete: Delete of ControlDiarioOperarios (_ControlDiarioOperarios)
+CREATE PROCEDURE [proc_ControlDiarioOperariosDelete]
+(
+    @Consecutivo int
+)
+AS
+BEGIN
+    DELETE FROM [ControlDiarioOperarios]
+    WHERE [Consecutivo] = @Consecutivo
 END
 GO
 
@@ -4075,6 +4500,68 @@ BEGIN
 END
 GO
 
+-- proc_CuotasPlanSepareLoadAll: LoadAll of CuotasPlanSepare (_CuotasPlanSepare)
+CREATE PROCEDURE [proc_CuotasPlanSepareLoadAll]
+AS
+BEGIN
+    SELECT [Id], [Numero]
+    FROM [CuotasPlanSepare]
+END
+GO
+
+-- proc_CuotasPlanSepareLoadByPrimaryKey: LoadByPrimaryKey of CuotasPlanSepare (_CuotasPlanSepare)
+CREATE PROCEDURE [proc_CuotasPlanSepareLoadByPrimaryKey]
+(
+    @Id int
+)
+AS
+BEGIN
+    SELECT [Id], [Numero]
+    FROM [CuotasPlanSepare]
+    WHERE [Id] = @Id
+END
+GO
+
+-- proc_CuotasPlanSepareInsert: Insert of CuotasPlanSepare (_CuotasPlanSepare)
+CREATE PROCEDURE [proc_CuotasPlanSepareInsert]
+(
+    @Id int OUTPUT,
+    @Numero varchar(20)
+)
+AS
+BEGIN
+    INSERT INTO [CuotasPlanSepare] ([Numero])
+    VALUES (@Numero)
+    SET @Id = SCOPE_IDENTITY()
+END
+GO
+
+-- proc_CuotasPlanSepareUpdate: Update of CuotasPlanSepare (_CuotasPlanSepare)
+CREATE PROCEDURE [proc_CuotasPlanSepareUpdate]
+(
+    @Id int,
+    @Numero varchar(20)
+)
+AS
+BEGIN
+    UPDATE [CuotasPlanSepare]
+    SET [Numero] = @Numero
+    WHERE [Id] = @Id
+END
+GO
+
+-- proc_CuotasPlanSepareDelete: Delete of CuotasPlanSepare (_CuotasPlanSepare)
+CREATE PROCEDURE [proc_CuotasPlanSepareDelete]
+(
+    @Id int
+)
+AS
+BEGIN
+    DELETE FROM [CuotasPlanSepare]
+    WHERE [Id] = @Id
+END
+GO
+
 -- proc_DetallesContactoFotoCeldaLoadAll: LoadAll of DetallesContactoFotoCelda (_DetallesContactoFotoCelda)
 CREATE PROCEDURE [proc_DetallesContactoFotoCeldaLoadAll]
 AS
@@ -4430,6 +4917,68 @@ CREATE PROCEDURE [proc_DetallesCotizacionesClientesDelete]
 AS
 BEGIN
     DELETE FROM [DetallesCotizacionesClientes]
+    WHERE [Id] = @Id
+END
+GO
+
+-- proc_DetallesEncuestaSatisfaccionClientesLoadAll: LoadAll of DetallesEncuestaSatisfaccionClientes (_DetallesEncuestaSatisfaccionClientes)
+CREATE PROCEDURE [proc_DetallesEncuestaSatisfaccionClientesLoadAll]
+AS
+BEGIN
+    SELECT [Id], [Consecutivo]
+    FROM [DetallesEncuestaSatisfaccionClientes]
+END
+GO
+
+-- proc_DetallesEncuestaSatisfaccionClientesLoadByPrimaryKey: LoadByPrimaryKey of DetallesEncuestaSatisfaccionClientes (_DetallesEncuestaSatisfaccionClientes)
+CREATE PROCEDURE [proc_DetallesEncuestaSatisfaccionClientesLoadByPrimaryKey]
+(
+    @Id int
+)
+AS
+BEGIN
+    SELECT [Id], [Consecutivo]
+    FROM [DetallesEncuestaSatisfaccionClientes]
+    WHERE [Id] = @Id
+END
+GO
+
+-- proc_DetallesEncuestaSatisfaccionClientesInsert: Insert of DetallesEncuestaSatisfaccionClientes (_DetallesEncuestaSatisfaccionClientes)
+CREATE PROCEDURE [proc_DetallesEncuestaSatisfaccionClientesInsert]
+(
+    @Id int OUTPUT,
+    @Consecutivo int
+)
+AS
+BEGIN
+    INSERT INTO [DetallesEncuestaSatisfaccionClientes] ([Consecutivo])
+    VALUES (@Consecutivo)
+    SET @Id = SCOPE_IDENTITY()
+END
+GO
+
+-- proc_DetallesEncuestaSatisfaccionClientesUpdate: Update of DetallesEncuestaSatisfaccionClientes (_DetallesEncuestaSatisfaccionClientes)
+CREATE PROCEDURE [proc_DetallesEncuestaSatisfaccionClientesUpdate]
+(
+    @Id int,
+    @Consecutivo int
+)
+AS
+BEGIN
+    UPDATE [DetallesEncuestaSatisfaccionClientes]
+    SET [Consecutivo] = @Consecutivo
+    WHERE [Id] = @Id
+END
+GO
+
+-- proc_DetallesEncuestaSatisfaccionClientesDelete: Delete of DetallesEncuestaSatisfaccionClientes (_DetallesEncuestaSatisfaccionClientes)
+CREATE PROCEDURE [proc_DetallesEncuestaSatisfaccionClientesDelete]
+(
+    @Id int
+)
+AS
+BEGIN
+    DELETE FROM [DetallesEncuestaSatisfaccionClientes]
     WHERE [Id] = @Id
 END
 GO
@@ -5017,6 +5566,68 @@ CREATE PROCEDURE [proc_DetallesPlanillaControlFotoCeldaDelete]
 AS
 BEGIN
     DELETE FROM [DetallesPlanillaControlFotoCelda]
+    WHERE [Id] = @Id
+END
+GO
+
+-- proc_DetallesPlanSepareLoadAll: LoadAll of DetallesPlanSepare (_DetallesPlanSepare)
+CREATE PROCEDURE [proc_DetallesPlanSepareLoadAll]
+AS
+BEGIN
+    SELECT [Id], [Numero]
+    FROM [DetallesPlanSepare]
+END
+GO
+
+-- proc_DetallesPlanSepareLoadByPrimaryKey: LoadByPrimaryKey of DetallesPlanSepare (_DetallesPlanSepare)
+CREATE PROCEDURE [proc_DetallesPlanSepareLoadByPrimaryKey]
+(
+    @Id int
+)
+AS
+BEGIN
+    SELECT [Id], [Numero]
+    FROM [DetallesPlanSepare]
+    WHERE [Id] = @Id
+END
+GO
+
+-- proc_DetallesPlanSepareInsert: Insert of DetallesPlanSepare (_DetallesPlanSepare)
+CREATE PROCEDURE [proc_DetallesPlanSepareInsert]
+(
+    @Id int OUTPUT,
+    @Numero varchar(20)
+)
+AS
+BEGIN
+    INSERT INTO [DetallesPlanSepare] ([Numero])
+    VALUES (@Numero)
+    SET @Id = SCOPE_IDENTITY()
+END
+GO
+
+-- proc_DetallesPlanSepareUpdate: Update of DetallesPlanSepare (_DetallesPlanSepare)
+CREATE PROCEDURE [proc_DetallesPlanSepareUpdate]
+(
+    @Id int,
+    @Numero varchar(20)
+)
+AS
+BEGIN
+    UPDATE [DetallesPlanSepare]
+    SET [Numero] = @Numero
+    WHERE [Id] = @Id
+END
+GO
+
+-- proc_DetallesPlanSepareDelete: Delete of DetallesPlanSepare (_DetallesPlanSepare)
+CREATE PROCEDURE [proc_DetallesPlanSepareDelete]
+(
+    @Id int
+)
+AS
+BEGIN
+    DELETE FROM [DetallesPlanSepare]
     WHERE [Id] = @Id
 END
 GO
@@ -6246,6 +6857,68 @@ AS
 BEGIN
     DELETE FROM [empresas]
     WHERE [CODIGO_EMP] = @CODIGO_EMP
+END
+GO
+
+-- proc_EncuestaSatisfaccionClientesLoadAll: LoadAll of EncuestaSatisfaccionClientes (_EncuestaSatisfaccionClientes)
+CREATE PROCEDURE [proc_EncuestaSatisfaccionClientesLoadAll]
+AS
+BEGIN
+    SELECT [Consecutivo], [Fecha]
+    FROM [EncuestaSatisfaccionClientes]
+END
+GO
+
+-- proc_EncuestaSatisfaccionClientesLoadByPrimaryKey: LoadByPrimaryKey of EncuestaSatisfaccionClientes (_EncuestaSatisfaccionClientes)
+CREATE PROCEDURE [proc_EncuestaSatisfaccionClientesLoadByPrimaryKey]
+(
+    @Consecutivo int
+)
+AS
+BEGIN
+    SELECT [Consecutivo], [Fecha]
+    FROM [EncuestaSatisfaccionClientes]
+    WHERE [Consecutivo] = @Consecutivo
+END
+GO
+
+-- proc_EncuestaSatisfaccionClientesInsert: Insert of EncuestaSatisfaccionClientes (_EncuestaSatisfaccionClientes)
+CREATE PROCEDURE [proc_EncuestaSatisfaccionClientesInsert]
+(
+    @Consecutivo int OUTPUT,
+    @Fecha datetime
+)
+AS
+BEGIN
+    INSERT INTO [EncuestaSatisfaccionClientes] ([Fecha])
+    VALUES (@Fecha)
+    SET @Consecutivo = SCOPE_IDENTITY()
+END
+GO
+
+-- proc_EncuestaSatisfaccionClientesUpdate: Update of EncuestaSatisfaccionClientes (_EncuestaSatisfaccionClientes)
+CREATE PROCEDURE [proc_EncuestaSatisfaccionClientesUpdate]
+(
+    @Consecutivo int,
+    @Fecha datetime
+)
+AS
+BEGIN
+    UPDATE [EncuestaSatisfaccionClientes]
+    SET [Fecha] = @Fecha
+    WHERE [Consecutivo] = @Consecutivo
+END
+GO
+
+-- proc_EncuestaSatisfaccionClientesDelete: Delete of EncuestaSatisfaccionClientes (_EncuestaSatisfaccionClientes)
+CREATE PROCEDURE [proc_EncuestaSatisfaccionClientesDelete]
+(
+    @Consecutivo int
+)
+AS
+BEGIN
+    DELETE FROM [EncuestaSatisfaccionClientes]
+    WHERE [Consecutivo] = @Consecutivo
 END
 GO
 
@@ -7951,6 +8624,97 @@ BEGIN
 END
 GO
 
+-- proc_nc_cxp1_2000LoadAll: LoadAll of nc_cxp1_2000 (_nc_cxp1_2000)
+CREATE PROCEDURE [proc_nc_cxp1_2000LoadAll]
+AS
+BEGIN
+    SELECT [numero], [mes], [anulado], [espera], [fecha], [nit], [valor], [cuentacontable], [FECHACREACION], [CLAVEUSUARIO], [TRASLADO_PYG], [NUM_DOC_ESPERA]
+    FROM [nc_cxp1_2000]
+END
+GO
+
+-- proc_nc_cxp1_2000LoadByPrimaryKey: LoadByPrimaryKey of nc_cxp1_2000 (_nc_cxp1_2000)
+CREATE PROCEDURE [proc_nc_cxp1_2000LoadByPrimaryKey]
+(
+    @Numero char(12)
+)
+AS
+BEGIN
+    SELECT [numero], [mes], [anulado], [espera], [fecha], [nit], [valor], [cuentacontable], [FECHACREACION], [CLAVEUSUARIO], [TRASLADO_PYG], [NUM_DOC_ESPERA]
+    FROM [nc_cxp1_2000]
+    WHERE [numero] = @Numero
+END
+GO
+
+-- proc_nc_cxp1_2000Insert: Insert of nc_cxp1_2000 (_nc_cxp1_2000)
+CREATE PROCEDURE [proc_nc_cxp1_2000Insert]
+(
+    @Numero char(12),
+    @Mes char(6),
+    @Anulado int,
+    @Espera int,
+    @Fecha datetime,
+    @Nit char(20),
+    @Valor decimal(18,2),
+    @Cuentacontable varchar(20),
+    @FECHACREACION datetime,
+    @CLAVEUSUARIO char(8),
+    @TRASLADO_PYG int,
+    @NUM_DOC_ESPERA varchar(12)
+)
+AS
+BEGIN
+    INSERT INTO [nc_cxp1_2000] ([numero], [mes], [anulado], [espera], [fecha], [nit], [valor], [cuentacontable], [FECHACREACION], [CLAVEUSUARIO], [TRASLADO_PYG], [NUM_DOC_ESPERA])
+    VALUES (@Numero, @Mes, @Anulado, @Espera, @Fecha, @Nit, @Valor, @Cuentacontable, @FECHACREACION, @CLAVEUSUARIO, @TRASLADO_PYG, @NUM_DOC_ESPERA)
+END
+GO
+
+-- proc_nc_cxp1_2000Update: Update of nc_cxp1_2000 (_nc_cxp1_2000)
+CREATE PROCEDURE [proc_nc_cxp1_2000Update]
+(
+    @Numero char(12),
+    @Mes char(6),
+    @Anulado int,
+    @Espera int,
+    @Fecha datetime,
+    @Nit char(20),
+    @Valor decimal(18,2),
+    @Cuentacontable varchar(20),
+    @FECHACREACION datetime,
+    @CLAVEUSUARIO char(8),
+    @TRASLADO_PYG int,
+    @NUM_DOC_ESPERA varchar(12)
+)
+AS
+BEGIN
+    UPDATE [nc_cxp1_2000]
+    SET [mes] = @Mes,
+        [anulado] = @Anulado,
+        [espera] = @Espera,
+        [fecha] = @Fecha,
+        [nit] = @Nit,
+        [valor] = @Valor,
+        [cuentacontable] = @Cuentacontable,
+        [FECHACREACION] = @FECHACREACION,
+        [CLAVEUSUARIO] = @CLAVEUSUARIO,
+        [TRASLADO_PYG] = @TRASLADO_PYG,
+        [NUM_DOC_ESPERA] = @NUM_DOC_ESPERA
+    WHERE [numero] = @Numero
+END
+GO
+
+-- proc_nc_cxp1_2000Delete: Delete of nc_cxp1_2000 (_nc_cxp1_2000)
+CREATE PROCEDURE [proc_nc_cxp1_2000Delete]
+(
+    @Numero char(12)
+)
+AS
+BEGIN
+    DELETE FROM [nc_cxp1_2000]
+    WHERE [numero] = @Numero
+END
+GO
+
 -- proc_nc_cxp2_2000LoadAll: LoadAll of nc_cxp2_2000 (_nc_cxp2_2000)
 CREATE PROCEDURE [proc_nc_cxp2_2000LoadAll]
 AS
@@ -9541,6 +10305,246 @@ BEGIN
 END
 GO
 
+-- proc_pedidosc1_2000LoadAll: LoadAll of pedidosc1_2000 (_pedidosc1_2000)
+CREATE PROCEDURE [proc_pedidosc1_2000LoadAll]
+AS
+BEGIN
+    SELECT [numero], [mes], [anulado], [factura], [fecha], [nit], [valor], [iva], [descuento], [FECHACREACION], [CLAVEUSUARIO], [DESDOS], [REQUISICION], [OBSERVACIONES], [ELABORADOPOR], [PUERTOEMB], [PUERTODES], [INCOTERM], [MONEDA], [FORMAPAGO], [BODEGA], [PLAZO], [TASACAMBIO], [ZONA], [nocartera]
+    FROM [pedidosc1_2000]
+END
+GO
+
+-- proc_pedidosc1_2000LoadByPrimaryKey: LoadByPrimaryKey of pedidosc1_2000 (_pedidosc1_2000)
+CREATE PROCEDURE [proc_pedidosc1_2000LoadByPrimaryKey]
+(
+    @Numero char(12)
+)
+AS
+BEGIN
+    SELECT [numero], [mes], [anulado], [factura], [fecha], [nit], [valor], [iva], [descuento], [FECHACREACION], [CLAVEUSUARIO], [DESDOS], [REQUISICION], [OBSERVACIONES], [ELABORADOPOR], [PUERTOEMB], [PUERTODES], [INCOTERM], [MONEDA], [FORMAPAGO], [BODEGA], [PLAZO], [TASACAMBIO], [ZONA], [nocartera]
+    FROM [pedidosc1_2000]
+    WHERE [numero] = @Numero
+END
+GO
+
+-- proc_pedidosc1_2000Insert: Insert of pedidosc1_2000 (_pedidosc1_2000)
+CREATE PROCEDURE [proc_pedidosc1_2000Insert]
+(
+    @Numero char(12),
+    @Mes char(6),
+    @Anulado int,
+    @Factura char(12),
+    @Fecha datetime,
+    @Nit char(20),
+    @Valor decimal(18,2),
+    @Iva decimal(18,2),
+    @Descuento decimal(18,2),
+    @FECHACREACION datetime,
+    @CLAVEUSUARIO char(20),
+    @DESDOS decimal(18,2),
+    @REQUISICION char(5),
+    @OBSERVACIONES char(4000),
+    @ELABORADOPOR char(20),
+    @PUERTOEMB char(30),
+    @PUERTODES char(60),
+    @INCOTERM char(15),
+    @MONEDA char(10),
+    @FORMAPAGO char(30),
+    @BODEGA char(3),
+    @PLAZO decimal(18,2),
+    @TASACAMBIO decimal(18,2),
+    @ZONA char(3),
+    @Nocartera int
+)
+AS
+BEGIN
+    INSERT INTO [pedidosc1_2000] ([numero], [mes], [anulado], [factura], [fecha], [nit], [valor], [iva], [descuento], [FECHACREACION], [CLAVEUSUARIO], [DESDOS], [REQUISICION], [OBSERVACIONES], [ELABORADOPOR], [PUERTOEMB], [PUERTODES], [INCOTERM], [MONEDA], [FORMAPAGO], [BODEGA], [PLAZO], [TASACAMBIO], [ZONA], [nocartera])
+    VALUES (@Numero, @Mes, @Anulado, @Factura, @Fecha, @Nit, @Valor, @Iva, @Descuento, @FECHACREACION, @CLAVEUSUARIO, @DESDOS, @REQUISICION, @OBSERVACIONES, @ELABORADOPOR, @PUERTOEMB, @PUERTODES, @INCOTERM, @MONEDA, @FORMAPAGO, @BODEGA, @PLAZO, @TASACAMBIO, @ZONA, @Nocartera)
+END
+GO
+
+-- proc_pedidosc1_2000Update: Update of pedidosc1_2000 (_pedidosc1_2000)
+CREATE PROCEDURE [proc_pedidosc1_2000Update]
+(
+    @Numero char(12),
+    @Mes char(6),
+    @Anulado int,
+    @Factura char(12),
+    @Fecha datetime,
+    @Nit char(20),
+    @Valor decimal(18,2),
+    @Iva decimal(18,2),
+    @Descuento decimal(18,2),
+    @FECHACREACION datetime,
+    @CLAVEUSUARIO char(20),
+    @DESDOS decimal(18,2),
+    @REQUISICION char(5),
+    @OBSERVACIONES char(4000),
+    @ELABORADOPOR char(20),
+    @PUERTOEMB char(30),
+    @PUERTODES char(60),
+    @INCOTERM char(15),
+    @MONEDA char(10),
+    @FORMAPAGO char(30),
+    @BODEGA char(3),
+    @PLAZO decimal(18,2),
+    @TASACAMBIO decimal(18,2),
+    @ZONA char(3),
+    @Nocartera int
+)
+AS
+BEGIN
+    UPDATE [pedidosc1_2000]
+    SET [mes] = @Mes,
+        [anulado] = @Anulado,
+        [factura] = @Factura,
+        [fecha] = @Fecha,
+        [nit] = @Nit,
+        [valor] = @Valor,
+        [iva] = @Iva,
+        [descuento] = @Descuento,
+        [FECHACREACION] = @FECHACREACION,
+        [CLAVEUSUARIO] = @CLAVEUSUARIO,
+        [DESDOS] = @DESDOS,
+        [REQUISICION] = @REQUISICION,
+        [OBSERVACIONES] = @OBSERVACIONES,
+        [ELABORADOPOR] = @ELABORADOPOR,
+        [PUERTOEMB] = @PUERTOEMB,
+        [PUERTODES] = @PUERTODES,
+        [INCOTERM] = @INCOTERM,
+        [MONEDA] = @MONEDA,
+        [FORMAPAGO] = @FORMAPAGO,
+        [BODEGA] = @BODEGA,
+        [PLAZO] = @PLAZO,
+        [TASACAMBIO] = @TASACAMBIO,
+        [ZONA] = @ZONA,
+        [nocartera] = @Nocartera
+    WHERE [numero] = @Numero
+END
+GO
+
+-- proc_pedidosc1_2000Delete: Delete of pedidosc1_2000 (_pedidosc1_2000)
+CREATE PROCEDURE [proc_pedidosc1_2000Delete]
+(
+    @Numero char(12)
+)
+AS
+BEGIN
+    DELETE FROM [pedidosc1_2000]
+    WHERE [numero] = @Numero
+END
+GO
+
+-- proc_pedidosc2_2000LoadAll: LoadAll of pedidosc2_2000 (_pedidosc2_2000)
+CREATE PROCEDURE [proc_pedidosc2_2000LoadAll]
+AS
+BEGIN
+    SELECT [id], [numero], [referencia], [descripcion], [valor], [cantidad], [cantidad2], [cantidad3], [descuento], [tarifaiva], [anulado], [ccostos], [FECHAREQUERIDA], [DESPACHOS], [UNIDADMEDIDA], [DOLARES], [CODIGOPEDIDO], [ENSAMBLADO]
+    FROM [pedidosc2_2000]
+END
+GO
+
+-- proc_pedidosc2_2000LoadByPrimaryKey: LoadByPrimaryKey of pedidosc2_2000 (_pedidosc2_2000)
+CREATE PROCEDURE [proc_pedidosc2_2000LoadByPrimaryKey]
+(
+    @Id int
+)
+AS
+BEGIN
+    SELECT [id], [numero], [referencia], [descripcion], [valor], [cantidad], [cantidad2], [cantidad3], [descuento], [tarifaiva], [anulado], [ccostos], [FECHAREQUERIDA], [DESPACHOS], [UNIDADMEDIDA], [DOLARES], [CODIGOPEDIDO], [ENSAMBLADO]
+    FROM [pedidosc2_2000]
+    WHERE [id] = @Id
+END
+GO
+
+-- proc_pedidosc2_2000Insert: Insert of pedidosc2_2000 (_pedidosc2_2000)
+CREATE PROCEDURE [proc_pedidosc2_2000Insert]
+(
+    @Id int OUTPUT,
+    @Numero char(12),
+    @Referencia char(40),
+    @Descripcion varchar(40),
+    @Valor decimal(18,2),
+    @Cantidad decimal(18,2),
+    @Cantidad2 decimal(18,2),
+    @Cantidad3 decimal(18,2),
+    @Descuento decimal(18,2),
+    @Tarifaiva decimal(18,2),
+    @Anulado int,
+    @Ccostos varchar(20),
+    @FECHAREQUERIDA datetime,
+    @DESPACHOS char(3),
+    @UNIDADMEDIDA char(15),
+    @DOLARES decimal(18,2),
+    @CODIGOPEDIDO char(15),
+    @ENSAMBLADO int
+)
+AS
+BEGIN
+    INSERT INTO [pedidosc2_2000] ([numero], [referencia], [descripcion], [valor], [cantidad], [cantidad2], [cantidad3], [descuento], [tarifaiva], [anulado], [ccostos], [FECHAREQUERIDA], [DESPACHOS], [UNIDADMEDIDA], [DOLARES], [CODIGOPEDIDO], [ENSAMBLADO])
+    VALUES (@Numero, @Referencia, @Descripcion, @Valor, @Cantidad, @Cantidad2, @Cantidad3, @Descuento, @Tarifaiva, @Anulado, @Ccostos, @FECHAREQUERIDA, @DESPACHOS, @UNIDADMEDIDA, @DOLARES, @CODIGOPEDIDO, @ENSAMBLADO)
+    SET @Id = SCOPE_IDENTITY()
+END
+GO
+
+-- proc_pedidosc2_2000Update: Update of pedidosc2_2000 (_pedidosc2_2000)
+CREATE PROCEDURE [proc_pedidosc2_2000Update]
+(
+    @Id int,
+    @Numero char(12),
+    @Referencia char(40),
+    @Descripcion varchar(40),
+    @Valor decimal(18,2),
+    @Cantidad decimal(18,2),
+    @Cantidad2 decimal(18,2),
+    @Cantidad3 decimal(18,2),
+    @Descuento decimal(18,2),
+    @Tarifaiva decimal(18,2),
+    @Anulado int,
+    @Ccostos varchar(20),
+    @FECHAREQUERIDA datetime,
+    @DESPACHOS char(3),
+    @UNIDADMEDIDA char(15),
+    @DOLARES decimal(18,2),
+    @CODIGOPEDIDO char(15),
+    @ENSAMBLADO int
+)
+AS
+BEGIN
+    UPDATE [pedidosc2_2000]
+    SET [numero] = @Numero,
+        [referencia] = @Referencia,
+        [descripcion] = @Descripcion,
+        [valor] = @Valor,
+        [cantidad] = @Cantidad,
+        [cantidad2] = @Cantidad2,
+        [cantidad3] = @Cantidad3,
+        [descuento] = @Descuento,
+        [tarifaiva] = @Tarifaiva,
+        [anulado] = @Anulado,
+        [ccostos] = @Ccostos,
+        [FECHAREQUERIDA] = @FECHAREQUERIDA,
+        [DESPACHOS] = @DESPACHOS,
+        [UNIDADMEDIDA] = @UNIDADMEDIDA,
+        [DOLARES] = @DOLARES,
+        [CODIGOPEDIDO] = @CODIGOPEDIDO,
+        [ENSAMBLADO] = @ENSAMBLADO
+    WHERE [id] = @Id
+END
+GO
+
+-- proc_pedidosc2_2000Delete: Delete of pedidosc2_2000 (_pedidosc2_2000)
+CREATE PROCEDURE [proc_pedidosc2_2000Delete]
+(
+    @Id int
+)
+AS
+BEGIN
+    DELETE FROM [pedidosc2_2000]
+    WHERE [id] = @Id
+END
+GO
+
 -- proc_pedidosp1_2000LoadAll: LoadAll of pedidosp1_2000 (_pedidosp1_2000)
 CREATE PROCEDURE [proc_pedidosp1_2000LoadAll]
 AS
@@ -9778,6 +10782,68 @@ AS
 BEGIN
     DELETE FROM [pedidosp2_2000]
     WHERE [id] = @Id
+END
+GO
+
+-- proc_PeticionesQuejasReclamosLoadAll: LoadAll of PeticionesQuejasReclamos (_PeticionesQuejasReclamos)
+CREATE PROCEDURE [proc_PeticionesQuejasReclamosLoadAll]
+AS
+BEGIN
+    SELECT [Consecutivo], [Fecha]
+    FROM [PeticionesQuejasReclamos]
+END
+GO
+
+-- proc_PeticionesQuejasReclamosLoadByPrimaryKey: LoadByPrimaryKey of PeticionesQuejasReclamos (_PeticionesQuejasReclamos)
+CREATE PROCEDURE [proc_PeticionesQuejasReclamosLoadByPrimaryKey]
+(
+    @Consecutivo int
+)
+AS
+BEGIN
+    SELECT [Consecutivo], [Fecha]
+    FROM [PeticionesQuejasReclamos]
+    WHERE [Consecutivo] = @Consecutivo
+END
+GO
+
+-- proc_PeticionesQuejasReclamosInsert: Insert of PeticionesQuejasReclamos (_PeticionesQuejasReclamos)
+CREATE PROCEDURE [proc_PeticionesQuejasReclamosInsert]
+(
+    @Consecutivo int OUTPUT,
+    @Fecha datetime
+)
+AS
+BEGIN
+    INSERT INTO [PeticionesQuejasReclamos] ([Fecha])
+    VALUES (@Fecha)
+    SET @Consecutivo = SCOPE_IDENTITY()
+END
+GO
+
+-- proc_PeticionesQuejasReclamosUpdate: Update of PeticionesQuejasReclamos (_PeticionesQuejasReclamos)
+CREATE PROCEDURE [proc_PeticionesQuejasReclamosUpdate]
+(
+    @Consecutivo int,
+    @Fecha datetime
+)
+AS
+BEGIN
+    UPDATE [PeticionesQuejasReclamos]
+    SET [Fecha] = @Fecha
+    WHERE [Consecutivo] = @Consecutivo
+END
+GO
+
+-- proc_PeticionesQuejasReclamosDelete: Delete of PeticionesQuejasReclamos (_PeticionesQuejasReclamos)
+CREATE PROCEDURE [proc_PeticionesQuejasReclamosDelete]
+(
+    @Consecutivo int
+)
+AS
+BEGIN
+    DELETE FROM [PeticionesQuejasReclamos]
+    WHERE [Consecutivo] = @Consecutivo
 END
 GO
 
@@ -10058,6 +11124,68 @@ BEGIN
 END
 GO
 
+-- proc_PlanillaControlFotoCeldaLoadAll: LoadAll of PlanillaControlFotoCelda (_PlanillaControlFotoCelda)
+CREATE PROCEDURE [proc_PlanillaControlFotoCeldaLoadAll]
+AS
+BEGIN
+    SELECT [Consecutivo], [Fecha]
+    FROM [PlanillaControlFotoCelda]
+END
+GO
+
+-- proc_PlanillaControlFotoCeldaLoadByPrimaryKey: LoadByPrimaryKey of PlanillaControlFotoCelda (_PlanillaControlFotoCelda)
+CREATE PROCEDURE [proc_PlanillaControlFotoCeldaLoadByPrimaryKey]
+(
+    @Consecutivo int
+)
+AS
+BEGIN
+    SELECT [Consecutivo], [Fecha]
+    FROM [PlanillaControlFotoCelda]
+    WHERE [Consecutivo] = @Consecutivo
+END
+GO
+
+-- proc_PlanillaControlFotoCeldaInsert: Insert of PlanillaControlFotoCelda (_PlanillaControlFotoCelda)
+CREATE PROCEDURE [proc_PlanillaControlFotoCeldaInsert]
+(
+    @Consecutivo int OUTPUT,
+    @Fecha datetime
+)
+AS
+BEGIN
+    INSERT INTO [PlanillaControlFotoCelda] ([Fecha])
+    VALUES (@Fecha)
+    SET @Consecutivo = SCOPE_IDENTITY()
+END
+GO
+
+-- proc_PlanillaControlFotoCeldaUpdate: Update of PlanillaControlFotoCelda (_PlanillaControlFotoCelda)
+CREATE PROCEDURE [proc_PlanillaControlFotoCeldaUpdate]
+(
+    @Consecutivo int,
+    @Fecha datetime
+)
+AS
+BEGIN
+    UPDATE [PlanillaControlFotoCelda]
+    SET [Fecha] = @Fecha
+    WHERE [Consecutivo] = @Consecutivo
+END
+GO
+
+-- proc_PlanillaControlFotoCeldaDelete: Delete of PlanillaControlFotoCelda (_PlanillaControlFotoCelda)
+CREATE PROCEDURE [proc_PlanillaControlFotoCeldaDelete]
+(
+    @Consecutivo int
+)
+AS
+BEGIN
+    DELETE FROM [PlanillaControlFotoCelda]
+    WHERE [Consecutivo] = @Consecutivo
+END
+GO
+
 -- proc_PlanSepareLoadAll: LoadAll of PlanSepare (_PlanSepare)
 CREATE PROCEDURE [proc_PlanSepareLoadAll]
 AS
@@ -10307,6 +11435,98 @@ AS
 BEGIN
     DELETE FROM [recibos1_2000]
     WHERE [numero] = @Numero
+END
+GO
+
+-- proc_recibos2_2000LoadAll: LoadAll of recibos2_2000 (_recibos2_2000)
+CREATE PROCEDURE [proc_recibos2_2000LoadAll]
+AS
+BEGIN
+    SELECT [numero], [anulado], [nit], [factura], [descripcion], [valor], [cuentacontable], [naturaleza], [id], [ordenpago], [CCOSTOS], [CANTIDAD]
+    FROM [recibos2_2000]
+END
+GO
+
+-- proc_recibos2_2000LoadByPrimaryKey: LoadByPrimaryKey of recibos2_2000 (_recibos2_2000)
+CREATE PROCEDURE [proc_recibos2_2000LoadByPrimaryKey]
+(
+    @Id int
+)
+AS
+BEGIN
+    SELECT [numero], [anulado], [nit], [factura], [descripcion], [valor], [cuentacontable], [naturaleza], [id], [ordenpago], [CCOSTOS], [CANTIDAD]
+    FROM [recibos2_2000]
+    WHERE [id] = @Id
+END
+GO
+
+-- proc_recibos2_2000Insert: Insert of recibos2_2000 (_recibos2_2000)
+CREATE PROCEDURE [proc_recibos2_2000Insert]
+(
+    @Numero varchar(20),
+    @Anulado int,
+    @Nit char(20),
+    @Factura varchar(12),
+    @Descripcion varchar(40),
+    @Valor decimal(18,2),
+    @Cuentacontable varchar(20),
+    @Naturaleza int,
+    @Id int OUTPUT,
+    @Ordenpago varchar(12),
+    @CCOSTOS char(20),
+    @CANTIDAD decimal(18,2)
+)
+AS
+BEGIN
+    INSERT INTO [recibos2_2000] ([numero], [anulado], [nit], [factura], [descripcion], [valor], [cuentacontable], [naturaleza], [ordenpago], [CCOSTOS], [CANTIDAD])
+    VALUES (@Numero, @Anulado, @Nit, @Factura, @Descripcion, @Valor, @Cuentacontable, @Naturaleza, @Ordenpago, @CCOSTOS, @CANTIDAD)
+    SET @Id = SCOPE_IDENTITY()
+END
+GO
+
+-- proc_recibos2_2000Update: Update of recibos2_2000 (_recibos2_2000)
+CREATE PROCEDURE [proc_recibos2_2000Update]
+(
+    @Numero varchar(20),
+    @Anulado int,
+    @Nit char(20),
+    @Factura varchar(12),
+    @Descripcion varchar(40),
+    @Valor decimal(18,2),
+    @Cuentacontable varchar(20),
+    @Naturaleza int,
+    @Id int,
+    @Ordenpago varchar(12),
+    @CCOSTOS char(20),
+    @CANTIDAD decimal(18,2)
+)
+AS
+BEGIN
+    UPDATE [recibos2_2000]
+    SET [numero] = @Numero,
+        [anulado] = @Anulado,
+        [nit] = @Nit,
+        [factura] = @Factura,
+        [descripcion] = @Descripcion,
+        [valor] = @Valor,
+        [cuentacontable] = @Cuentacontable,
+        [naturaleza] = @Naturaleza,
+        [ordenpago] = @Ordenpago,
+        [CCOSTOS] = @CCOSTOS,
+        [CANTIDAD] = @CANTIDAD
+    WHERE [id] = @Id
+END
+GO
+
+-- proc_recibos2_2000Delete: Delete of recibos2_2000 (_recibos2_2000)
+CREATE PROCEDURE [proc_recibos2_2000Delete]
+(
+    @Id int
+)
+AS
+BEGIN
+    DELETE FROM [recibos2_2000]
+    WHERE [id] = @Id
 END
 GO
 
@@ -11354,6 +12574,128 @@ CREATE PROCEDURE [proc_TBLBANCOSDelete]
 AS
 BEGIN
     DELETE FROM [TBLBANCOS]
+    WHERE [CODIGO] = @CODIGO
+END
+GO
+
+-- proc_TBLBODEGASLoadAll: LoadAll of TBLBODEGAS (_TBLBODEGAS)
+CREATE PROCEDURE [proc_TBLBODEGASLoadAll]
+AS
+BEGIN
+    SELECT [CODIGO], [NOMBRE]
+    FROM [TBLBODEGAS]
+END
+GO
+
+-- proc_TBLBODEGASLoadByPrimaryKey: LoadByPrimaryKey of TBLBODEGAS (_TBLBODEGAS)
+CREATE PROCEDURE [proc_TBLBODEGASLoadByPrimaryKey]
+(
+    @CODIGO varchar(3)
+)
+AS
+BEGIN
+    SELECT [CODIGO], [NOMBRE]
+    FROM [TBLBODEGAS]
+    WHERE [CODIGO] = @CODIGO
+END
+GO
+
+-- proc_TBLBODEGASInsert: Insert of TBLBODEGAS (_TBLBODEGAS)
+CREATE PROCEDURE [proc_TBLBODEGASInsert]
+(
+    @CODIGO varchar(3),
+    @NOMBRE varchar(30)
+)
+AS
+BEGIN
+    INSERT INTO [TBLBODEGAS] ([CODIGO], [NOMBRE])
+    VALUES (@CODIGO, @NOMBRE)
+END
+GO
+
+-- proc_TBLBODEGASUpdate: Update of TBLBODEGAS (_TBLBODEGAS)
+CREATE PROCEDURE [proc_TBLBODEGASUpdate]
+(
+    @CODIGO varchar(3),
+    @NOMBRE varchar(30)
+)
+AS
+BEGIN
+    UPDATE [TBLBODEGAS]
+    SET [NOMBRE] = @NOMBRE
+    WHERE [CODIGO] = @CODIGO
+END
+GO
+
+-- proc_TBLBODEGASDelete: Delete of TBLBODEGAS (_TBLBODEGAS)
+CREATE PROCEDURE [proc_TBLBODEGASDelete]
+(
+    @CODIGO varchar(3)
+)
+AS
+BEGIN
+    DELETE FROM [TBLBODEGAS]
+    WHERE [CODIGO] = @CODIGO
+END
+GO
+
+-- proc_TBLCENTROSCOSTOSLoadAll: LoadAll of TBLCENTROSCOSTOS (_TBLCENTROSCOSTOS)
+CREATE PROCEDURE [proc_TBLCENTROSCOSTOSLoadAll]
+AS
+BEGIN
+    SELECT [CODIGO], [NOMBRE]
+    FROM [TBLCENTROSCOSTOS]
+END
+GO
+
+-- proc_TBLCENTROSCOSTOSLoadByPrimaryKey: LoadByPrimaryKey of TBLCENTROSCOSTOS (_TBLCENTROSCOSTOS)
+CREATE PROCEDURE [proc_TBLCENTROSCOSTOSLoadByPrimaryKey]
+(
+    @CODIGO varchar(20)
+)
+AS
+BEGIN
+    SELECT [CODIGO], [NOMBRE]
+    FROM [TBLCENTROSCOSTOS]
+    WHERE [CODIGO] = @CODIGO
+END
+GO
+
+-- proc_TBLCENTROSCOSTOSInsert: Insert of TBLCENTROSCOSTOS (_TBLCENTROSCOSTOS)
+CREATE PROCEDURE [proc_TBLCENTROSCOSTOSInsert]
+(
+    @CODIGO varchar(20),
+    @NOMBRE varchar(30)
+)
+AS
+BEGIN
+    INSERT INTO [TBLCENTROSCOSTOS] ([CODIGO], [NOMBRE])
+    VALUES (@CODIGO, @NOMBRE)
+END
+GO
+
+-- proc_TBLCENTROSCOSTOSUpdate: Update of TBLCENTROSCOSTOS (_TBLCENTROSCOSTOS)
+CREATE PROCEDURE [proc_TBLCENTROSCOSTOSUpdate]
+(
+    @CODIGO varchar(20),
+    @NOMBRE varchar(30)
+)
+AS
+BEGIN
+    UPDATE [TBLCENTROSCOSTOS]
+    SET [NOMBRE] = @NOMBRE
+    WHERE [CODIGO] = @CODIGO
+END
+GO
+
+-- proc_TBLCENTROSCOSTOSDelete: Delete of TBLCENTROSCOSTOS (_TBLCENTROSCOSTOS)
+CREATE PROCEDURE [proc_TBLCENTROSCOSTOSDelete]
+(
+    @CODIGO varchar(20)
+)
+AS
+BEGIN
+    DELETE FROM [TBLCENTROSCOSTOS]
     WHERE [CODIGO] = @CODIGO
 END
 GO
@@ -13081,6 +14423,174 @@ BEGIN
 END
 GO
 
+-- proc_TBLDOMICILIOSLoadAll: LoadAll of TBLDOMICILIOS (_TBLDOMICILIOS)
+CREATE PROCEDURE [proc_TBLDOMICILIOSLoadAll]
+AS
+BEGIN
+    SELECT [CODIGO], [NOMBRE]
+    FROM [TBLDOMICILIOS]
+END
+GO
+
+-- proc_TBLDOMICILIOSLoadByPrimaryKey: LoadByPrimaryKey of TBLDOMICILIOS (_TBLDOMICILIOS)
+CREATE PROCEDURE [proc_TBLDOMICILIOSLoadByPrimaryKey]
+(
+    @CODIGO varchar(6)
+)
+AS
+BEGIN
+    SELECT [CODIGO], [NOMBRE]
+    FROM [TBLDOMICILIOS]
+    WHERE [CODIGO] = @CODIGO
+END
+GO
+
+-- proc_TBLDOMICILIOSInsert: Insert of TBLDOMICILIOS (_TBLDOMICILIOS)
+CREATE PROCEDURE [proc_TBLDOMICILIOSInsert]
+(
+    @CODIGO varchar(6),
+    @NOMBRE varchar(30)
+)
+AS
+BEGIN
+    INSERT INTO [TBLDOMICILIOS] ([CODIGO], [NOMBRE])
+    VALUES (@CODIGO, @NOMBRE)
+END
+GO
+
+-- proc_TBLDOMICILIOSUpdate: Update of TBLDOMICILIOS (_TBLDOMICILIOS)
+CREATE PROCEDURE [proc_TBLDOMICILIOSUpdate]
+(
+    @CODIGO varchar(6),
+    @NOMBRE varchar(30)
+)
+AS
+BEGIN
+    UPDATE [TBLDOMICILIOS]
+    SET [NOMBRE] = @NOMBRE
+    WHERE [CODIGO] = @CODIGO
+END
+GO
+
+-- proc_TBLDOMICILIOSDelete: Delete of TBLDOMICILIOS (_TBLDOMICILIOS)
+CREATE PROCEDURE [proc_TBLDOMICILIOSDelete]
+(
+    @CODIGO varchar(6)
+)
+AS
+BEGIN
+    DELETE FROM [TBLDOMICILIOS]
+    WHERE [CODIGO] = @CODIGO
+END
+GO
+
+-- proc_TBLENTRADASESPECIALESLoadAll: LoadAll of TBLENTRADASESPECIALES (_TBLENTRADASESPECIALES)
+CREATE PROCEDURE [proc_TBLENTRADASESPECIALESLoadAll]
+AS
+BEGIN
+    SELECT [NUMERO], [MES], [ANULADO], [FECHA], [ESPERA], [OBSERVACIONES], [BODEGA], [CUENTADEBITO], [CUENTACREDITO], [VALOR], [FECHACREACION], [CLAVEUSUARIO], [TRASLADO_PYG], [CODIGOPROD], [PLANPROD], [NUM_DOC_ESPERA], [ZONA]
+    FROM [TBLENTRADASESPECIALES]
+END
+GO
+
+-- proc_TBLENTRADASESPECIALESLoadByPrimaryKey: LoadByPrimaryKey of TBLENTRADASESPECIALES (_TBLENTRADASESPECIALES)
+CREATE PROCEDURE [proc_TBLENTRADASESPECIALESLoadByPrimaryKey]
+(
+    @NUMERO int
+)
+AS
+BEGIN
+    SELECT [NUMERO], [MES], [ANULADO], [FECHA], [ESPERA], [OBSERVACIONES], [BODEGA], [CUENTADEBITO], [CUENTACREDITO], [VALOR], [FECHACREACION], [CLAVEUSUARIO], [TRASLADO_PYG], [CODIGOPROD], [PLANPROD], [NUM_DOC_ESPERA], [ZONA]
+    FROM [TBLENTRADASESPECIALES]
+    WHERE [NUMERO] = @NUMERO
+END
+GO
+
+-- proc_TBLENTRADASESPECIALESInsert: Insert of TBLENTRADASESPECIALES (_TBLENTRADASESPECIALES)
+CREATE PROCEDURE [proc_TBLENTRADASESPECIALESInsert]
+(
+    @NUMERO int OUTPUT,
+    @MES varchar(6),
+    @ANULADO int,
+    @FECHA datetime,
+    @ESPERA int,
+    @OBSERVACIONES varchar(80),
+    @BODEGA char(3),
+    @CUENTADEBITO varchar(20),
+    @CUENTACREDITO varchar(20),
+    @VALOR decimal(18,2),
+    @FECHACREACION datetime,
+    @CLAVEUSUARIO varchar(50),
+    @TRASLADO_PYG int,
+    @CODIGOPROD char(10),
+    @PLANPROD char(10),
+    @NUM_DOC_ESPERA varchar(12),
+    @ZONA char(3)
+)
+AS
+BEGIN
+    INSERT INTO [TBLENTRADASESPECIALES] ([MES], [ANULADO], [FECHA], [ESPERA], [OBSERVACIONES], [BODEGA], [CUENTADEBITO], [CUENTACREDITO], [VALOR], [FECHACREACION], [CLAVEUSUARIO], [TRASLADO_PYG], [CODIGOPROD], [PLANPROD], [NUM_DOC_ESPERA], [ZONA])
+    VALUES (@MES, @ANULADO, @FECHA, @ESPERA, @OBSERVACIONES, @BODEGA, @CUENTADEBITO, @CUENTACREDITO, @VALOR, @FECHACREACION, @CLAVEUSUARIO, @TRASLADO_PYG, @CODIGOPROD, @PLANPROD, @NUM_DOC_ESPERA, @ZONA)
+    SET @NUMERO = SCOPE_IDENTITY()
+END
+GO
+
+-- proc_TBLENTRADASESPECIALESUpdate: Update of TBLENTRADASESPECIALES (_TBLENTRADASESPECIALES)
+CREATE PROCEDURE [proc_TBLENTRADASESPECIALESUpdate]
+(
+    @NUMERO int,
+    @MES varchar(6),
+    @ANULADO int,
+    @FECHA datetime,
+    @ESPERA int,
+    @OBSERVACIONES varchar(80),
+    @BODEGA char(3),
+    @CUENTADEBITO varchar(20),
+    @CUENTACREDITO varchar(20),
+    @VALOR decimal(18,2),
+    @FECHACREACION datetime,
+    @CLAVEUSUARIO varchar(50),
+    @TRASLADO_PYG int,
+    @CODIGOPROD char(10),
+    @PLANPROD char(10),
+    @NUM_DOC_ESPERA varchar(12),
+    @ZONA char(3)
+)
+AS
+BEGIN
+    UPDATE [TBLENTRADASESPECIALES]
+    SET [MES] = @MES,
+        [ANULADO] = @ANULADO,
+        [FECHA] = @FECHA,
+        [ESPERA] = @ESPERA,
+        [OBSERVACIONES] = @OBSERVACIONES,
+        [BODEGA] = @BODEGA,
+        [CUENTADEBITO] = @CUENTADEBITO,
+        [CUENTACREDITO] = @CUENTACREDITO,
+        [VALOR] = @VALOR,
+        [FECHACREACION] = @FECHACREACION,
+        [CLAVEUSUARIO] = @CLAVEUSUARIO,
+        [TRASLADO_PYG] = @TRASLADO_PYG,
+        [CODIGOPROD] = @CODIGOPROD,
+        [PLANPROD] = @PLANPROD,
+        [NUM_DOC_ESPERA] = @NUM_DOC_ESPERA,
+        [ZONA] = @ZONA
+    WHERE [NUMERO] = @NUMERO
+END
+GO
+
+-- proc_TBLENTRADASESPECIALESDelete: Delete of TBLENTRADASESPECIALES (_TBLENTRADASESPECIALES)
+CREATE PROCEDURE [proc_TBLENTRADASESPECIALESDelete]
+(
+    @NUMERO int
+)
+AS
+BEGIN
+    DELETE FROM [TBLENTRADASESPECIALES]
+    WHERE [NUMERO] = @NUMERO
+END
+GO
+
 -- proc_TBLEQUIVALENCIASLoadAll: LoadAll of TBLEQUIVALENCIAS (_TBLEQUIVALENCIAS)
 CREATE PROCEDURE [proc_TBLEQUIVALENCIASLoadAll]
 AS
@@ -14470,6 +15980,99 @@ BEGIN
 END
 GO
 
+-- proc_TBLMOVIMIENTOSPRODUCCIONLoadAll: LoadAll of TBLMOVIMIENTOSPRODUCCION (_TBLMOVIMIENTOSPRODUCCION)
+CREATE PROCEDURE [proc_TBLMOVIMIENTOSPRODUCCIONLoadAll]
+AS
+BEGIN
+    SELECT [BODEGA], [MES], [CCOSTOS], [REFERENCIA], [LOTE], [ROLLO], [SALDOINICIAL], [VENTAS], [COMPRAS], [ENTRADASESPECIALES], [SALIDASESPECIALES]
+    FROM [TBLMOVIMIENTOSPRODUCCION]
+END
+GO
+
+-- proc_TBLMOVIMIENTOSPRODUCCIONLoadByPrimaryKey: LoadByPrimaryKey of TBLMOVIMIENTOSPRODUCCION (_TBLMOVIMIENTOSPRODUCCION)
+CREATE PROCEDURE [proc_TBLMOVIMIENTOSPRODUCCIONLoadByPrimaryKey]
+(
+    @BODEGA varchar(3),
+    @MES varchar(6),
+    @CCOSTOS varchar(20),
+    @REFERENCIA varchar(20),
+    @LOTE varchar(20),
+    @ROLLO varchar(4000)
+)
+AS
+BEGIN
+    SELECT [BODEGA], [MES], [CCOSTOS], [REFERENCIA], [LOTE], [ROLLO], [SALDOINICIAL], [VENTAS], [COMPRAS], [ENTRADASESPECIALES], [SALIDASESPECIALES]
+    FROM [TBLMOVIMIENTOSPRODUCCION]
+    WHERE [BODEGA] = @BODEGA AND [MES] = @MES AND [CCOSTOS] = @CCOSTOS AND [REFERENCIA] = @REFERENCIA AND [LOTE] = @LOTE AND [ROLLO] = @ROLLO
+END
+GO
+
+-- proc_TBLMOVIMIENTOSPRODUCCIONInsert: Insert of TBLMOVIMIENTOSPRODUCCION (_TBLMOVIMIENTOSPRODUCCION)
+CREATE PROCEDURE [proc_TBLMOVIMIENTOSPRODUCCIONInsert]
+(
+    @BODEGA varchar(3),
+    @MES varchar(6),
+    @CCOSTOS varchar(20),
+    @REFERENCIA varchar(20),
+    @LOTE varchar(20),
+    @ROLLO varchar(4000),
+    @SALDOINICIAL decimal(18,2),
+    @VENTAS decimal(18,2),
+    @COMPRAS decimal(18,2),
+    @ENTRADASESPECIALES decimal(18,2),
+    @SALIDASESPECIALES decimal(18,2)
+)
+AS
+BEGIN
+    INSERT INTO [TBLMOVIMIENTOSPRODUCCION] ([BODEGA], [MES], [CCOSTOS], [REFERENCIA], [LOTE], [ROLLO], [SALDOINICIAL], [VENTAS], [COMPRAS], [ENTRADASESPECIALES], [SALIDASESPECIALES])
+    VALUES (@BODEGA, @MES, @CCOSTOS, @REFERENCIA, @LOTE, @ROLLO, @SALDOINICIAL, @VENTAS, @COMPRAS, @ENTRADASESPECIALES, @SALIDASESPECIALES)
+END
+GO
+
+-- proc_TBLMOVIMIENTOSPRODUCCIONUpdate: Update of TBLMOVIMIENTOSPRODUCCION (_TBLMOVIMIENTOSPRODUCCION)
+CREATE PROCEDURE [proc_TBLMOVIMIENTOSPRODUCCIONUpdate]
+(
+    @BODEGA varchar(3),
+    @MES varchar(6),
+    @CCOSTOS varchar(20),
+    @REFERENCIA varchar(20),
+    @LOTE varchar(20),
+    @ROLLO varchar(4000),
+    @SALDOINICIAL decimal(18,2),
+    @VENTAS decimal(18,2),
+    @COMPRAS decimal(18,2),
+    @ENTRADASESPECIALES decimal(18,2),
+    @SALIDASESPECIALES decimal(18,2)
+)
+AS
+BEGIN
+    UPDATE [TBLMOVIMIENTOSPRODUCCION]
+    SET [SALDOINICIAL] = @SALDOINICIAL,
+        [VENTAS] = @VENTAS,
+        [COMPRAS] = @COMPRAS,
+        [ENTRADASESPECIALES] = @ENTRADASESPECIALES,
+        [SALIDASESPECIALES] = @SALIDASESPECIALES
+    WHERE [BODEGA] = @BODEGA AND [MES] = @MES AND [CCOSTOS] = @CCOSTOS AND [REFERENCIA] = @REFERENCIA AND [LOTE] = @LOTE AND [ROLLO] = @ROLLO
+END
+GO
+
+-- proc_TBLMOVIMIENTOSPRODUCCIONDelete: Delete of TBLMOVIMIENTOSPRODUCCION (_TBLMOVIMIENTOSPRODUCCION)
+CREATE PROCEDURE [proc_TBLMOVIMIENTOSPRODUCCIONDelete]
+(
+    @BODEGA varchar(3),
+    @MES varchar(6),
+    @CCOSTOS varchar(20),
+    @REFERENCIA varchar(20),
+    @LOTE varchar(20),
+    @ROLLO varchar(4000)
+)
+AS
+BEGIN
+    DELETE FROM [TBLMOVIMIENTOSPRODUCCION]
+    WHERE [BODEGA] = @BODEGA AND [MES] = @MES AND [CCOSTOS] = @CCOSTOS AND [REFERENCIA] = @REFERENCIA AND [LOTE] = @LOTE AND [ROLLO] = @ROLLO
+END
+GO
+
 -- proc_TBLPROCESOSPRODUCCIONLoadAll: LoadAll of TBLPROCESOSPRODUCCION (_TBLPROCESOSPRODUCCION)
 CREATE PROCEDURE [proc_TBLPROCESOSPRODUCCIONLoadAll]
 AS
@@ -14709,6 +16312,67 @@ BEGIN
 END
 GO
 
+-- proc_TBLPROVEEDORESNLoadAll: LoadAll of TBLPROVEEDORESN (_TBLPROVEEDORESN)
+CREATE PROCEDURE [proc_TBLPROVEEDORESNLoadAll]
+AS
+BEGIN
+    SELECT [NIT], [RAZONSOCIAL]
+    FROM [TBLPROVEEDORESN]
+END
+GO
+
+-- proc_TBLPROVEEDORESNLoadByPrimaryKey: LoadByPrimaryKey of TBLPROVEEDORESN (_TBLPROVEEDORESN)
+CREATE PROCEDURE [proc_TBLPROVEEDORESNLoadByPrimaryKey]
+(
+    @NIT varchar(20)
+)
+AS
+BEGIN
+    SELECT [NIT], [RAZONSOCIAL]
+    FROM [TBLPROVEEDORESN]
+    WHERE [NIT] = @NIT
+END
+GO
+
+-- proc_TBLPROVEEDORESNInsert: Insert of TBLPROVEEDORESN (_TBLPROVEEDORESN)
+CREATE PROCEDURE [proc_TBLPROVEEDORESNInsert]
+(
+    @NIT varchar(20),
+    @RAZONSOCIAL varchar(60)
+)
+AS
+BEGIN
+    INSERT INTO [TBLPROVEEDORESN] ([NIT], [RAZONSOCIAL])
+    VALUES (@NIT, @RAZONSOCIAL)
+END
+GO
+
+-- proc_TBLPROVEEDORESNUpdate: Update of TBLPROVEEDORESN (_TBLPROVEEDORESN)
+CREATE PROCEDURE [proc_TBLPROVEEDORESNUpdate]
+(
+    @NIT varchar(20),
+    @RAZONSOCIAL varchar(60)
+)
+AS
+BEGIN
+    UPDATE [TBLPROVEEDORESN]
+    SET [RAZONSOCIAL] = @RAZONSOCIAL
+    WHERE [NIT] = @NIT
+END
+GO
+
+-- proc_TBLPROVEEDORESNDelete: Delete of TBLPROVEEDORESN (_TBLPROVEEDORESN)
+CREATE PROCEDURE [proc_TBLPROVEEDORESNDelete]
+(
+    @NIT varchar(20)
+)
+AS
+BEGIN
+    DELETE FROM [TBLPROVEEDORESN]
+    WHERE [NIT] = @NIT
+END
+GO
+
 -- proc_TBLPUCCLASESLoadAll: LoadAll of TBLPUCCLASES (_TBLPUCCLASES)
 CREATE PROCEDURE [proc_TBLPUCCLASESLoadAll]
 AS
@@ -14888,6 +16552,67 @@ CREATE PROCEDURE [proc_TBLPUCGRUPOSDelete]
 AS
 BEGIN
     DELETE FROM [TBLPUCGRUPOS]
+    WHERE [CODIGO] = @CODIGO
+END
+GO
+
+-- proc_TBLPUCSUBCUENTASLoadAll: LoadAll of TBLPUCSUBCUENTAS (_TBLPUCSUBCUENTAS)
+CREATE PROCEDURE [proc_TBLPUCSUBCUENTASLoadAll]
+AS
+BEGIN
+    SELECT [CODIGO], [NOMBRE]
+    FROM [TBLPUCSUBCUENTAS]
+END
+GO
+
+-- proc_TBLPUCSUBCUENTASLoadByPrimaryKey: LoadByPrimaryKey of TBLPUCSUBCUENTAS (_TBLPUCSUBCUENTAS)
+CREATE PROCEDURE [proc_TBLPUCSUBCUENTASLoadByPrimaryKey]
+(
+    @CODIGO char(6)
+)
+AS
+BEGIN
+    SELECT [CODIGO], [NOMBRE]
+    FROM [TBLPUCSUBCUENTAS]
+    WHERE [CODIGO] = @CODIGO
+END
+GO
+
+-- proc_TBLPUCSUBCUENTASInsert: Insert of TBLPUCSUBCUENTAS (_TBLPUCSUBCUENTAS)
+CREATE PROCEDURE [proc_TBLPUCSUBCUENTASInsert]
+(
+    @CODIGO char(6),
+    @NOMBRE char(4000)
+)
+AS
+BEGIN
+    INSERT INTO [TBLPUCSUBCUENTAS] ([CODIGO], [NOMBRE])
+    VALUES (@CODIGO, @NOMBRE)
+END
+GO
+
+-- proc_TBLPUCSUBCUENTASUpdate: Update of TBLPUCSUBCUENTAS (_TBLPUCSUBCUENTAS)
+CREATE PROCEDURE [proc_TBLPUCSUBCUENTASUpdate]
+(
+    @CODIGO char(6),
+    @NOMBRE char(4000)
+)
+AS
+BEGIN
+    UPDATE [TBLPUCSUBCUENTAS]
+    SET [NOMBRE] = @NOMBRE
+    WHERE [CODIGO] = @CODIGO
+END
+GO
+
+-- proc_TBLPUCSUBCUENTASDelete: Delete of TBLPUCSUBCUENTAS (_TBLPUCSUBCUENTAS)
+CREATE PROCEDURE [proc_TBLPUCSUBCUENTASDelete]
+(
+    @CODIGO char(6)
+)
+AS
+BEGIN
+    DELETE FROM [TBLPUCSUBCUENTAS]
     WHERE [CODIGO] = @CODIGO
 END
 GO
@@ -15131,6 +16856,128 @@ CREATE PROCEDURE [proc_TBLSEXOSDelete]
 AS
 BEGIN
     DELETE FROM [TBLSEXOS]
+    WHERE [CODIGO] = @CODIGO
+END
+GO
+
+-- proc_TBLSUBGRUPOSLoadAll: LoadAll of TBLSUBGRUPOS (_TBLSUBGRUPOS)
+CREATE PROCEDURE [proc_TBLSUBGRUPOSLoadAll]
+AS
+BEGIN
+    SELECT [CODIGO], [NOMBRE]
+    FROM [TBLSUBGRUPOS]
+END
+GO
+
+-- proc_TBLSUBGRUPOSLoadByPrimaryKey: LoadByPrimaryKey of TBLSUBGRUPOS (_TBLSUBGRUPOS)
+CREATE PROCEDURE [proc_TBLSUBGRUPOSLoadByPrimaryKey]
+(
+    @CODIGO varchar(6)
+)
+AS
+BEGIN
+    SELECT [CODIGO], [NOMBRE]
+    FROM [TBLSUBGRUPOS]
+    WHERE [CODIGO] = @CODIGO
+END
+GO
+
+-- proc_TBLSUBGRUPOSInsert: Insert of TBLSUBGRUPOS (_TBLSUBGRUPOS)
+CREATE PROCEDURE [proc_TBLSUBGRUPOSInsert]
+(
+    @CODIGO varchar(6),
+    @NOMBRE varchar(30)
+)
+AS
+BEGIN
+    INSERT INTO [TBLSUBGRUPOS] ([CODIGO], [NOMBRE])
+    VALUES (@CODIGO, @NOMBRE)
+END
+GO
+
+-- proc_TBLSUBGRUPOSUpdate: Update of TBLSUBGRUPOS (_TBLSUBGRUPOS)
+CREATE PROCEDURE [proc_TBLSUBGRUPOSUpdate]
+(
+    @CODIGO varchar(6),
+    @NOMBRE varchar(30)
+)
+AS
+BEGIN
+    UPDATE [TBLSUBGRUPOS]
+    SET [NOMBRE] = @NOMBRE
+    WHERE [CODIGO] = @CODIGO
+END
+GO
+
+-- proc_TBLSUBGRUPOSDelete: Delete of TBLSUBGRUPOS (_TBLSUBGRUPOS)
+CREATE PROCEDURE [proc_TBLSUBGRUPOSDelete]
+(
+    @CODIGO varchar(6)
+)
+AS
+BEGIN
+    DELETE FROM [TBLSUBGRUPOS]
+    WHERE [CODIGO] = @CODIGO
+END
+GO
+
+-- proc_TBLTARIFASIVALoadAll: LoadAll of TBLTARIFASIVA (_TBLTARIFASIVA)
+CREATE PROCEDURE [proc_TBLTARIFASIVALoadAll]
+AS
+BEGIN
+    SELECT [CODIGO], [NOMBRE]
+    FROM [TBLTARIFASIVA]
+END
+GO
+
+-- proc_TBLTARIFASIVALoadByPrimaryKey: LoadByPrimaryKey of TBLTARIFASIVA (_TBLTARIFASIVA)
+CREATE PROCEDURE [proc_TBLTARIFASIVALoadByPrimaryKey]
+(
+    @CODIGO varchar(1)
+)
+AS
+BEGIN
+    SELECT [CODIGO], [NOMBRE]
+    FROM [TBLTARIFASIVA]
+    WHERE [CODIGO] = @CODIGO
+END
+GO
+
+-- proc_TBLTARIFASIVAInsert: Insert of TBLTARIFASIVA (_TBLTARIFASIVA)
+CREATE PROCEDURE [proc_TBLTARIFASIVAInsert]
+(
+    @CODIGO varchar(1),
+    @NOMBRE varchar(30)
+)
+AS
+BEGIN
+    INSERT INTO [TBLTARIFASIVA] ([CODIGO], [NOMBRE])
+    VALUES (@CODIGO, @NOMBRE)
+END
+GO
+
+-- proc_TBLTARIFASIVAUpdate: Update of TBLTARIFASIVA (_TBLTARIFASIVA)
+CREATE PROCEDURE [proc_TBLTARIFASIVAUpdate]
+(
+    @CODIGO varchar(1),
+    @NOMBRE varchar(30)
+)
+AS
+BEGIN
+    UPDATE [TBLTARIFASIVA]
+    SET [NOMBRE] = @NOMBRE
+    WHERE [CODIGO] = @CODIGO
+END
+GO
+
+-- proc_TBLTARIFASIVADelete: Delete of TBLTARIFASIVA (_TBLTARIFASIVA)
+CREATE PROCEDURE [proc_TBLTARIFASIVADelete]
+(
+    @CODIGO varchar(1)
+)
+AS
+BEGIN
+    DELETE FROM [TBLTARIFASIVA]
     WHERE [CODIGO] = @CODIGO
 END
 GO
@@ -15797,6 +17644,98 @@ AS
 BEGIN
     DELETE FROM [traslados1_2000]
     WHERE [numero] = @Numero
+END
+GO
+
+-- proc_traslados2_2000LoadAll: LoadAll of traslados2_2000 (_traslados2_2000)
+CREATE PROCEDURE [proc_traslados2_2000LoadAll]
+AS
+BEGIN
+    SELECT [Id], [Numero], [Referencia], [Descripcion], [Valor], [Cantidad], [Descuento], [Tarifaiva], [Ensamblado], [Anulado], [Ccostos], [UNIDADMEDIDA]
+    FROM [traslados2_2000]
+END
+GO
+
+-- proc_traslados2_2000LoadByPrimaryKey: LoadByPrimaryKey of traslados2_2000 (_traslados2_2000)
+CREATE PROCEDURE [proc_traslados2_2000LoadByPrimaryKey]
+(
+    @Id int
+)
+AS
+BEGIN
+    SELECT [Id], [Numero], [Referencia], [Descripcion], [Valor], [Cantidad], [Descuento], [Tarifaiva], [Ensamblado], [Anulado], [Ccostos], [UNIDADMEDIDA]
+    FROM [traslados2_2000]
+    WHERE [Id] = @Id
+END
+GO
+
+-- proc_traslados2_2000Insert: Insert of traslados2_2000 (_traslados2_2000)
+CREATE PROCEDURE [proc_traslados2_2000Insert]
+(
+    @Id int OUTPUT,
+    @Numero char(12),
+    @Referencia char(20),
+    @Descripcion varchar(40),
+    @Valor decimal(18,2),
+    @Cantidad decimal(18,2),
+    @Descuento decimal(18,2),
+    @Tarifaiva decimal(18,2),
+    @Ensamblado int,
+    @Anulado int,
+    @Ccostos char(20),
+    @UNIDADMEDIDA char(15)
+)
+AS
+BEGIN
+    INSERT INTO [traslados2_2000] ([Numero], [Referencia], [Descripcion], [Valor], [Cantidad], [Descuento], [Tarifaiva], [Ensamblado], [Anulado], [Ccostos], [UNIDADMEDIDA])
+    VALUES (@Numero, @Referencia, @Descripcion, @Valor, @Cantidad, @Descuento, @Tarifaiva, @Ensamblado, @Anulado, @Ccostos, @UNIDADMEDIDA)
+    SET @Id = SCOPE_IDENTITY()
+END
+GO
+
+-- proc_traslados2_2000Update: Update of traslados2_2000 (_traslados2_2000)
+CREATE PROCEDURE [proc_traslados2_2000Update]
+(
+    @Id int,
+    @Numero char(12),
+    @Referencia char(20),
+    @Descripcion varchar(40),
+    @Valor decimal(18,2),
+    @Cantidad decimal(18,2),
+    @Descuento decimal(18,2),
+    @Tarifaiva decimal(18,2),
+    @Ensamblado int,
+    @Anulado int,
+    @Ccostos char(20),
+    @UNIDADMEDIDA char(15)
+)
+AS
+BEGIN
+    UPDATE [traslados2_2000]
+    SET [Numero] = @Numero,
+        [Referencia] = @Referencia,
+        [Descripcion] = @Descripcion,
+        [Valor] = @Valor,
+        [Cantidad] = @Cantidad,
+        [Descuento] = @Descuento,
+        [Tarifaiva] = @Tarifaiva,
+        [Ensamblado] = @Ensamblado,
+        [Anulado] = @Anulado,
+        [Ccostos] = @Ccostos,
+        [UNIDADMEDIDA] = @UNIDADMEDIDA
+    WHERE [Id] = @Id
+END
+GO
+
+-- proc_traslados2_2000Delete: Delete of traslados2_2000 (_traslados2_2000)
+CREATE PROCEDURE [proc_traslados2_2000Delete]
+(
+    @Id int
+)
+AS
+BEGIN
+    DELETE FROM [traslados2_2000]
+    WHERE [Id] = @Id
 END
 GO
 
