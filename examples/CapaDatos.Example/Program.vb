@@ -125,6 +125,8 @@ Module Program
         Console.WriteLine("TBLMOVIMIENTOS.CargarKardexSaldosPorBodegaB(" & Mes & ", " & Ref2 & ", " & Bodega & "): " &
                           New TBLMOVIMIENTOS().CargarKardexSaldosPorBodegaB(Mes, Ref2, Bodega))
 
+        ' IDENT_CURRENT of TBLFACTURASN: the invoice number is the caller's key, not an identity, so
+        ' the table has none and the method gives 0.
         Console.WriteLine("TBLFACTURAS.UltimoFacturaInsertada(): " & New TBLFACTURAS().UltimoFacturaInsertada())
     End Sub
 
