@@ -32,12 +32,13 @@ Public Class QueryTests
         For i = 1 To 3
             p.AddNew()
             p.REFERENCIA = "C2P-" & i
-            p.NOMBRE = "Prod " & i
+            If i < 3 Then p.NOMBRE = "Prod " & i
         Next
         p.Save()
 
-        Dim combo = p.ListarRefereciasConNombres().Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("REFERENCIA")) = "C2P-2")
-        Assert.Equal("C2P-2" & Space(10) & "Prod 2", CStr(combo("CampoCombo")))
+        Dim combos = p.ListarRefereciasConNombres().Rows.Cast(Of DataRow)().ToDictionary(Function(r) CStr(r("REFERENCIA")), Function(r) r("CampoCombo"))
+        Assert.Equal("C2P-2" & Space(10) & "Prod 2", CStr(combos("C2P-2")))
+        Assert.IsType(Of DBNull)(combos("C2P-3"))
         Assert.Equal(3, p.ListarProductosPorReferencia("2P-").Rows.Count)
         Assert.Equal(3, p.TotalRegistros(0, 0, "2P-"))
         Assert.Equal(0, p.TotalRegistros(0, 0, "2P-9"))
@@ -106,8 +107,8 @@ Public Class QueryTests
     <Fact>
     Public Sub C4_CuentasPorCobrar_SaldoVencidasYConsulta()
         Dim c As New TBLCUENTASXCOBRAR()
-        ' valor - creditos: 90 due 30 days ago, -30 due 30 days ago, 50 due in 30 days
-        For Each fila In {("C4-1", 100D, 10D, -30), ("C4-2", 0D, 30D, -30), ("C4-3", 50D, 0D, 30)}
+        ' valor - creditos: 90 due 30 days ago, -30 due 30 days ago, 50 due 5 days ago (within the 10 days)
+        For Each fila In {("C4-1", 100D, 10D, -30), ("C4-2", 0D, 30D, -30), ("C4-3", 50D, 0D, -5)}
             c.AddNew()
             c.Numero = fila.Item1 : c.Mes = "202402" : c.Nit = "C4NIT"
             c.Valor = fila.Item2 : c.Saldo_ini_mes = 0 : c.Debitos = 0 : c.Creditos = fila.Item3
