@@ -228,7 +228,7 @@ Public Class EntityTests
             End Try
         Next
         Assert.True(fallos.Count = 0, $"{fallos.Count} of {clases.Count} entity classes fail:{vbLf}{String.Join(vbLf, fallos)}")
-        Assert.Equal(154, clases.Count)
+        Assert.True(clases.Count = 154, $"{clases.Count} entity classes, JOBS.md names 154: {String.Join(", ", clases.Select(Function(t) t.Name))}")
     End Sub
 
     ''' <summary>The typed properties named like the class's Parameters, with the parameter's size.</summary>
