@@ -27,7 +27,7 @@ Public Class TBLCUENTASXPAGAR
         Sql.ConnectionString = Cadena
         Sql.Open()
         Dim comando = New SqlCommand("SELECT SUM(saldo_ini_mes -(debitos + creditos)) AS SALDO1 " & _
-                                     "FROM TBLCUENTASXCOBRAR WHERE(saldo_inicial = 1) AND nit=@Nit " & _
+                                     "FROM TBLCUENTASXPAGAR WHERE(saldo_inicial = 1) AND nit=@Nit " & _
                                      "AND mes=@Mes and saldo_ini_mes > 0", Sql)
         comando.Parameters.AddWithValue("@Nit", If(Nit, ""))
         comando.Parameters.AddWithValue("@Mes", If(Mes, ""))
@@ -38,7 +38,7 @@ Public Class TBLCUENTASXPAGAR
             Resultado = 0
         End If
         Dim comando2 = New SqlCommand("SELECT SUM(valor-(debitos + creditos)) AS SALDO1 " & _
-                                     "FROM TBLCUENTASXCOBRAR WHERE(saldo_inicial = 0) AND nit=@Nit " & _
+                                     "FROM TBLCUENTASXPAGAR WHERE(saldo_inicial = 0) AND nit=@Nit " & _
                                      "AND mes=@Mes ", Sql)
         comando2.Parameters.AddWithValue("@Nit", If(Nit, ""))
         comando2.Parameters.AddWithValue("@Mes", If(Mes, ""))
