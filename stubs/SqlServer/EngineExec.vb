@@ -91,8 +91,29 @@ Partial Public Class Engine
         Next
     End Sub
 
+    ''' <summary>The T-SQL text of a fragment, from the token stream it was parsed from.</summary>
     Private Shared Function FragmentText(f As TSqlFragment, source As String) As String
+        If f.ScriptTokenStream IsNot Nothing AndAlso f.FirstTokenIndex >= 0 Then
+            Dim sb As New StringBuilder
+            For i = f.FirstTokenIndex To f.LastTokenIndex
+                sb.Append(f.ScriptTokenStream(i).Text)
+            Next
+            Return sb.ToString()
+        End If
         Return source.Substring(f.StartOffset, f.FragmentLength)
+    End Function
+
+    ''' <summary>A DEFAULT as SQL Server shows it in COLUMN_DEFAULT: ((0)), ('x'), (getdate()).</summary>
+    Private Shared Function DefaultText(e As ScalarExpression, source As String) As String
+        While TypeOf e Is ParenthesisExpression
+            e = CType(e, ParenthesisExpression).Expression
+        End While
+        Dim text = FragmentText(e, source)
+        If TypeOf e Is IntegerLiteral OrElse TypeOf e Is NumericLiteral OrElse TypeOf e Is RealLiteral OrElse TypeOf e Is MoneyLiteral OrElse
+           TypeOf e Is UnaryExpression AndAlso TypeOf CType(e, UnaryExpression).Expression Is Literal Then
+            Return "((" & text & "))"
+        End If
+        Return "(" & text & ")"
     End Function
 
     Private Sub RunStatement(s As TSqlStatement, ctx As ExecContext, source As String)
@@ -295,7 +316,7 @@ Partial Public Class Engine
                 If cm.Type.Name = "timestamp" Then Throw New SqlServerError(273, "Cannot insert an explicit value into a timestamp column. Use INSERT with a column list to exclude the timestamp column, or insert a DEFAULT into the timestamp column.")
                 cols.Add(cm)
             Next
-        Else
+        ElseIf Not (TypeOf spec.InsertSource Is ValuesInsertSource AndAlso CType(spec.InsertSource, ValuesInsertSource).IsDefaultValues) Then
             cols.AddRange(meta.Columns.Where(Function(c) Not c.IsIdentity AndAlso c.Type.Name <> "timestamp"))
         End If
         ' the columns the statement leaves out that get a value anyway
@@ -303,6 +324,7 @@ Partial Public Class Engine
         Dim ident = meta.Identity
         Dim names = cols.Concat(extra).Select(Function(c) Q(c.Name)).ToList()
         If ident IsNot Nothing Then names.Add(Q(ident.Name))
+        If names.Count = 0 Then Throw New SqlServerError(50000, "The SQL Server stand-in needs a column to insert DEFAULT VALUES.")
         Dim emptyScope As New Scope(Nothing)
         Dim cur As Object = Nothing, seed As Long = 1, incr As Long = 1
         If ident IsNot Nothing Then
@@ -321,6 +343,7 @@ Partial Public Class Engine
         Select Case True
             Case TypeOf spec.InsertSource Is ValuesInsertSource
                 Dim rows = CType(spec.InsertSource, ValuesInsertSource)
+                If rows.IsDefaultValues Then rows.RowValues.Add(New RowValue())
                 sql.Append("VALUES ")
                 Dim first = True
                 Dim k As Long = 0
@@ -474,7 +497,7 @@ Partial Public Class Engine
                 If cd.IdentityOptions.IdentitySeed IsNot Nothing Then seed = CLng(Evaluate(cd.IdentityOptions.IdentitySeed, TsType.BigInt, New ExecContext(New List(Of SqlOutcome), New SessionState)))
                 If cd.IdentityOptions.IdentityIncrement IsNot Nothing Then incr = CLng(Evaluate(cd.IdentityOptions.IdentityIncrement, TsType.BigInt, New ExecContext(New List(Of SqlOutcome), New SessionState)))
             End If
-            If cd.DefaultConstraint IsNot Nothing Then c.DefaultSql = FragmentText(cd.DefaultConstraint.Expression, source)
+            If cd.DefaultConstraint IsNot Nothing Then c.DefaultSql = DefaultText(cd.DefaultConstraint.Expression, source)
             For Each con In cd.Constraints
                 Select Case True
                     Case TypeOf con Is NullableConstraintDefinition
@@ -487,7 +510,7 @@ Partial Public Class Engine
                             uniques.Add(New List(Of String) From {c.Name})
                         End If
                     Case TypeOf con Is DefaultConstraintDefinition
-                        c.DefaultSql = FragmentText(CType(con, DefaultConstraintDefinition).Expression, source)
+                        c.DefaultSql = DefaultText(CType(con, DefaultConstraintDefinition).Expression, source)
                 End Select
             Next
             meta.Columns.Add(c)
@@ -509,7 +532,7 @@ Partial Public Class Engine
             Dim d = TryCast(con, DefaultConstraintDefinition)
             If d IsNot Nothing AndAlso d.Column IsNot Nothing Then
                 Dim cm = meta.Column(d.Column.Value)
-                If cm IsNot Nothing Then cm.DefaultSql = FragmentText(d.Expression, source)
+                If cm IsNot Nothing Then cm.DefaultSql = DefaultText(d.Expression, source)
             End If
         Next
         For Each k In meta.PrimaryKey
@@ -564,7 +587,7 @@ Partial Public Class Engine
             dtPrec = If(t.Name = "datetime", 3, If(t.Name = "datetime2", 7, 0))
         End If
         NonQuery("INSERT INTO __columns VALUES (@t, @c, @o, @d, @n, @dt, @cm, @ol, @p, @r, @s, @dp, @cs, @co, @tt, @id, @dts)",
-                 Prm("@t", table, "@c", c.Name, "@o", ordinal, "@d", If(c.DefaultSql Is Nothing, DBNull.Value, CObj("(" & c.DefaultSql & ")")),
+                 Prm("@t", table, "@c", c.Name, "@o", ordinal, "@d", If(c.DefaultSql Is Nothing, DBNull.Value, CObj(c.DefaultSql)),
                    "@n", If(c.Nullable, "YES", "NO"), "@dt", t.Name, "@cm", charMax, "@ol", octet, "@p", prec, "@r", radix, "@s", scale,
                    "@dp", dtPrec, "@cs", charset, "@co", collation, "@tt", t.ToString(), "@id", If(c.IsIdentity, 1, 0),
                    "@dts", If(c.DefaultSql Is Nothing, DBNull.Value, CObj(c.DefaultSql))))

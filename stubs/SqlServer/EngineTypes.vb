@@ -349,14 +349,14 @@ Public Module Conv
                 Case Else : Throw ConversionError(value, target)
             End Select
             Select Case target.Name
-                Case "date" : Return d.ToString("yyyy-MM-dd", Inv)
+                Case "date" : Return FormatDate(d.Date)
                 Case "smalldatetime"
                     d = New Date(d.Year, d.Month, d.Day, d.Hour, d.Minute, 0).AddMinutes(If(d.Second >= 30, 1, 0))
                     Return FormatDate(d)
                 Case "datetime"
                     ' datetime keeps 1/300 s; milliseconds are enough here
                     Return FormatDate(New Date(d.Ticks - d.Ticks Mod TimeSpan.TicksPerMillisecond))
-                Case Else : Return d.ToString("yyyy-MM-dd HH:mm:ss.fffffff", Inv)
+                Case Else : Return FormatDate(d)
             End Select
         End If
         If target.IsBinary Then
@@ -465,7 +465,7 @@ Public Module Conv
                 Else
                     d = Convert.ToDecimal(value, Inv)
                 End If
-                Return Math.Round(d, Math.Min(t.Scale, 28), MidpointRounding.AwayFromZero)
+                Return WithScale(d, Math.Min(t.Scale, 28))
             Case "float" : Return CDbl(ToStorage(value, t))
             Case "real" : Return CSng(CDbl(ToStorage(value, t)))
             Case "datetime", "smalldatetime", "date", "datetime2"
@@ -479,6 +479,14 @@ Public Module Conv
                 If TypeOf value Is String Then Return value
                 Return ValueToText(value, Nothing, 0)
         End Select
+    End Function
+
+    ''' <summary>d rounded to exactly scale digits after the point (20.5 → 20.50 for scale 2).</summary>
+    Public Function WithScale(d As Decimal, scale As Integer) As Decimal
+        d = Math.Round(d, scale, MidpointRounding.AwayFromZero)
+        Dim current = (Decimal.GetBits(d)(3) >> 16) And &HFF
+        If current < scale Then d += New Decimal(0, 0, 0, False, CByte(scale))
+        Return d
     End Function
 
     ''' <summary>The T-SQL type of a client value whose declared type is unknown.</summary>
