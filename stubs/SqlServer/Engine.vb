@@ -43,6 +43,7 @@ Partial Public Class Engine
     Private ReadOnly _procCache As New Dictionary(Of String, ProcedureStatementBody)(StringComparer.OrdinalIgnoreCase)
     Private ReadOnly _systemProcs As New Dictionary(Of String, ProcedureStatementBody)(StringComparer.OrdinalIgnoreCase)
     Private _rowVersion As Long = Date.UtcNow.Ticks
+    Private ReadOnly _identityInsert As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
 
     ''' <summary>Opens (or creates) the SQLite file; on a new database runs the schema script
     ''' (T-SQL, batches separated by GO lines) when one is given.</summary>

@@ -184,9 +184,20 @@ Partial Public Class Engine
                     End If
                     _procCache.Remove(n)
                 Next
+            Case TypeOf s Is TruncateTableStatement
+                Dim meta = TableOrError(CType(s, TruncateTableStatement).TableName)
+                If meta.IsSystem Then Throw New SqlServerError(259, "Ad hoc updates to system catalogs are not allowed.")
+                NonQuery("DELETE FROM " & Q(meta.SqliteName))
+                ' TRUNCATE starts the identity again from its seed
+                NonQuery("UPDATE __objects SET ident_current = NULL WHERE name = @n", Prm("@n", meta.Name))
+            Case TypeOf s Is SetIdentityInsertStatement
+                Dim si = CType(s, SetIdentityInsertStatement)
+                Dim meta = TableOrError(si.Table)
+                If si.IsOn Then _identityInsert.Add(meta.Name) Else _identityInsert.Remove(meta.Name)
             Case TypeOf s Is PrintStatement, TypeOf s Is UseStatement, TypeOf s Is BeginTransactionStatement,
-                 TypeOf s Is CommitTransactionStatement, TypeOf s Is RollbackTransactionStatement, TypeOf s Is SetIdentityInsertStatement,
-                 TypeOf s Is SetOnOffStatement, TypeOf s Is CreateIndexStatement
+                 TypeOf s Is CommitTransactionStatement, TypeOf s Is RollbackTransactionStatement,
+                 TypeOf s Is SetOnOffStatement, TypeOf s Is CreateIndexStatement, TypeOf s Is SetCommandStatement,
+                 TypeOf s Is SetTransactionIsolationLevelStatement, TypeOf s Is SetTextSizeStatement
                 ' nothing to do for the stand-in
             Case Else
                 Throw New SqlServerError(50000, "The SQL Server stand-in does not support " & s.GetType().Name & ".")
@@ -312,7 +323,7 @@ Partial Public Class Engine
                 Dim name = c.MultiPartIdentifier.Identifiers.Last().Value
                 Dim cm = meta.Column(name)
                 If cm Is Nothing Then Throw New SqlServerError(207, "Invalid column name '" & name & "'.")
-                If cm.IsIdentity Then Throw New SqlServerError(544, "Cannot insert explicit value for identity column in table '" & meta.Name & "' when IDENTITY_INSERT is set to OFF.")
+                If cm.IsIdentity AndAlso Not _identityInsert.Contains(meta.Name) Then Throw New SqlServerError(544, "Cannot insert explicit value for identity column in table '" & meta.Name & "' when IDENTITY_INSERT is set to OFF.")
                 If cm.Type.Name = "timestamp" Then Throw New SqlServerError(273, "Cannot insert an explicit value into a timestamp column. Use INSERT with a column list to exclude the timestamp column, or insert a DEFAULT into the timestamp column.")
                 cols.Add(cm)
             Next
@@ -322,6 +333,11 @@ Partial Public Class Engine
         ' the columns the statement leaves out that get a value anyway
         Dim extra = meta.Columns.Where(Function(c) Not cols.Contains(c) AndAlso Not c.IsIdentity AndAlso (c.DefaultSql IsNot Nothing OrElse c.Type.Name = "timestamp")).ToList()
         Dim ident = meta.Identity
+        Dim explicitIdent = If(ident IsNot Nothing AndAlso cols.Contains(ident), ident, Nothing)
+        If explicitIdent IsNot Nothing Then ident = Nothing
+        If ident IsNot Nothing AndAlso _identityInsert.Contains(meta.Name) Then
+            Throw New SqlServerError(545, "Explicit value must be specified for identity column in table '" & meta.Name & "' either when IDENTITY_INSERT is set to ON or when a replication user is inserting into a NOT FOR REPLICATION identity column.")
+        End If
         Dim names = cols.Concat(extra).Select(Function(c) Q(c.Name)).ToList()
         If ident IsNot Nothing Then names.Add(Q(ident.Name))
         If names.Count = 0 Then Throw New SqlServerError(50000, "The SQL Server stand-in needs a column to insert DEFAULT VALUES.")
@@ -396,6 +412,11 @@ Partial Public Class Engine
             Case Else
                 Throw New SqlServerError(50000, "The SQL Server stand-in does not support INSERT ... EXEC.")
         End Select
+        If explicitIdent IsNot Nothing AndAlso count > 0 Then
+            ' an explicit identity value above the current one becomes the current one
+            Dim mx = Scalar("SELECT max(" & Q(explicitIdent.Name) & ") FROM " & Q(meta.SqliteName))
+            NonQuery("UPDATE __objects SET ident_current = @v WHERE name = @n AND (ident_current IS NULL OR ident_current < @v)", Prm("@v", mx, "@n", meta.Name))
+        End If
         If ident IsNot Nothing AndAlso Not IsNull(lastIdent) AndAlso count > 0 Then
             ctx.ScopeIdentity = lastIdent
             ctx.Session.LastIdentity = lastIdent
@@ -462,7 +483,12 @@ Partial Public Class Engine
                 End Using
             End Using
         End If
-        Dim n = If(sets.Count > 0, NonQuery(sql, tr.Params), 0)
+        Dim n As Integer
+        Try
+            n = If(sets.Count > 0, NonQuery(sql, tr.Params), 0)
+        Catch ex As SqlServerError When ex.Number = 515
+            Throw New SqlServerError(515, ex.Message.Replace("INSERT fails.", "UPDATE fails."))
+        End Try
         AddCount(ctx, n)
     End Sub
 
