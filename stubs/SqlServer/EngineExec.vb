@@ -438,9 +438,84 @@ Partial Public Class Engine
         Return e
     End Function
 
+    ''' <summary>Whether a FROM clause names the target (by alias or table name).</summary>
+    Private Shared Function NamesTarget(t As TableReference, name As String) As Boolean
+        Select Case True
+            Case TypeOf t Is NamedTableReference
+                Dim n = CType(t, NamedTableReference)
+                Return String.Equals(If(n.Alias?.Value, n.SchemaObject.BaseIdentifier.Value), name, StringComparison.OrdinalIgnoreCase)
+            Case TypeOf t Is QualifiedJoin
+                Dim j = CType(t, QualifiedJoin)
+                Return NamesTarget(j.FirstTableReference, name) OrElse NamesTarget(j.SecondTableReference, name)
+            Case TypeOf t Is UnqualifiedJoin
+                Dim j = CType(t, UnqualifiedJoin)
+                Return NamesTarget(j.FirstTableReference, name) OrElse NamesTarget(j.SecondTableReference, name)
+            Case TypeOf t Is JoinParenthesisTableReference
+                Return NamesTarget(CType(t, JoinParenthesisTableReference).Join, name)
+        End Select
+        Return False
+    End Function
+
+    ''' <summary>UPDATE/DELETE … FROM: the FROM clause (with the target added when it does not name
+    ''' it), the target table and the name the target goes by there.</summary>
+    Private Function TargetOfFrom(target As TableReference, from As FromClause, tr As Translator, sc As Scope) As (Meta As TableMeta, Exposed As String, FromSql As String)
+        Dim nt = TryCast(target, NamedTableReference)
+        If nt Is Nothing Then Throw New SqlServerError(50000, "The SQL Server stand-in supports only named tables as targets.")
+        Dim name = nt.SchemaObject.BaseIdentifier.Value
+        Dim prefix = ""
+        If Not from.TableReferences.Any(Function(t) NamesTarget(t, name)) Then
+            Dim m = TargetTable(target)
+            sc.Sources.Add(Source.FromTable(m, name))
+            prefix = Q(m.SqliteName) & " AS " & Q(name) & ", "
+        End If
+        Dim fromText = prefix & tr.FromSql(from.TableReferences, sc)
+        Dim src = sc.Sources.First(Function(x) String.Equals(x.Exposed, name, StringComparison.OrdinalIgnoreCase))
+        If src.Table Is Nothing OrElse src.Table.IsSystem Then Throw New SqlServerError(50000, "The SQL Server stand-in supports only tables as targets.")
+        If src.Table.PrimaryKey.Count = 0 Then Throw New SqlServerError(50000, "The SQL Server stand-in supports UPDATE/DELETE … FROM only on tables with a primary key.")
+        Return (src.Table, src.Exposed, fromText)
+    End Function
+
+    Private Sub RunUpdateFrom(spec As UpdateSpecification, ctx As ExecContext)
+        Dim tr As New Translator(Me, ctx)
+        Dim sc As New Scope(Nothing)
+        Dim t = TargetOfFrom(spec.Target, spec.FromClause, tr, sc)
+        Dim meta = t.Meta
+        Dim inner As New List(Of String)
+        For i = 0 To meta.PrimaryKey.Count - 1
+            inner.Add(Q(t.Exposed) & "." & Q(meta.PrimaryKey(i)) & " AS " & Q("__k" & i))
+        Next
+        Dim sets As New List(Of String)
+        For Each c0 In spec.SetClauses
+            Dim a = TryCast(c0, AssignmentSetClause)
+            If a Is Nothing OrElse a.Column Is Nothing OrElse a.Variable IsNot Nothing Then Throw New SqlServerError(50000, "The SQL Server stand-in does not support this SET clause in UPDATE … FROM.")
+            Dim name = a.Column.MultiPartIdentifier.Identifiers.Last().Value
+            Dim cm = meta.Column(name)
+            If cm Is Nothing Then Throw New SqlServerError(207, "Invalid column name '" & name & "'.")
+            If cm.IsIdentity Then Throw New SqlServerError(8102, "Cannot update identity column '" & cm.Name & "'.")
+            Dim x = tr.Expr(a.NewValue, sc)
+            If a.AssignmentKind <> AssignmentKind.Equals Then
+                Dim op = If(a.AssignmentKind = AssignmentKind.AddEquals, If(cm.Type.IsString, "||", "+"), If(a.AssignmentKind = AssignmentKind.SubtractEquals, "-", If(a.AssignmentKind = AssignmentKind.MultiplyEquals, "*", "/")))
+                x = New TExpr("(" & Q(t.Exposed) & "." & Q(cm.Name) & " " & op & " " & x.Sql & ")", x.Type)
+            End If
+            inner.Add(x.Sql & " AS " & Q("__v" & sets.Count))
+            sets.Add(Q(cm.Name) & " = " & StoreExpr(New TExpr(Q("__u") & "." & Q("__v" & sets.Count), x.Type), cm))
+        Next
+        For Each ts In meta.Columns.Where(Function(c) c.Type.Name = "timestamp")
+            sets.Add(Q(ts.Name) & " = " & tr.AddParam(NextRowVersion()))
+        Next
+        Dim innerSql = "SELECT " & String.Join(", ", inner) & " FROM " & t.FromSql
+        If spec.WhereClause IsNot Nothing Then innerSql &= " WHERE " & tr.Bool(spec.WhereClause.SearchCondition, sc)
+        Dim keys = meta.PrimaryKey.Select(Function(k, i) Q(meta.SqliteName) & "." & Q(k) & " = " & Q("__u") & "." & Q("__k" & i))
+        Dim sql = "UPDATE " & Q(meta.SqliteName) & " SET " & String.Join(", ", sets) & " FROM (" & innerSql & ") AS " & Q("__u") & " WHERE " & String.Join(" AND ", keys)
+        AddCount(ctx, NonQuery(sql, tr.Params))
+    End Sub
+
     Private Sub RunUpdate(s As UpdateStatement, ctx As ExecContext)
         Dim spec = s.UpdateSpecification
-        If spec.FromClause IsNot Nothing Then Throw New SqlServerError(50000, "The SQL Server stand-in does not support UPDATE ... FROM.")
+        If spec.FromClause IsNot Nothing Then
+            RunUpdateFrom(spec, ctx)
+            Return
+        End If
         Dim meta = TargetTable(spec.Target)
         Dim tr As New Translator(Me, ctx)
         Dim sc As New Scope(Nothing)
@@ -494,7 +569,16 @@ Partial Public Class Engine
 
     Private Sub RunDelete(s As DeleteStatement, ctx As ExecContext)
         Dim spec = s.DeleteSpecification
-        If spec.FromClause IsNot Nothing Then Throw New SqlServerError(50000, "The SQL Server stand-in does not support DELETE ... FROM.")
+        If spec.FromClause IsNot Nothing Then
+            Dim tr0 As New Translator(Me, ctx)
+            Dim sc0 As New Scope(Nothing)
+            Dim t = TargetOfFrom(spec.Target, spec.FromClause, tr0, sc0)
+            Dim inner = "SELECT " & String.Join(", ", t.Meta.PrimaryKey.Select(Function(k) Q(t.Exposed) & "." & Q(k))) & " FROM " & t.FromSql
+            If spec.WhereClause IsNot Nothing Then inner &= " WHERE " & tr0.Bool(spec.WhereClause.SearchCondition, sc0)
+            Dim keys = String.Join(", ", t.Meta.PrimaryKey.Select(Function(k) Q(t.Meta.SqliteName) & "." & Q(k)))
+            AddCount(ctx, NonQuery("DELETE FROM " & Q(t.Meta.SqliteName) & " WHERE (" & keys & ") IN (" & inner & ")", tr0.Params))
+            Return
+        End If
         Dim meta = TargetTable(spec.Target)
         Dim tr As New Translator(Me, ctx)
         Dim sc As New Scope(Nothing)

@@ -256,6 +256,11 @@ Public Class Translator
         Return cols.FirstOrDefault(Function(c) c.Sql <> Nothing AndAlso String.Equals(c.Name, n, StringComparison.OrdinalIgnoreCase) AndAlso Not c.Sql.EndsWith("." & Q(c.Name)))
     End Function
 
+    ''' <summary>A FROM clause: its SQLite text; its sources are added to sc.</summary>
+    Public Function FromSql(refs As IList(Of TableReference), sc As Scope) As String
+        Return String.Join(", ", refs.Select(Function(t) TableRef(t, sc)))
+    End Function
+
     Private Function TableRef(t As TableReference, sc As Scope) As String
         Select Case True
             Case TypeOf t Is NamedTableReference

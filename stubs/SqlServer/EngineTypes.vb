@@ -242,6 +242,22 @@ Public Module Conv
         "yyyy-MM-ddTHH:mm:ss.FFFFFFF", "yyyy-MM-ddTHH:mm:ss", "yyyyMMdd", "yyyyMMdd HH:mm:ss", "yyyyMMdd HH:mm:ss.fff",
         "MM/dd/yyyy", "M/d/yyyy", "MM/dd/yyyy HH:mm:ss", "M/d/yyyy H:mm:ss", "M/d/yyyy h:mm:ss tt", "MMM d yyyy h:mmtt", "MMM d yyyy"}
 
+    ''' <summary>CONVERT(datetime, text, style) for the styles that fix the order of day and month.</summary>
+    Private Function ParseDateStyle(s As String, style As Integer, ByRef d As Date) As Boolean
+        Dim fmts As String()
+        Select Case style Mod 100
+            Case 1 : fmts = {"MM/dd/yyyy", "M/d/yyyy", "MM/dd/yy", "MM/dd/yyyy HH:mm:ss"}
+            Case 3 : fmts = {"dd/MM/yyyy", "d/M/yyyy", "dd/MM/yy", "dd/MM/yyyy HH:mm:ss", "dd/MM/yyyy HH:mm"}
+            Case 4 : fmts = {"dd.MM.yyyy", "d.M.yyyy", "dd.MM.yy"}
+            Case 5 : fmts = {"dd-MM-yyyy", "d-M-yyyy", "dd-MM-yy"}
+            Case 10 : fmts = {"MM-dd-yyyy", "MM-dd-yy"}
+            Case 11 : fmts = {"yyyy/MM/dd", "yy/MM/dd"}
+            Case 12 : fmts = {"yyyyMMdd", "yyMMdd"}
+            Case Else : Return False
+        End Select
+        Return Date.TryParseExact(s.Trim(), fmts, Inv, DateTimeStyles.AllowWhiteSpaces, d)
+    End Function
+
     Public Function ParseDate(s As String, ByRef d As Date) As Boolean
         Dim t = Regex.Replace(s.Trim(), "\s+", " ")
         If Date.TryParseExact(t, DateFormats, Inv, DateTimeStyles.AllowWhiteSpaces, d) Then Return True
@@ -343,7 +359,7 @@ Public Module Conv
             Select Case True
                 Case TypeOf value Is Date : d = CDate(value)
                 Case TypeOf value Is String
-                    If Not ParseDate(CStr(value), d) Then Throw ConversionError(value, target)
+                    If Not ParseDateStyle(CStr(value), style, d) AndAlso Not ParseDate(CStr(value), d) Then Throw ConversionError(value, target)
                 Case TypeOf value Is Long, TypeOf value Is Integer, TypeOf value Is Double, TypeOf value Is Decimal
                     d = New Date(1900, 1, 1).AddDays(Convert.ToDouble(value, Inv))
                 Case Else : Throw ConversionError(value, target)
