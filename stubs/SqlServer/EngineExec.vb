@@ -184,6 +184,23 @@ Partial Public Class Engine
                     End If
                     _procCache.Remove(n)
                 Next
+            Case TypeOf s Is RaiseErrorStatement
+                Dim re = CType(s, RaiseErrorStatement)
+                Dim text = Evaluate(re.FirstParameter, New TsType("nvarchar", 4000), ctx)
+                Dim severity = CLng(Evaluate(re.SecondParameter, TsType.Int, ctx))
+                Dim msg = If(IsNull(text), "", CStr(text))
+                If IsNumeric(msg) AndAlso TypeOf re.FirstParameter IsNot StringLiteral Then msg = "Error " & msg
+                For Each a In re.OptionalParameters
+                    Dim v = Evaluate(a, New TsType("nvarchar", 4000), ctx)
+                    Dim m = RegularExpressions.Regex.Match(msg, "%[-+ 0#]*\d*(?:\.\d+)?[hl]?[sdiuxXo]")
+                    If m.Success Then msg = msg.Substring(0, m.Index) & If(IsNull(v), "(null)", CStr(v)) & msg.Substring(m.Index + m.Length)
+                Next
+                If severity > 10 Then Throw New SqlServerError(50000, msg)
+            Case TypeOf s Is ThrowStatement
+                Dim th = CType(s, ThrowStatement)
+                If th.ErrorNumber Is Nothing Then Throw New SqlServerError(10704, "To rethrow an error, a THROW statement must be used inside a CATCH block.")
+                Dim n = CLng(Evaluate(th.ErrorNumber, TsType.Int, ctx))
+                Throw New SqlServerError(CInt(n), CStr(Evaluate(th.Message, New TsType("nvarchar", 2048), ctx)))
             Case TypeOf s Is TruncateTableStatement
                 Dim meta = TableOrError(CType(s, TruncateTableStatement).TableName)
                 If meta.IsSystem Then Throw New SqlServerError(259, "Ad hoc updates to system catalogs are not allowed.")

@@ -728,7 +728,43 @@ Public Class Translator
         Return New TExpr("(" & a.Sql & " " & op & " " & c.Sql & ")", t, nullable)
     End Function
 
+    ''' <summary>A function with OVER (…): ranking functions and aggregates as SQLite window functions.</summary>
+    Private Function WindowCall(f As FunctionCall, sc As Scope) As TExpr
+        Dim name = f.FunctionName.Value.ToLowerInvariant()
+        Dim over = f.OverClause
+        Dim parts As New List(Of String)
+        If over.Partitions IsNot Nothing AndAlso over.Partitions.Count > 0 Then
+            parts.Add("PARTITION BY " & String.Join(", ", over.Partitions.Select(Function(p)
+                                                                                  Dim x = Expr(p, sc)
+                                                                                  Return x.Sql & If(x.Type.IsString, " COLLATE SQLSRV", "")
+                                                                              End Function)))
+        End If
+        If over.OrderByClause IsNot Nothing Then
+            parts.Add("ORDER BY " & String.Join(", ", over.OrderByClause.OrderByElements.Select(Function(o)
+                                                                                                 Dim x = Expr(o.Expression, sc)
+                                                                                                 Return x.Sql & If(x.Type.IsString, " COLLATE SQLSRV", "") & If(o.SortOrder = SortOrder.Descending, " DESC", "")
+                                                                                             End Function)))
+        End If
+        Dim overSql = " OVER (" & String.Join(" ", parts) & ")"
+        Select Case name
+            Case "row_number", "rank", "dense_rank"
+                Return New TExpr(name & "()" & overSql, TsType.BigInt, False)
+            Case "ntile"
+                Return New TExpr("ntile(" & Expr(f.Parameters(0), sc).Sql & ")" & overSql, TsType.BigInt, False)
+            Case "count", "count_big", "sum", "avg", "min", "max"
+                Dim copy As New FunctionCall With {.FunctionName = f.FunctionName, .UniqueRowFilter = f.UniqueRowFilter}
+                For Each p In f.Parameters
+                    copy.Parameters.Add(p)
+                Next
+                Dim x = FunctionCall(copy, sc)
+                Return New TExpr(x.Sql & overSql, x.Type, x.Nullable)
+            Case Else
+                Throw Err(50000, "The SQL Server stand-in does not support " & f.FunctionName.Value & " with OVER.")
+        End Select
+    End Function
+
     Private Function FunctionCall(f As FunctionCall, sc As Scope) As TExpr
+        If f.OverClause IsNot Nothing Then Return WindowCall(f, sc)
         Dim name = f.FunctionName.Value.ToLowerInvariant()
         Dim ps = f.Parameters
         If f.CallTarget IsNot Nothing Then Throw Err(50000, "The SQL Server stand-in does not support " & f.FunctionName.Value & " with a call target.")
