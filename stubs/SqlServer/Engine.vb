@@ -145,7 +145,7 @@ Partial Public Class Engine
 
     Private Sub AddError(ctx As ExecContext, ex As SqlServerError)
         ctx.Outcomes.Add(New SqlOutcome With {.Kind = SqlOutcomeKind.Error, .ErrorNumber = ex.Number, .ErrorMessage = ex.Message,
-                         .ErrorSeverity = CByte(If(ex.Number = 50000 OrElse ex.Number < 1000 AndAlso ex.Number <> 201, 16, 16)),
+                         .ErrorSeverity = 16,
                          .ErrorState = 1, .ErrorLine = ctx.Line, .NoCount = ctx.NoCount})
     End Sub
 

@@ -579,14 +579,14 @@ Public Class Translator
                 Return Binary(CType(e, BinaryExpression), sc)
             Case TypeOf e Is CastCall
                 Dim c = CType(e, CastCall)
-                Dim t = TsType.FromReference(c.DataType)
-                Return Cast(Expr(c.Parameter, sc), t, 0, c.DataType)
+                Dim t = TsType.FromReference(c.DataType, True)
+                Return Cast(Expr(c.Parameter, sc), t, 0)
             Case TypeOf e Is ConvertCall
                 Dim c = CType(e, ConvertCall)
-                Dim t = TsType.FromReference(c.DataType)
+                Dim t = TsType.FromReference(c.DataType, True)
                 Dim style = 0
                 If c.Style IsNot Nothing Then style = CInt(CLng(Eng.Evaluate(c.Style, TsType.Int, Ctx)))
-                Return Cast(Expr(c.Parameter, sc), t, style, c.DataType)
+                Return Cast(Expr(c.Parameter, sc), t, style)
             Case TypeOf e Is FunctionCall
                 Return FunctionCall(CType(e, FunctionCall), sc)
             Case TypeOf e Is LeftFunctionCall
@@ -661,8 +661,7 @@ Public Class Translator
         Return New TsType("varchar", 8000)
     End Function
 
-    Private Function Cast(x As TExpr, t As TsType, style As Integer, ref As DataTypeReference) As TExpr
-        ' CAST(x AS varchar) without a length: 30 characters
+    Private Function Cast(x As TExpr, t As TsType, style As Integer) As TExpr
         Return New TExpr(CvSql(x, t, style), t, x.Nullable)
     End Function
 

@@ -151,7 +151,7 @@ Public Class TsType
     End Function
 
     ''' <summary>A type from its name and the numbers written after it (given = whether any were).</summary>
-    Public Shared Function Make(name As String, n As Integer, s As Integer, given As Boolean) As TsType
+    Public Shared Function Make(name As String, n As Integer, s As Integer, given As Boolean, Optional inCast As Boolean = False) As TsType
         name = name.ToLowerInvariant()
         Select Case name
             Case "int", "integer" : Return New TsType("int", 4, 10, 0)
@@ -172,8 +172,9 @@ Public Class TsType
             Case "smalldatetime" : Return New TsType("smalldatetime", 4, 16, 0)
             Case "date" : Return New TsType("date", 3, 10, 0)
             Case "datetime2" : Return New TsType("datetime2", 8, 27, 7)
-            Case "char", "nchar", "binary" : Return New TsType(name, If(given, n, 1))
-            Case "varchar", "nvarchar", "varbinary" : Return New TsType(name, If(given, n, 30))
+            Case "char", "nchar", "binary", "varchar", "nvarchar", "varbinary"
+                ' no length: 30 in CAST and CONVERT, 1 in declarations
+                Return New TsType(name, If(given, n, If(inCast, 30, 1)))
             Case "sysname" : Return New TsType("nvarchar", 128)
             Case "text" : Return New TsType("text", Integer.MaxValue)
             Case "ntext" : Return New TsType("ntext", 1073741823)
@@ -186,7 +187,7 @@ Public Class TsType
     End Function
 
     ''' <summary>A ScriptDom data type reference as a TsType.</summary>
-    Public Shared Function FromReference(r As DataTypeReference) As TsType
+    Public Shared Function FromReference(r As DataTypeReference, Optional inCast As Boolean = False) As TsType
         Dim name = r.Name.BaseIdentifier.Value
         Dim n As Integer = 0, s As Integer = 0, given As Boolean = False
         Dim p = TryCast(r, ParameterizedDataTypeReference)
@@ -199,7 +200,7 @@ Public Class TsType
             End If
             If p.Parameters.Count > 1 Then s = Integer.Parse(p.Parameters(1).Value, CultureInfo.InvariantCulture)
         End If
-        Return Make(name, n, s, given)
+        Return Make(name, n, s, given, inCast)
     End Function
 
     ''' <summary>The contract's column description of this type.</summary>
