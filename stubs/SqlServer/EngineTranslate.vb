@@ -274,8 +274,20 @@ Public Class Translator
                 Return Q(meta.SqliteName) & " AS " & Q(exposed)
             Case TypeOf t Is QualifiedJoin
                 Dim j = CType(t, QualifiedJoin)
+                Dim before = sc.Sources.Count
                 Dim a = TableRef(j.FirstTableReference, sc)
+                Dim middle = sc.Sources.Count
                 Dim b = TableRef(j.SecondTableReference, sc)
+                ' the outer side of an outer join may give NULL in any of its columns
+                Dim nullFirst = j.QualifiedJoinType = QualifiedJoinType.RightOuter OrElse j.QualifiedJoinType = QualifiedJoinType.FullOuter
+                Dim nullSecond = j.QualifiedJoinType = QualifiedJoinType.LeftOuter OrElse j.QualifiedJoinType = QualifiedJoinType.FullOuter
+                For i = before To sc.Sources.Count - 1
+                    If (i < middle AndAlso nullFirst) OrElse (i >= middle AndAlso nullSecond) Then
+                        For Each c In sc.Sources(i).Columns
+                            c.Nullable = True
+                        Next
+                    End If
+                Next
                 Dim kind As String
                 Select Case j.QualifiedJoinType
                     Case QualifiedJoinType.Inner : kind = " INNER JOIN "
