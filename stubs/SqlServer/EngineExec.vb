@@ -767,6 +767,9 @@ Partial Public Class Engine
             If arg Is Nothing AndAlso position < args.Count AndAlso args(position).Name = "" Then arg = args(position)
             position += 1
             Dim v As New Variable With {.Type = t}
+            If arg IsNot Nothing AndAlso arg.IsOutput AndAlso dp.Modifier <> ParameterModifier.Output Then
+                Throw New SqlServerError(8162, "The formal parameter """ & pname & """ was not declared as an OUTPUT parameter, but the actual parameter passed in requested output.")
+            End If
             If arg IsNot Nothing AndAlso Not arg.IsDefault Then
                 used.Add(arg)
                 v.Value = If(arg.StoredValue IsNot Nothing, ToStorage(arg.StoredValue, t, arg.Type), ToStorage(arg.ClientValue, t))
