@@ -16,6 +16,8 @@ End Class
 Public Class SessionState
     Public LastIdentity As Object = DBNull.Value
     Public RowCount As Long
+    ''' <summary>SET FMTONLY ON: result sets carry their columns only; nothing changes.</summary>
+    Public FmtOnly As Boolean
 End Class
 
 ''' <summary>One scope: a batch or a procedure body.</summary>
@@ -118,6 +120,7 @@ Partial Public Class Engine
 
     Private Sub RunStatement(s As TSqlStatement, ctx As ExecContext, source As String)
         ctx.Line = s.StartLine
+        If ctx.Session.FmtOnly AndAlso (TypeOf s Is InsertStatement OrElse TypeOf s Is UpdateStatement OrElse TypeOf s Is DeleteStatement OrElse TypeOf s Is TruncateTableStatement) Then Return
         Select Case True
             Case TypeOf s Is SelectStatement : RunSelect(CType(s, SelectStatement), ctx)
             Case TypeOf s Is InsertStatement : RunInsert(CType(s, InsertStatement), ctx)
@@ -138,6 +141,7 @@ Partial Public Class Engine
             Case TypeOf s Is PredicateSetStatement
                 Dim ps = CType(s, PredicateSetStatement)
                 If (ps.Options And SetOptions.NoCount) = SetOptions.NoCount Then ctx.NoCount = ps.IsOn
+                If (ps.Options And SetOptions.FmtOnly) = SetOptions.FmtOnly Then ctx.Session.FmtOnly = ps.IsOn
             Case TypeOf s Is ReturnStatement
                 Dim r = CType(s, ReturnStatement)
                 If r.Expression IsNot Nothing Then
@@ -297,7 +301,7 @@ Partial Public Class Engine
                 For Each c In qr.Columns
                     rs.Columns.Add(c.Type.ToColumn(c.Name, c.Nullable))
                 Next
-                While RunSqlite(Function() r.Read())
+                While Not ctx.Session.FmtOnly AndAlso RunSqlite(Function() r.Read())
                     Dim row(qr.Columns.Count - 1) As Object
                     For i = 0 To qr.Columns.Count - 1
                         row(i) = FromStorage(r.GetValue(i), qr.Columns(i).Type)
