@@ -14,6 +14,8 @@ Public Class ColumnMeta
     Public IsIdentity As Boolean
     ''' <summary>The T-SQL text of the column's DEFAULT, or Nothing.</summary>
     Public DefaultSql As String
+    ''' <summary>The table the column belongs to (for error messages).</summary>
+    Public Table As String
 End Class
 
 Public Class TableMeta
@@ -196,12 +198,12 @@ Partial Public Class Engine
 
     Private Function MapSqliteError(ex As SqliteException) As SqlServerError
         Dim msg = ex.Message
-        Dim m = Regex.Match(msg, "\[SQLSRV (\d+)\] (.*?)'?\.?$", RegexOptions.Singleline)
+        ' errors raised by the engine's own SQLite functions carry SQL Server's number
+        Dim m = Regex.Match(msg, "\[SQLSRV (\d+)\] (.*)", RegexOptions.Singleline)
         If m.Success Then
-            Dim inner = Regex.Match(msg, "\[SQLSRV (\d+)\] (.*)", RegexOptions.Singleline)
-            Dim text = inner.Groups(2).Value
+            Dim text = m.Groups(2).Value
             If text.EndsWith("'.") Then text = text.Substring(0, text.Length - 2)
-            Return New SqlServerError(Integer.Parse(inner.Groups(1).Value), text)
+            Return New SqlServerError(Integer.Parse(m.Groups(1).Value), text)
         End If
         m = Regex.Match(msg, "NOT NULL constraint failed: (\w+)\.(\w+)")
         If m.Success Then
@@ -240,7 +242,7 @@ Partial Public Class Engine
                 While r.Read()
                     Dim t As TableMeta = Nothing
                     If Not Tables.TryGetValue(r.GetString(0), t) Then Continue While
-                    t.Columns.Add(New ColumnMeta With {.Name = r.GetString(1), .Nullable = r.GetString(2) = "YES", .Type = TsType.Parse(r.GetString(3)),
+                    t.Columns.Add(New ColumnMeta With {.Name = r.GetString(1), .Table = t.Name, .Nullable = r.GetString(2) = "YES", .Type = TsType.Parse(r.GetString(3)),
                                   .IsIdentity = r.GetInt64(4) <> 0, .DefaultSql = If(r.IsDBNull(5), Nothing, r.GetString(5))})
                 End While
             End Using

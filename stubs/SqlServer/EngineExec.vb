@@ -326,7 +326,7 @@ Partial Public Class Engine
 
     ''' <summary>A value expression converted for storage in a column.</summary>
     Private Shared Function StoreExpr(x As TExpr, c As ColumnMeta) As String
-        Return "__cv(" & x.Sql & ", '" & c.Type.ToString() & "', '" & If(x.Type Is Nothing OrElse x.Type.Name = "null", "", x.Type.ToString()) & "', 0, 1, '" & c.Name.Replace("'", "''") & "')"
+        Return "__cv(" & x.Sql & ", '" & c.Type.ToString() & "', '" & If(x.Type Is Nothing OrElse x.Type.Name = "null", "", x.Type.ToString()) & "', 0, 1, '" & (DatabaseName & ".dbo." & c.Table & "|" & c.Name).Replace("'", "''") & "')"
     End Function
 
     Private Sub AddCount(ctx As ExecContext, n As Long)
@@ -621,7 +621,7 @@ Partial Public Class Engine
         Dim uniques As New List(Of List(Of String))
         For Each cd In s.Definition.ColumnDefinitions
             If cd.DataType Is Nothing Then Throw New SqlServerError(50000, "The SQL Server stand-in does not support computed columns.")
-            Dim c As New ColumnMeta With {.Name = cd.ColumnIdentifier.Value, .Type = TsType.FromReference(cd.DataType)}
+            Dim c As New ColumnMeta With {.Name = cd.ColumnIdentifier.Value, .Type = TsType.FromReference(cd.DataType), .Table = name}
             If cd.IdentityOptions IsNot Nothing Then
                 c.IsIdentity = True
                 c.Nullable = False

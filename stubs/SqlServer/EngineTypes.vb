@@ -395,7 +395,8 @@ Public Module Conv
         If target.Length > 0 AndAlso text.Length > target.Length Then
             If store Then
                 If text.TrimEnd(" "c).Length > target.Length Then
-                    Throw New SqlServerError(2628, "String or binary data would be truncated in table, column '" & If(colName, "") & "'. Truncated value: '" & text.Substring(0, target.Length) & "'.")
+                    Dim where = If(colName, "|").Split("|"c)
+                    Throw New SqlServerError(2628, "String or binary data would be truncated in table '" & where(0) & "', column '" & where(1) & "'. Truncated value: '" & text.Substring(0, target.Length) & "'.")
                 End If
             End If
             text = text.Substring(0, target.Length)
