@@ -16,6 +16,8 @@ End Class
 Public Class SessionState
     Public LastIdentity As Object = DBNull.Value
     Public RowCount As Long
+    ''' <summary>SET FMTONLY ON: result sets carry their columns only; nothing changes.</summary>
+    Public FmtOnly As Boolean
 End Class
 
 ''' <summary>One scope: a batch or a procedure body.</summary>
@@ -91,12 +93,34 @@ Partial Public Class Engine
         Next
     End Sub
 
+    ''' <summary>The T-SQL text of a fragment, from the token stream it was parsed from.</summary>
     Private Shared Function FragmentText(f As TSqlFragment, source As String) As String
+        If f.ScriptTokenStream IsNot Nothing AndAlso f.FirstTokenIndex >= 0 Then
+            Dim sb As New StringBuilder
+            For i = f.FirstTokenIndex To f.LastTokenIndex
+                sb.Append(f.ScriptTokenStream(i).Text)
+            Next
+            Return sb.ToString()
+        End If
         Return source.Substring(f.StartOffset, f.FragmentLength)
+    End Function
+
+    ''' <summary>A DEFAULT as SQL Server shows it in COLUMN_DEFAULT: ((0)), ('x'), (getdate()).</summary>
+    Private Shared Function DefaultText(e As ScalarExpression, source As String) As String
+        While TypeOf e Is ParenthesisExpression
+            e = CType(e, ParenthesisExpression).Expression
+        End While
+        Dim text = FragmentText(e, source)
+        If TypeOf e Is IntegerLiteral OrElse TypeOf e Is NumericLiteral OrElse TypeOf e Is RealLiteral OrElse TypeOf e Is MoneyLiteral OrElse
+           TypeOf e Is UnaryExpression AndAlso TypeOf CType(e, UnaryExpression).Expression Is Literal Then
+            Return "((" & text & "))"
+        End If
+        Return "(" & text & ")"
     End Function
 
     Private Sub RunStatement(s As TSqlStatement, ctx As ExecContext, source As String)
         ctx.Line = s.StartLine
+        If ctx.Session.FmtOnly AndAlso (TypeOf s Is InsertStatement OrElse TypeOf s Is UpdateStatement OrElse TypeOf s Is DeleteStatement OrElse TypeOf s Is TruncateTableStatement) Then Return
         Select Case True
             Case TypeOf s Is SelectStatement : RunSelect(CType(s, SelectStatement), ctx)
             Case TypeOf s Is InsertStatement : RunInsert(CType(s, InsertStatement), ctx)
@@ -117,6 +141,7 @@ Partial Public Class Engine
             Case TypeOf s Is PredicateSetStatement
                 Dim ps = CType(s, PredicateSetStatement)
                 If (ps.Options And SetOptions.NoCount) = SetOptions.NoCount Then ctx.NoCount = ps.IsOn
+                If (ps.Options And SetOptions.FmtOnly) = SetOptions.FmtOnly Then ctx.Session.FmtOnly = ps.IsOn
             Case TypeOf s Is ReturnStatement
                 Dim r = CType(s, ReturnStatement)
                 If r.Expression IsNot Nothing Then
@@ -163,9 +188,37 @@ Partial Public Class Engine
                     End If
                     _procCache.Remove(n)
                 Next
+            Case TypeOf s Is RaiseErrorStatement
+                Dim re = CType(s, RaiseErrorStatement)
+                Dim text = Evaluate(re.FirstParameter, New TsType("nvarchar", 4000), ctx)
+                Dim severity = CLng(Evaluate(re.SecondParameter, TsType.Int, ctx))
+                Dim msg = If(IsNull(text), "", CStr(text))
+                If IsNumeric(msg) AndAlso TypeOf re.FirstParameter IsNot StringLiteral Then msg = "Error " & msg
+                For Each a In re.OptionalParameters
+                    Dim v = Evaluate(a, New TsType("nvarchar", 4000), ctx)
+                    Dim m = RegularExpressions.Regex.Match(msg, "%[-+ 0#]*\d*(?:\.\d+)?[hl]?[sdiuxXo]")
+                    If m.Success Then msg = msg.Substring(0, m.Index) & If(IsNull(v), "(null)", CStr(v)) & msg.Substring(m.Index + m.Length)
+                Next
+                If severity > 10 Then Throw New SqlServerError(50000, msg)
+            Case TypeOf s Is ThrowStatement
+                Dim th = CType(s, ThrowStatement)
+                If th.ErrorNumber Is Nothing Then Throw New SqlServerError(10704, "To rethrow an error, a THROW statement must be used inside a CATCH block.")
+                Dim n = CLng(Evaluate(th.ErrorNumber, TsType.Int, ctx))
+                Throw New SqlServerError(CInt(n), CStr(Evaluate(th.Message, New TsType("nvarchar", 2048), ctx)))
+            Case TypeOf s Is TruncateTableStatement
+                Dim meta = TableOrError(CType(s, TruncateTableStatement).TableName)
+                If meta.IsSystem Then Throw New SqlServerError(259, "Ad hoc updates to system catalogs are not allowed.")
+                NonQuery("DELETE FROM " & Q(meta.SqliteName))
+                ' TRUNCATE starts the identity again from its seed
+                NonQuery("UPDATE __objects SET ident_current = NULL WHERE name = @n", Prm("@n", meta.Name))
+            Case TypeOf s Is SetIdentityInsertStatement
+                Dim si = CType(s, SetIdentityInsertStatement)
+                Dim meta = TableOrError(si.Table)
+                If si.IsOn Then _identityInsert.Add(meta.Name) Else _identityInsert.Remove(meta.Name)
             Case TypeOf s Is PrintStatement, TypeOf s Is UseStatement, TypeOf s Is BeginTransactionStatement,
-                 TypeOf s Is CommitTransactionStatement, TypeOf s Is RollbackTransactionStatement, TypeOf s Is SetIdentityInsertStatement,
-                 TypeOf s Is SetOnOffStatement, TypeOf s Is CreateIndexStatement
+                 TypeOf s Is CommitTransactionStatement, TypeOf s Is RollbackTransactionStatement,
+                 TypeOf s Is SetOnOffStatement, TypeOf s Is CreateIndexStatement, TypeOf s Is SetCommandStatement,
+                 TypeOf s Is SetTransactionIsolationLevelStatement, TypeOf s Is SetTextSizeStatement
                 ' nothing to do for the stand-in
             Case Else
                 Throw New SqlServerError(50000, "The SQL Server stand-in does not support " & s.GetType().Name & ".")
@@ -248,7 +301,7 @@ Partial Public Class Engine
                 For Each c In qr.Columns
                     rs.Columns.Add(c.Type.ToColumn(c.Name, c.Nullable))
                 Next
-                While RunSqlite(Function() r.Read())
+                While Not ctx.Session.FmtOnly AndAlso RunSqlite(Function() r.Read())
                     Dim row(qr.Columns.Count - 1) As Object
                     For i = 0 To qr.Columns.Count - 1
                         row(i) = FromStorage(r.GetValue(i), qr.Columns(i).Type)
@@ -273,7 +326,7 @@ Partial Public Class Engine
 
     ''' <summary>A value expression converted for storage in a column.</summary>
     Private Shared Function StoreExpr(x As TExpr, c As ColumnMeta) As String
-        Return "__cv(" & x.Sql & ", '" & c.Type.ToString() & "', '" & If(x.Type Is Nothing OrElse x.Type.Name = "null", "", x.Type.ToString()) & "', 0, 1, '" & c.Name.Replace("'", "''") & "')"
+        Return "__cv(" & x.Sql & ", '" & c.Type.ToString() & "', '" & If(x.Type Is Nothing OrElse x.Type.Name = "null", "", x.Type.ToString()) & "', 0, 1, '" & (DatabaseName & ".dbo." & c.Table & "|" & c.Name).Replace("'", "''") & "')"
     End Function
 
     Private Sub AddCount(ctx As ExecContext, n As Long)
@@ -291,18 +344,24 @@ Partial Public Class Engine
                 Dim name = c.MultiPartIdentifier.Identifiers.Last().Value
                 Dim cm = meta.Column(name)
                 If cm Is Nothing Then Throw New SqlServerError(207, "Invalid column name '" & name & "'.")
-                If cm.IsIdentity Then Throw New SqlServerError(544, "Cannot insert explicit value for identity column in table '" & meta.Name & "' when IDENTITY_INSERT is set to OFF.")
+                If cm.IsIdentity AndAlso Not _identityInsert.Contains(meta.Name) Then Throw New SqlServerError(544, "Cannot insert explicit value for identity column in table '" & meta.Name & "' when IDENTITY_INSERT is set to OFF.")
                 If cm.Type.Name = "timestamp" Then Throw New SqlServerError(273, "Cannot insert an explicit value into a timestamp column. Use INSERT with a column list to exclude the timestamp column, or insert a DEFAULT into the timestamp column.")
                 cols.Add(cm)
             Next
-        Else
+        ElseIf Not (TypeOf spec.InsertSource Is ValuesInsertSource AndAlso CType(spec.InsertSource, ValuesInsertSource).IsDefaultValues) Then
             cols.AddRange(meta.Columns.Where(Function(c) Not c.IsIdentity AndAlso c.Type.Name <> "timestamp"))
         End If
         ' the columns the statement leaves out that get a value anyway
         Dim extra = meta.Columns.Where(Function(c) Not cols.Contains(c) AndAlso Not c.IsIdentity AndAlso (c.DefaultSql IsNot Nothing OrElse c.Type.Name = "timestamp")).ToList()
         Dim ident = meta.Identity
+        Dim explicitIdent = If(ident IsNot Nothing AndAlso cols.Contains(ident), ident, Nothing)
+        If explicitIdent IsNot Nothing Then ident = Nothing
+        If ident IsNot Nothing AndAlso _identityInsert.Contains(meta.Name) Then
+            Throw New SqlServerError(545, "Explicit value must be specified for identity column in table '" & meta.Name & "' either when IDENTITY_INSERT is set to ON or when a replication user is inserting into a NOT FOR REPLICATION identity column.")
+        End If
         Dim names = cols.Concat(extra).Select(Function(c) Q(c.Name)).ToList()
         If ident IsNot Nothing Then names.Add(Q(ident.Name))
+        If names.Count = 0 Then Throw New SqlServerError(50000, "The SQL Server stand-in needs a column to insert DEFAULT VALUES.")
         Dim emptyScope As New Scope(Nothing)
         Dim cur As Object = Nothing, seed As Long = 1, incr As Long = 1
         If ident IsNot Nothing Then
@@ -321,6 +380,7 @@ Partial Public Class Engine
         Select Case True
             Case TypeOf spec.InsertSource Is ValuesInsertSource
                 Dim rows = CType(spec.InsertSource, ValuesInsertSource)
+                If rows.IsDefaultValues Then rows.RowValues.Add(New RowValue())
                 sql.Append("VALUES ")
                 Dim first = True
                 Dim k As Long = 0
@@ -373,6 +433,11 @@ Partial Public Class Engine
             Case Else
                 Throw New SqlServerError(50000, "The SQL Server stand-in does not support INSERT ... EXEC.")
         End Select
+        If explicitIdent IsNot Nothing AndAlso count > 0 Then
+            ' an explicit identity value above the current one becomes the current one
+            Dim mx = Scalar("SELECT max(" & Q(explicitIdent.Name) & ") FROM " & Q(meta.SqliteName))
+            NonQuery("UPDATE __objects SET ident_current = @v WHERE name = @n AND (ident_current IS NULL OR ident_current < @v)", Prm("@v", mx, "@n", meta.Name))
+        End If
         If ident IsNot Nothing AndAlso Not IsNull(lastIdent) AndAlso count > 0 Then
             ctx.ScopeIdentity = lastIdent
             ctx.Session.LastIdentity = lastIdent
@@ -394,9 +459,84 @@ Partial Public Class Engine
         Return e
     End Function
 
+    ''' <summary>Whether a FROM clause names the target (by alias or table name).</summary>
+    Private Shared Function NamesTarget(t As TableReference, name As String) As Boolean
+        Select Case True
+            Case TypeOf t Is NamedTableReference
+                Dim n = CType(t, NamedTableReference)
+                Return String.Equals(If(n.Alias?.Value, n.SchemaObject.BaseIdentifier.Value), name, StringComparison.OrdinalIgnoreCase)
+            Case TypeOf t Is QualifiedJoin
+                Dim j = CType(t, QualifiedJoin)
+                Return NamesTarget(j.FirstTableReference, name) OrElse NamesTarget(j.SecondTableReference, name)
+            Case TypeOf t Is UnqualifiedJoin
+                Dim j = CType(t, UnqualifiedJoin)
+                Return NamesTarget(j.FirstTableReference, name) OrElse NamesTarget(j.SecondTableReference, name)
+            Case TypeOf t Is JoinParenthesisTableReference
+                Return NamesTarget(CType(t, JoinParenthesisTableReference).Join, name)
+        End Select
+        Return False
+    End Function
+
+    ''' <summary>UPDATE/DELETE … FROM: the FROM clause (with the target added when it does not name
+    ''' it), the target table and the name the target goes by there.</summary>
+    Private Function TargetOfFrom(target As TableReference, from As FromClause, tr As Translator, sc As Scope) As (Meta As TableMeta, Exposed As String, FromSql As String)
+        Dim nt = TryCast(target, NamedTableReference)
+        If nt Is Nothing Then Throw New SqlServerError(50000, "The SQL Server stand-in supports only named tables as targets.")
+        Dim name = nt.SchemaObject.BaseIdentifier.Value
+        Dim prefix = ""
+        If Not from.TableReferences.Any(Function(t) NamesTarget(t, name)) Then
+            Dim m = TargetTable(target)
+            sc.Sources.Add(Source.FromTable(m, name))
+            prefix = Q(m.SqliteName) & " AS " & Q(name) & ", "
+        End If
+        Dim fromText = prefix & tr.FromSql(from.TableReferences, sc)
+        Dim src = sc.Sources.First(Function(x) String.Equals(x.Exposed, name, StringComparison.OrdinalIgnoreCase))
+        If src.Table Is Nothing OrElse src.Table.IsSystem Then Throw New SqlServerError(50000, "The SQL Server stand-in supports only tables as targets.")
+        If src.Table.PrimaryKey.Count = 0 Then Throw New SqlServerError(50000, "The SQL Server stand-in supports UPDATE/DELETE … FROM only on tables with a primary key.")
+        Return (src.Table, src.Exposed, fromText)
+    End Function
+
+    Private Sub RunUpdateFrom(spec As UpdateSpecification, ctx As ExecContext)
+        Dim tr As New Translator(Me, ctx)
+        Dim sc As New Scope(Nothing)
+        Dim t = TargetOfFrom(spec.Target, spec.FromClause, tr, sc)
+        Dim meta = t.Meta
+        Dim inner As New List(Of String)
+        For i = 0 To meta.PrimaryKey.Count - 1
+            inner.Add(Q(t.Exposed) & "." & Q(meta.PrimaryKey(i)) & " AS " & Q("__k" & i))
+        Next
+        Dim sets As New List(Of String)
+        For Each c0 In spec.SetClauses
+            Dim a = TryCast(c0, AssignmentSetClause)
+            If a Is Nothing OrElse a.Column Is Nothing OrElse a.Variable IsNot Nothing Then Throw New SqlServerError(50000, "The SQL Server stand-in does not support this SET clause in UPDATE … FROM.")
+            Dim name = a.Column.MultiPartIdentifier.Identifiers.Last().Value
+            Dim cm = meta.Column(name)
+            If cm Is Nothing Then Throw New SqlServerError(207, "Invalid column name '" & name & "'.")
+            If cm.IsIdentity Then Throw New SqlServerError(8102, "Cannot update identity column '" & cm.Name & "'.")
+            Dim x = tr.Expr(a.NewValue, sc)
+            If a.AssignmentKind <> AssignmentKind.Equals Then
+                Dim op = If(a.AssignmentKind = AssignmentKind.AddEquals, If(cm.Type.IsString, "||", "+"), If(a.AssignmentKind = AssignmentKind.SubtractEquals, "-", If(a.AssignmentKind = AssignmentKind.MultiplyEquals, "*", "/")))
+                x = New TExpr("(" & Q(t.Exposed) & "." & Q(cm.Name) & " " & op & " " & x.Sql & ")", x.Type)
+            End If
+            inner.Add(x.Sql & " AS " & Q("__v" & sets.Count))
+            sets.Add(Q(cm.Name) & " = " & StoreExpr(New TExpr(Q("__u") & "." & Q("__v" & sets.Count), x.Type), cm))
+        Next
+        For Each ts In meta.Columns.Where(Function(c) c.Type.Name = "timestamp")
+            sets.Add(Q(ts.Name) & " = " & tr.AddParam(NextRowVersion()))
+        Next
+        Dim innerSql = "SELECT " & String.Join(", ", inner) & " FROM " & t.FromSql
+        If spec.WhereClause IsNot Nothing Then innerSql &= " WHERE " & tr.Bool(spec.WhereClause.SearchCondition, sc)
+        Dim keys = meta.PrimaryKey.Select(Function(k, i) Q(meta.SqliteName) & "." & Q(k) & " = " & Q("__u") & "." & Q("__k" & i))
+        Dim sql = "UPDATE " & Q(meta.SqliteName) & " SET " & String.Join(", ", sets) & " FROM (" & innerSql & ") AS " & Q("__u") & " WHERE " & String.Join(" AND ", keys)
+        AddCount(ctx, NonQuery(sql, tr.Params))
+    End Sub
+
     Private Sub RunUpdate(s As UpdateStatement, ctx As ExecContext)
         Dim spec = s.UpdateSpecification
-        If spec.FromClause IsNot Nothing Then Throw New SqlServerError(50000, "The SQL Server stand-in does not support UPDATE ... FROM.")
+        If spec.FromClause IsNot Nothing Then
+            RunUpdateFrom(spec, ctx)
+            Return
+        End If
         Dim meta = TargetTable(spec.Target)
         Dim tr As New Translator(Me, ctx)
         Dim sc As New Scope(Nothing)
@@ -439,13 +579,27 @@ Partial Public Class Engine
                 End Using
             End Using
         End If
-        Dim n = If(sets.Count > 0, NonQuery(sql, tr.Params), 0)
+        Dim n As Integer
+        Try
+            n = If(sets.Count > 0, NonQuery(sql, tr.Params), 0)
+        Catch ex As SqlServerError When ex.Number = 515
+            Throw New SqlServerError(515, ex.Message.Replace("INSERT fails.", "UPDATE fails."))
+        End Try
         AddCount(ctx, n)
     End Sub
 
     Private Sub RunDelete(s As DeleteStatement, ctx As ExecContext)
         Dim spec = s.DeleteSpecification
-        If spec.FromClause IsNot Nothing Then Throw New SqlServerError(50000, "The SQL Server stand-in does not support DELETE ... FROM.")
+        If spec.FromClause IsNot Nothing Then
+            Dim tr0 As New Translator(Me, ctx)
+            Dim sc0 As New Scope(Nothing)
+            Dim t = TargetOfFrom(spec.Target, spec.FromClause, tr0, sc0)
+            Dim inner = "SELECT " & String.Join(", ", t.Meta.PrimaryKey.Select(Function(k) Q(t.Exposed) & "." & Q(k))) & " FROM " & t.FromSql
+            If spec.WhereClause IsNot Nothing Then inner &= " WHERE " & tr0.Bool(spec.WhereClause.SearchCondition, sc0)
+            Dim keys = String.Join(", ", t.Meta.PrimaryKey.Select(Function(k) Q(t.Meta.SqliteName) & "." & Q(k)))
+            AddCount(ctx, NonQuery("DELETE FROM " & Q(t.Meta.SqliteName) & " WHERE (" & keys & ") IN (" & inner & ")", tr0.Params))
+            Return
+        End If
         Dim meta = TargetTable(spec.Target)
         Dim tr As New Translator(Me, ctx)
         Dim sc As New Scope(Nothing)
@@ -467,14 +621,14 @@ Partial Public Class Engine
         Dim uniques As New List(Of List(Of String))
         For Each cd In s.Definition.ColumnDefinitions
             If cd.DataType Is Nothing Then Throw New SqlServerError(50000, "The SQL Server stand-in does not support computed columns.")
-            Dim c As New ColumnMeta With {.Name = cd.ColumnIdentifier.Value, .Type = TsType.FromReference(cd.DataType)}
+            Dim c As New ColumnMeta With {.Name = cd.ColumnIdentifier.Value, .Type = TsType.FromReference(cd.DataType), .Table = name}
             If cd.IdentityOptions IsNot Nothing Then
                 c.IsIdentity = True
                 c.Nullable = False
                 If cd.IdentityOptions.IdentitySeed IsNot Nothing Then seed = CLng(Evaluate(cd.IdentityOptions.IdentitySeed, TsType.BigInt, New ExecContext(New List(Of SqlOutcome), New SessionState)))
                 If cd.IdentityOptions.IdentityIncrement IsNot Nothing Then incr = CLng(Evaluate(cd.IdentityOptions.IdentityIncrement, TsType.BigInt, New ExecContext(New List(Of SqlOutcome), New SessionState)))
             End If
-            If cd.DefaultConstraint IsNot Nothing Then c.DefaultSql = FragmentText(cd.DefaultConstraint.Expression, source)
+            If cd.DefaultConstraint IsNot Nothing Then c.DefaultSql = DefaultText(cd.DefaultConstraint.Expression, source)
             For Each con In cd.Constraints
                 Select Case True
                     Case TypeOf con Is NullableConstraintDefinition
@@ -487,7 +641,7 @@ Partial Public Class Engine
                             uniques.Add(New List(Of String) From {c.Name})
                         End If
                     Case TypeOf con Is DefaultConstraintDefinition
-                        c.DefaultSql = FragmentText(CType(con, DefaultConstraintDefinition).Expression, source)
+                        c.DefaultSql = DefaultText(CType(con, DefaultConstraintDefinition).Expression, source)
                 End Select
             Next
             meta.Columns.Add(c)
@@ -509,7 +663,7 @@ Partial Public Class Engine
             Dim d = TryCast(con, DefaultConstraintDefinition)
             If d IsNot Nothing AndAlso d.Column IsNot Nothing Then
                 Dim cm = meta.Column(d.Column.Value)
-                If cm IsNot Nothing Then cm.DefaultSql = FragmentText(d.Expression, source)
+                If cm IsNot Nothing Then cm.DefaultSql = DefaultText(d.Expression, source)
             End If
         Next
         For Each k In meta.PrimaryKey
@@ -564,7 +718,7 @@ Partial Public Class Engine
             dtPrec = If(t.Name = "datetime", 3, If(t.Name = "datetime2", 7, 0))
         End If
         NonQuery("INSERT INTO __columns VALUES (@t, @c, @o, @d, @n, @dt, @cm, @ol, @p, @r, @s, @dp, @cs, @co, @tt, @id, @dts)",
-                 Prm("@t", table, "@c", c.Name, "@o", ordinal, "@d", If(c.DefaultSql Is Nothing, DBNull.Value, CObj("(" & c.DefaultSql & ")")),
+                 Prm("@t", table, "@c", c.Name, "@o", ordinal, "@d", If(c.DefaultSql Is Nothing, DBNull.Value, CObj(c.DefaultSql)),
                    "@n", If(c.Nullable, "YES", "NO"), "@dt", t.Name, "@cm", charMax, "@ol", octet, "@p", prec, "@r", radix, "@s", scale,
                    "@dp", dtPrec, "@cs", charset, "@co", collation, "@tt", t.ToString(), "@id", If(c.IsIdentity, 1, 0),
                    "@dts", If(c.DefaultSql Is Nothing, DBNull.Value, CObj(c.DefaultSql))))
@@ -617,6 +771,9 @@ Partial Public Class Engine
             If arg Is Nothing AndAlso position < args.Count AndAlso args(position).Name = "" Then arg = args(position)
             position += 1
             Dim v As New Variable With {.Type = t}
+            If arg IsNot Nothing AndAlso arg.IsOutput AndAlso dp.Modifier <> ParameterModifier.Output Then
+                Throw New SqlServerError(8162, "The formal parameter """ & pname & """ was not declared as an OUTPUT parameter, but the actual parameter passed in requested output.")
+            End If
             If arg IsNot Nothing AndAlso Not arg.IsDefault Then
                 used.Add(arg)
                 v.Value = If(arg.StoredValue IsNot Nothing, ToStorage(arg.StoredValue, t, arg.Type), ToStorage(arg.ClientValue, t))

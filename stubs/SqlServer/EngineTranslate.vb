@@ -256,6 +256,11 @@ Public Class Translator
         Return cols.FirstOrDefault(Function(c) c.Sql <> Nothing AndAlso String.Equals(c.Name, n, StringComparison.OrdinalIgnoreCase) AndAlso Not c.Sql.EndsWith("." & Q(c.Name)))
     End Function
 
+    ''' <summary>A FROM clause: its SQLite text; its sources are added to sc.</summary>
+    Public Function FromSql(refs As IList(Of TableReference), sc As Scope) As String
+        Return String.Join(", ", refs.Select(Function(t) TableRef(t, sc)))
+    End Function
+
     Private Function TableRef(t As TableReference, sc As Scope) As String
         Select Case True
             Case TypeOf t Is NamedTableReference
@@ -269,8 +274,20 @@ Public Class Translator
                 Return Q(meta.SqliteName) & " AS " & Q(exposed)
             Case TypeOf t Is QualifiedJoin
                 Dim j = CType(t, QualifiedJoin)
+                Dim before = sc.Sources.Count
                 Dim a = TableRef(j.FirstTableReference, sc)
+                Dim middle = sc.Sources.Count
                 Dim b = TableRef(j.SecondTableReference, sc)
+                ' the outer side of an outer join may give NULL in any of its columns
+                Dim nullFirst = j.QualifiedJoinType = QualifiedJoinType.RightOuter OrElse j.QualifiedJoinType = QualifiedJoinType.FullOuter
+                Dim nullSecond = j.QualifiedJoinType = QualifiedJoinType.LeftOuter OrElse j.QualifiedJoinType = QualifiedJoinType.FullOuter
+                For i = before To sc.Sources.Count - 1
+                    If (i < middle AndAlso nullFirst) OrElse (i >= middle AndAlso nullSecond) Then
+                        For Each c In sc.Sources(i).Columns
+                            c.Nullable = True
+                        Next
+                    End If
+                Next
                 Dim kind As String
                 Select Case j.QualifiedJoinType
                     Case QualifiedJoinType.Inner : kind = " INNER JOIN "
@@ -574,14 +591,14 @@ Public Class Translator
                 Return Binary(CType(e, BinaryExpression), sc)
             Case TypeOf e Is CastCall
                 Dim c = CType(e, CastCall)
-                Dim t = TsType.FromReference(c.DataType)
-                Return Cast(Expr(c.Parameter, sc), t, 0, c.DataType)
+                Dim t = TsType.FromReference(c.DataType, True)
+                Return Cast(Expr(c.Parameter, sc), t, 0)
             Case TypeOf e Is ConvertCall
                 Dim c = CType(e, ConvertCall)
-                Dim t = TsType.FromReference(c.DataType)
+                Dim t = TsType.FromReference(c.DataType, True)
                 Dim style = 0
                 If c.Style IsNot Nothing Then style = CInt(CLng(Eng.Evaluate(c.Style, TsType.Int, Ctx)))
-                Return Cast(Expr(c.Parameter, sc), t, style, c.DataType)
+                Return Cast(Expr(c.Parameter, sc), t, style)
             Case TypeOf e Is FunctionCall
                 Return FunctionCall(CType(e, FunctionCall), sc)
             Case TypeOf e Is LeftFunctionCall
@@ -656,8 +673,7 @@ Public Class Translator
         Return New TsType("varchar", 8000)
     End Function
 
-    Private Function Cast(x As TExpr, t As TsType, style As Integer, ref As DataTypeReference) As TExpr
-        ' CAST(x AS varchar) without a length: 30 characters
+    Private Function Cast(x As TExpr, t As TsType, style As Integer) As TExpr
         Return New TExpr(CvSql(x, t, style), t, x.Nullable)
     End Function
 
@@ -723,7 +739,43 @@ Public Class Translator
         Return New TExpr("(" & a.Sql & " " & op & " " & c.Sql & ")", t, nullable)
     End Function
 
+    ''' <summary>A function with OVER (…): ranking functions and aggregates as SQLite window functions.</summary>
+    Private Function WindowCall(f As FunctionCall, sc As Scope) As TExpr
+        Dim name = f.FunctionName.Value.ToLowerInvariant()
+        Dim over = f.OverClause
+        Dim parts As New List(Of String)
+        If over.Partitions IsNot Nothing AndAlso over.Partitions.Count > 0 Then
+            parts.Add("PARTITION BY " & String.Join(", ", over.Partitions.Select(Function(p)
+                                                                                  Dim x = Expr(p, sc)
+                                                                                  Return x.Sql & If(x.Type.IsString, " COLLATE SQLSRV", "")
+                                                                              End Function)))
+        End If
+        If over.OrderByClause IsNot Nothing Then
+            parts.Add("ORDER BY " & String.Join(", ", over.OrderByClause.OrderByElements.Select(Function(o)
+                                                                                                 Dim x = Expr(o.Expression, sc)
+                                                                                                 Return x.Sql & If(x.Type.IsString, " COLLATE SQLSRV", "") & If(o.SortOrder = SortOrder.Descending, " DESC", "")
+                                                                                             End Function)))
+        End If
+        Dim overSql = " OVER (" & String.Join(" ", parts) & ")"
+        Select Case name
+            Case "row_number", "rank", "dense_rank"
+                Return New TExpr(name & "()" & overSql, TsType.BigInt, False)
+            Case "ntile"
+                Return New TExpr("ntile(" & Expr(f.Parameters(0), sc).Sql & ")" & overSql, TsType.BigInt, False)
+            Case "count", "count_big", "sum", "avg", "min", "max"
+                Dim copy As New FunctionCall With {.FunctionName = f.FunctionName, .UniqueRowFilter = f.UniqueRowFilter}
+                For Each p In f.Parameters
+                    copy.Parameters.Add(p)
+                Next
+                Dim x = FunctionCall(copy, sc)
+                Return New TExpr(x.Sql & overSql, x.Type, x.Nullable)
+            Case Else
+                Throw Err(50000, "The SQL Server stand-in does not support " & f.FunctionName.Value & " with OVER.")
+        End Select
+    End Function
+
     Private Function FunctionCall(f As FunctionCall, sc As Scope) As TExpr
+        If f.OverClause IsNot Nothing Then Return WindowCall(f, sc)
         Dim name = f.FunctionName.Value.ToLowerInvariant()
         Dim ps = f.Parameters
         If f.CallTarget IsNot Nothing Then Throw Err(50000, "The SQL Server stand-in does not support " & f.FunctionName.Value & " with a call target.")

@@ -151,7 +151,7 @@ Public Class TsType
     End Function
 
     ''' <summary>A type from its name and the numbers written after it (given = whether any were).</summary>
-    Public Shared Function Make(name As String, n As Integer, s As Integer, given As Boolean) As TsType
+    Public Shared Function Make(name As String, n As Integer, s As Integer, given As Boolean, Optional inCast As Boolean = False) As TsType
         name = name.ToLowerInvariant()
         Select Case name
             Case "int", "integer" : Return New TsType("int", 4, 10, 0)
@@ -172,8 +172,9 @@ Public Class TsType
             Case "smalldatetime" : Return New TsType("smalldatetime", 4, 16, 0)
             Case "date" : Return New TsType("date", 3, 10, 0)
             Case "datetime2" : Return New TsType("datetime2", 8, 27, 7)
-            Case "char", "nchar", "binary" : Return New TsType(name, If(given, n, 1))
-            Case "varchar", "nvarchar", "varbinary" : Return New TsType(name, If(given, n, 30))
+            Case "char", "nchar", "binary", "varchar", "nvarchar", "varbinary"
+                ' no length: 30 in CAST and CONVERT, 1 in declarations
+                Return New TsType(name, If(given, n, If(inCast, 30, 1)))
             Case "sysname" : Return New TsType("nvarchar", 128)
             Case "text" : Return New TsType("text", Integer.MaxValue)
             Case "ntext" : Return New TsType("ntext", 1073741823)
@@ -186,7 +187,7 @@ Public Class TsType
     End Function
 
     ''' <summary>A ScriptDom data type reference as a TsType.</summary>
-    Public Shared Function FromReference(r As DataTypeReference) As TsType
+    Public Shared Function FromReference(r As DataTypeReference, Optional inCast As Boolean = False) As TsType
         Dim name = r.Name.BaseIdentifier.Value
         Dim n As Integer = 0, s As Integer = 0, given As Boolean = False
         Dim p = TryCast(r, ParameterizedDataTypeReference)
@@ -199,7 +200,7 @@ Public Class TsType
             End If
             If p.Parameters.Count > 1 Then s = Integer.Parse(p.Parameters(1).Value, CultureInfo.InvariantCulture)
         End If
-        Return Make(name, n, s, given)
+        Return Make(name, n, s, given, inCast)
     End Function
 
     ''' <summary>The contract's column description of this type.</summary>
@@ -241,6 +242,22 @@ Public Module Conv
         "yyyy-MM-dd HH:mm:ss.fff", "yyyy-MM-dd HH:mm:ss.FFFFFFF", "yyyy-MM-dd HH:mm:ss", "yyyy-MM-dd HH:mm", "yyyy-MM-dd",
         "yyyy-MM-ddTHH:mm:ss.FFFFFFF", "yyyy-MM-ddTHH:mm:ss", "yyyyMMdd", "yyyyMMdd HH:mm:ss", "yyyyMMdd HH:mm:ss.fff",
         "MM/dd/yyyy", "M/d/yyyy", "MM/dd/yyyy HH:mm:ss", "M/d/yyyy H:mm:ss", "M/d/yyyy h:mm:ss tt", "MMM d yyyy h:mmtt", "MMM d yyyy"}
+
+    ''' <summary>CONVERT(datetime, text, style) for the styles that fix the order of day and month.</summary>
+    Private Function ParseDateStyle(s As String, style As Integer, ByRef d As Date) As Boolean
+        Dim fmts As String()
+        Select Case style Mod 100
+            Case 1 : fmts = {"MM/dd/yyyy", "M/d/yyyy", "MM/dd/yy", "MM/dd/yyyy HH:mm:ss"}
+            Case 3 : fmts = {"dd/MM/yyyy", "d/M/yyyy", "dd/MM/yy", "dd/MM/yyyy HH:mm:ss", "dd/MM/yyyy HH:mm"}
+            Case 4 : fmts = {"dd.MM.yyyy", "d.M.yyyy", "dd.MM.yy"}
+            Case 5 : fmts = {"dd-MM-yyyy", "d-M-yyyy", "dd-MM-yy"}
+            Case 10 : fmts = {"MM-dd-yyyy", "MM-dd-yy"}
+            Case 11 : fmts = {"yyyy/MM/dd", "yy/MM/dd"}
+            Case 12 : fmts = {"yyyyMMdd", "yyMMdd"}
+            Case Else : Return False
+        End Select
+        Return Date.TryParseExact(s.Trim(), fmts, Inv, DateTimeStyles.AllowWhiteSpaces, d)
+    End Function
 
     Public Function ParseDate(s As String, ByRef d As Date) As Boolean
         Dim t = Regex.Replace(s.Trim(), "\s+", " ")
@@ -343,20 +360,20 @@ Public Module Conv
             Select Case True
                 Case TypeOf value Is Date : d = CDate(value)
                 Case TypeOf value Is String
-                    If Not ParseDate(CStr(value), d) Then Throw ConversionError(value, target)
+                    If Not ParseDateStyle(CStr(value), style, d) AndAlso Not ParseDate(CStr(value), d) Then Throw ConversionError(value, target)
                 Case TypeOf value Is Long, TypeOf value Is Integer, TypeOf value Is Double, TypeOf value Is Decimal
                     d = New Date(1900, 1, 1).AddDays(Convert.ToDouble(value, Inv))
                 Case Else : Throw ConversionError(value, target)
             End Select
             Select Case target.Name
-                Case "date" : Return d.ToString("yyyy-MM-dd", Inv)
+                Case "date" : Return FormatDate(d.Date)
                 Case "smalldatetime"
                     d = New Date(d.Year, d.Month, d.Day, d.Hour, d.Minute, 0).AddMinutes(If(d.Second >= 30, 1, 0))
                     Return FormatDate(d)
                 Case "datetime"
                     ' datetime keeps 1/300 s; milliseconds are enough here
                     Return FormatDate(New Date(d.Ticks - d.Ticks Mod TimeSpan.TicksPerMillisecond))
-                Case Else : Return d.ToString("yyyy-MM-dd HH:mm:ss.fffffff", Inv)
+                Case Else : Return FormatDate(d)
             End Select
         End If
         If target.IsBinary Then
@@ -378,7 +395,8 @@ Public Module Conv
         If target.Length > 0 AndAlso text.Length > target.Length Then
             If store Then
                 If text.TrimEnd(" "c).Length > target.Length Then
-                    Throw New SqlServerError(2628, "String or binary data would be truncated in table, column '" & If(colName, "") & "'. Truncated value: '" & text.Substring(0, target.Length) & "'.")
+                    Dim where = If(colName, "|").Split("|"c)
+                    Throw New SqlServerError(2628, "String or binary data would be truncated in table '" & where(0) & "', column '" & where(1) & "'. Truncated value: '" & text.Substring(0, target.Length) & "'.")
                 End If
             End If
             text = text.Substring(0, target.Length)
@@ -465,7 +483,7 @@ Public Module Conv
                 Else
                     d = Convert.ToDecimal(value, Inv)
                 End If
-                Return Math.Round(d, Math.Min(t.Scale, 28), MidpointRounding.AwayFromZero)
+                Return WithScale(d, Math.Min(t.Scale, 28))
             Case "float" : Return CDbl(ToStorage(value, t))
             Case "real" : Return CSng(CDbl(ToStorage(value, t)))
             Case "datetime", "smalldatetime", "date", "datetime2"
@@ -479,6 +497,14 @@ Public Module Conv
                 If TypeOf value Is String Then Return value
                 Return ValueToText(value, Nothing, 0)
         End Select
+    End Function
+
+    ''' <summary>d rounded to exactly scale digits after the point (20.5 → 20.50 for scale 2).</summary>
+    Public Function WithScale(d As Decimal, scale As Integer) As Decimal
+        d = Math.Round(d, scale, MidpointRounding.AwayFromZero)
+        Dim current = (Decimal.GetBits(d)(3) >> 16) And &HFF
+        If current < scale Then d += New Decimal(0, 0, 0, False, CByte(scale))
+        Return d
     End Function
 
     ''' <summary>The T-SQL type of a client value whose declared type is unknown.</summary>
