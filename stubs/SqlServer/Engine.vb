@@ -12,8 +12,6 @@ Public Class ColumnMeta
     Public Type As TsType
     Public Nullable As Boolean = True
     Public IsIdentity As Boolean
-    ''' <summary>The T-SQL text of the column's DEFAULT, or Nothing.</summary>
-    Public DefaultSql As String
     ''' <summary>The table the column belongs to (for error messages).</summary>
     Public Table As String
 End Class
@@ -43,9 +41,7 @@ Partial Public Class Engine
     Private ReadOnly _db As SqliteConnection
     Friend ReadOnly Tables As New Dictionary(Of String, TableMeta)(StringComparer.OrdinalIgnoreCase)
     Private ReadOnly _procCache As New Dictionary(Of String, ProcedureStatementBody)(StringComparer.OrdinalIgnoreCase)
-    Private ReadOnly _systemProcs As New Dictionary(Of String, ProcedureStatementBody)(StringComparer.OrdinalIgnoreCase)
     Private _rowVersion As Long = Date.UtcNow.Ticks
-    Private ReadOnly _identityInsert As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
 
     ''' <summary>Opens (or creates) the SQLite file; on a new database runs the schema script
     ''' (T-SQL, batches separated by GO lines) when one is given.</summary>
@@ -60,11 +56,10 @@ Partial Public Class Engine
             NonQuery("CREATE TABLE __columns (TABLE_NAME TEXT COLLATE SQLSRV, COLUMN_NAME TEXT COLLATE SQLSRV, ORDINAL_POSITION INT, COLUMN_DEFAULT TEXT, " &
                      "IS_NULLABLE TEXT, DATA_TYPE TEXT COLLATE SQLSRV, CHARACTER_MAXIMUM_LENGTH INT, CHARACTER_OCTET_LENGTH INT, NUMERIC_PRECISION INT, " &
                      "NUMERIC_PRECISION_RADIX INT, NUMERIC_SCALE INT, DATETIME_PRECISION INT, CHARACTER_SET_NAME TEXT, COLLATION_NAME TEXT, " &
-                     "type_text TEXT, is_identity INT, default_tsql TEXT)")
+                     "type_text TEXT, is_identity INT)")
         End If
         CreateSystemViews()
         LoadMetadata()
-        LoadSystemProcedures()
         If isNew AndAlso Not String.IsNullOrEmpty(schemaScriptFile) Then RunScript(File.ReadAllText(schemaScriptFile))
     End Sub
 
@@ -106,7 +101,7 @@ Partial Public Class Engine
                 Dim args As New List(Of ProcArg)
                 If params IsNot Nothing Then
                     For Each p In params
-                        args.Add(New ProcArg With {.Name = p.Name, .ClientValue = p.Value, .IsOutput = p.IsOutput, .Type = TsType.FromColumn(p.Type)})
+                        args.Add(New ProcArg With {.Name = p.Name, .ClientValue = p.Value, .IsOutput = p.IsOutput})
                     Next
                 End If
                 Dim ret = RunProcedure(ProcName(name), args, ctx)
@@ -237,25 +232,24 @@ Partial Public Class Engine
                 End While
             End Using
         End Using
-        Using cmd = Command("SELECT TABLE_NAME, COLUMN_NAME, IS_NULLABLE, type_text, is_identity, default_tsql FROM __columns ORDER BY TABLE_NAME, ORDINAL_POSITION")
+        Using cmd = Command("SELECT TABLE_NAME, COLUMN_NAME, IS_NULLABLE, type_text, is_identity FROM __columns ORDER BY TABLE_NAME, ORDINAL_POSITION")
             Using r = cmd.ExecuteReader()
                 While r.Read()
                     Dim t As TableMeta = Nothing
                     If Not Tables.TryGetValue(r.GetString(0), t) Then Continue While
                     t.Columns.Add(New ColumnMeta With {.Name = r.GetString(1), .Table = t.Name, .Nullable = r.GetString(2) = "YES", .Type = TsType.Parse(r.GetString(3)),
-                                  .IsIdentity = r.GetInt64(4) <> 0, .DefaultSql = If(r.IsDBNull(5), Nothing, r.GetString(5))})
+                                  .IsIdentity = r.GetInt64(4) <> 0})
                 End While
             End Using
         End Using
     End Sub
 
-    ''' <summary>The table (or INFORMATION_SCHEMA / sys view) a schema object name names, or Nothing.</summary>
+    ''' <summary>The table (or INFORMATION_SCHEMA view) a schema object name names, or Nothing.</summary>
     Friend Function FindTable(name As SchemaObjectName) As TableMeta
         Dim schema = name.SchemaIdentifier?.Value
         Dim key = name.BaseIdentifier.Value
-        If schema IsNot Nothing AndAlso (schema.Equals("INFORMATION_SCHEMA", StringComparison.OrdinalIgnoreCase) OrElse schema.Equals("sys", StringComparison.OrdinalIgnoreCase)) Then
+        If schema IsNot Nothing AndAlso schema.Equals("INFORMATION_SCHEMA", StringComparison.OrdinalIgnoreCase) Then
             key = schema.ToUpperInvariant() & "." & key.ToUpperInvariant()
-            If schema.Equals("sys", StringComparison.OrdinalIgnoreCase) Then key = "sys." & name.BaseIdentifier.Value.ToLowerInvariant()
         End If
         Dim t As TableMeta = Nothing
         If Tables.TryGetValue(key, t) Then Return t
@@ -271,17 +265,13 @@ Partial Public Class Engine
         Return t
     End Function
 
-    ''' <summary>The INFORMATION_SCHEMA and sys views the engine answers, as SQLite views.</summary>
+    ''' <summary>The INFORMATION_SCHEMA view the engine answers (for GetSchema("Columns")), as a SQLite view.</summary>
     Private Sub CreateSystemViews()
         NonQuery("CREATE VIEW IF NOT EXISTS ""INFORMATION_SCHEMA.COLUMNS"" AS SELECT '" & DatabaseName & "' AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, " &
                  "TABLE_NAME, COLUMN_NAME, ORDINAL_POSITION, COLUMN_DEFAULT, IS_NULLABLE, DATA_TYPE, CHARACTER_MAXIMUM_LENGTH, CHARACTER_OCTET_LENGTH, " &
                  "NUMERIC_PRECISION, NUMERIC_PRECISION_RADIX, NUMERIC_SCALE, DATETIME_PRECISION, NULL AS CHARACTER_SET_CATALOG, NULL AS CHARACTER_SET_SCHEMA, " &
                  "CHARACTER_SET_NAME, NULL AS COLLATION_CATALOG, NULL AS COLLATION_SCHEMA, COLLATION_NAME, NULL AS DOMAIN_CATALOG, NULL AS DOMAIN_SCHEMA, " &
                  "NULL AS DOMAIN_NAME FROM __columns")
-        NonQuery("CREATE VIEW IF NOT EXISTS ""INFORMATION_SCHEMA.TABLES"" AS SELECT '" & DatabaseName & "' AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, " &
-                 "name AS TABLE_NAME, 'BASE TABLE' AS TABLE_TYPE FROM __objects WHERE type = 'U'")
-        NonQuery("CREATE VIEW IF NOT EXISTS ""sys.objects"" AS SELECT name, id AS object_id, 1 AS schema_id, type, " &
-                 "CASE type WHEN 'U' THEN 'USER_TABLE' ELSE 'SQL_STORED_PROCEDURE' END AS type_desc FROM __objects")
     End Sub
 
     Private Function SystemViews() As List(Of TableMeta)
@@ -298,35 +288,8 @@ Partial Public Class Engine
             cols.Columns.Add(New ColumnMeta With {.Name = c.Item1, .Type = c.Item2,
                              .Nullable = Not {"TABLE_NAME", "COLUMN_NAME", "ORDINAL_POSITION", "DATA_TYPE"}.Contains(c.Item1)})
         Next
-        Dim tabs As New TableMeta With {.Name = "TABLES", .SqliteName = "INFORMATION_SCHEMA.TABLES", .IsSystem = True}
-        For Each c In {"TABLE_CATALOG", "TABLE_SCHEMA", "TABLE_NAME"}
-            tabs.Columns.Add(New ColumnMeta With {.Name = c, .Type = s128})
-        Next
-        tabs.Columns.Add(New ColumnMeta With {.Name = "TABLE_TYPE", .Type = New TsType("varchar", 10)})
-        Dim objs As New TableMeta With {.Name = "objects", .SqliteName = "sys.objects", .IsSystem = True}
-        objs.Columns.Add(New ColumnMeta With {.Name = "name", .Type = s128, .Nullable = False})
-        objs.Columns.Add(New ColumnMeta With {.Name = "object_id", .Type = TsType.Int, .Nullable = False})
-        objs.Columns.Add(New ColumnMeta With {.Name = "schema_id", .Type = TsType.Int, .Nullable = False})
-        objs.Columns.Add(New ColumnMeta With {.Name = "type", .Type = New TsType("char", 2)})
-        objs.Columns.Add(New ColumnMeta With {.Name = "type_desc", .Type = New TsType("nvarchar", 60)})
-        Return New List(Of TableMeta) From {cols, tabs, objs}
+        Return New List(Of TableMeta) From {cols}
     End Function
-
-    ''' <summary>System procedures the client library calls, written in T-SQL over the views above.</summary>
-    Private Sub LoadSystemProcedures()
-        ' GetSchema("Columns") on SQL Server 2008 and later: EXEC sys.sp_columns_managed @Catalog, @Owner, @Table, @Column, 0
-        Dim text = "CREATE PROCEDURE sys.sp_columns_managed @Catalog nvarchar(128) = NULL, @Owner nvarchar(128) = NULL, @Table nvarchar(128) = NULL, " &
-            "@Column nvarchar(128) = NULL, @SchemaType int = 0 AS " &
-            "SELECT TABLE_CATALOG, TABLE_SCHEMA, TABLE_NAME, COLUMN_NAME, ORDINAL_POSITION, COLUMN_DEFAULT, IS_NULLABLE, DATA_TYPE, " &
-            "CHARACTER_MAXIMUM_LENGTH, CHARACTER_OCTET_LENGTH, NUMERIC_PRECISION, NUMERIC_PRECISION_RADIX, NUMERIC_SCALE, DATETIME_PRECISION, " &
-            "CHARACTER_SET_CATALOG, CHARACTER_SET_SCHEMA, CHARACTER_SET_NAME, COLLATION_CATALOG, " &
-            "CAST(0 AS bit) AS IS_SPARSE, CAST(0 AS bit) AS IS_COLUMN_SET, CAST(0 AS bit) AS IS_FILESTREAM " &
-            "FROM INFORMATION_SCHEMA.COLUMNS " &
-            "WHERE (TABLE_CATALOG = @Catalog OR @Catalog IS NULL) AND (TABLE_SCHEMA = @Owner OR @Owner IS NULL) " &
-            "AND (TABLE_NAME = @Table OR @Table IS NULL) AND (COLUMN_NAME = @Column OR @Column IS NULL) " &
-            "ORDER BY TABLE_CATALOG, TABLE_SCHEMA, TABLE_NAME, ORDINAL_POSITION"
-        _systemProcs("sp_columns_managed") = ParseProcedure(text)
-    End Sub
 
     ' ---------------------------------------------------------------- SQLite functions
 

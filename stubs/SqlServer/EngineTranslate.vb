@@ -52,8 +52,6 @@ Public Class OutCol
     Public Nullable As Boolean = True
     Public Sql As String
     Public Alias_ As String
-    ''' <summary>SELECT @v = expr: the variable.</summary>
-    Public AssignTo As String
 End Class
 
 Public Class QueryResult
@@ -91,18 +89,18 @@ Public Class Translator
 
     ' ================================================================ queries
 
-    ''' <summary>A query; forceNames aliases the columns __c1, __c2… (for INSERT … SELECT).</summary>
-    Public Function Query(qe As QueryExpression, parent As Scope, forceNames As Boolean) As QueryResult
+    ''' <summary>A query.</summary>
+    Public Function Query(qe As QueryExpression, parent As Scope) As QueryResult
         Select Case True
             Case TypeOf qe Is QuerySpecification
-                Return Spec(CType(qe, QuerySpecification), parent, forceNames)
+                Return Spec(CType(qe, QuerySpecification), parent)
             Case TypeOf qe Is QueryParenthesisExpression
-                Dim inner = Query(CType(qe, QueryParenthesisExpression).QueryExpression, parent, forceNames)
-                Return WithOrder(inner, qe, forceNames)
+                Dim inner = Query(CType(qe, QueryParenthesisExpression).QueryExpression, parent)
+                Return WithOrder(inner, qe)
             Case TypeOf qe Is BinaryQueryExpression
                 Dim b = CType(qe, BinaryQueryExpression)
-                Dim a = Query(b.FirstQueryExpression, parent, forceNames)
-                Dim c = Query(b.SecondQueryExpression, parent, forceNames)
+                Dim a = Query(b.FirstQueryExpression, parent)
+                Dim c = Query(b.SecondQueryExpression, parent)
                 If a.Columns.Count <> c.Columns.Count Then
                     Throw Err(205, "All queries combined using a UNION, INTERSECT or EXCEPT operator must have an equal number of expressions in their target lists.")
                 End If
@@ -118,14 +116,14 @@ Public Class Translator
                                   .Nullable = a.Columns(i).Nullable OrElse c.Columns(i).Nullable, .Sql = Q(a.Columns(i).Alias_)})
                 Next
                 r.Sql = "SELECT * FROM (" & a.Sql & ")" & op & "SELECT * FROM (" & c.Sql & ")"
-                Return WithOrder(r, qe, forceNames)
+                Return WithOrder(r, qe)
             Case Else
                 Throw Err(50000, "The SQL Server stand-in does not support " & qe.GetType().Name & ".")
         End Select
     End Function
 
     ''' <summary>ORDER BY on a union or parenthesised query: over its output columns.</summary>
-    Private Function WithOrder(r As QueryResult, qe As QueryExpression, forceNames As Boolean) As QueryResult
+    Private Function WithOrder(r As QueryResult, qe As QueryExpression) As QueryResult
         If qe.OrderByClause Is Nothing Then Return r
         Dim parts As New List(Of String)
         For Each o In qe.OrderByClause.OrderByElements
@@ -143,7 +141,7 @@ Public Class Translator
         Return r
     End Function
 
-    Private Function Spec(qs As QuerySpecification, parent As Scope, forceNames As Boolean) As QueryResult
+    Private Function Spec(qs As QuerySpecification, parent As Scope) As QueryResult
         Dim sc As New Scope(parent)
         Dim r As New QueryResult
         Dim sb As New StringBuilder("SELECT ")
@@ -180,22 +178,13 @@ Public Class Translator
                         name = CType(se.Expression, ColumnReferenceExpression).MultiPartIdentifier.Identifiers.Last().Value
                     End If
                     r.Columns.Add(New OutCol With {.Name = name, .Type = x.Type, .Nullable = x.Nullable, .Sql = x.Sql})
-                Case TypeOf el Is SelectSetVariable
-                    Dim sv = CType(el, SelectSetVariable)
-                    Dim v = Eng.GetVar(sv.Variable.Name, Ctx)
-                    Dim x = Expr(sv.Expression, sc)
-                    If sv.AssignmentKind <> AssignmentKind.Equals Then
-                        Dim op = If(sv.AssignmentKind = AssignmentKind.AddEquals, If(v.Type.IsString, "||", "+"), If(sv.AssignmentKind = AssignmentKind.SubtractEquals, "-", If(sv.AssignmentKind = AssignmentKind.MultiplyEquals, "*", "/")))
-                        x = New TExpr("(" & AddParam(v.Value) & " " & op & " " & x.Sql & ")", v.Type)
-                    End If
-                    r.Columns.Add(New OutCol With {.Name = "", .Type = x.Type, .Sql = x.Sql, .AssignTo = sv.Variable.Name})
                 Case Else
                     Throw Err(50000, "The SQL Server stand-in does not support " & el.GetType().Name & ".")
             End Select
         Next
         For Each c In r.Columns
             n += 1
-            c.Alias_ = If(forceNames OrElse c.Name = "", "__c" & n, c.Name)
+            c.Alias_ = If(c.Name = "", "__c" & n, c.Name)
         Next
         sb.Append(String.Join(", ", r.Columns.Select(Function(c) c.Sql & " AS " & Q(c.Alias_))))
         If fromSql IsNot Nothing Then sb.Append(" FROM ").Append(fromSql)
@@ -304,7 +293,7 @@ Public Class Translator
                 Return "(" & TableRef(CType(t, JoinParenthesisTableReference).Join, sc) & ")"
             Case TypeOf t Is QueryDerivedTable
                 Dim d = CType(t, QueryDerivedTable)
-                Dim qr = Query(d.QueryExpression, sc.Parent, False)
+                Dim qr = Query(d.QueryExpression, sc.Parent)
                 Dim s As New Source With {.Exposed = d.Alias.Value}
                 For i = 0 To qr.Columns.Count - 1
                     Dim c = qr.Columns(i)
@@ -498,7 +487,7 @@ Public Class Translator
                 Dim list As String
                 Dim otherType As TsType
                 If ip.Subquery IsNot Nothing Then
-                    Dim qr = Query(ip.Subquery.QueryExpression, sc, False)
+                    Dim qr = Query(ip.Subquery.QueryExpression, sc)
                     If qr.Columns.Count <> 1 Then Throw Err(116, "Only one expression can be specified in the select list when the subquery is not introduced with EXISTS.")
                     otherType = qr.Columns(0).Type
                     list = "(" & qr.Sql & ")"
@@ -519,7 +508,7 @@ Public Class Translator
                 End If
                 Return "(" & lhs & If(ip.NotDefined, " NOT IN ", " IN ") & list & ")"
             Case TypeOf b Is ExistsPredicate
-                Return "(EXISTS (" & Query(CType(b, ExistsPredicate).Subquery.QueryExpression, sc, False).Sql & "))"
+                Return "(EXISTS (" & Query(CType(b, ExistsPredicate).Subquery.QueryExpression, sc).Sql & "))"
             Case TypeOf b Is BooleanTernaryExpression
                 Dim t = CType(b, BooleanTernaryExpression)
                 Dim x = Expr(t.FirstExpression, sc)
@@ -654,7 +643,7 @@ Public Class Translator
                 Dim cmp = Comparable(a, Expr(n.SecondExpression, sc))
                 Return New TExpr("(CASE WHEN " & cmp.A & " = " & cmp.B & " THEN NULL ELSE " & a.Sql & " END)", a.Type)
             Case TypeOf e Is ScalarSubquery
-                Dim qr = Query(CType(e, ScalarSubquery).QueryExpression, sc, False)
+                Dim qr = Query(CType(e, ScalarSubquery).QueryExpression, sc)
                 If qr.Columns.Count <> 1 Then Throw Err(116, "Only one expression can be specified in the select list when the subquery is not introduced with EXISTS.")
                 Return New TExpr("(" & qr.Sql & ")", qr.Columns(0).Type)
             Case Else
