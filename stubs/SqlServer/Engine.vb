@@ -68,7 +68,7 @@ Partial Public Class Engine
     Public Function ExecuteSql(sql As String, params As List(Of SqlParam)) As SqlExecution
         SyncLock _lock
             Dim result As New SqlExecution
-            Dim ctx As New ExecContext(result.Outcomes, New SessionState)
+            Dim ctx As New ExecContext(result.Outcomes)
             Try
                 If params IsNot Nothing Then
                     For Each p In params
@@ -96,7 +96,7 @@ Partial Public Class Engine
     Public Function ExecuteProcedure(name As String, params As List(Of SqlParam)) As SqlExecution
         SyncLock _lock
             Dim result As New SqlExecution
-            Dim ctx As New ExecContext(result.Outcomes, New SessionState)
+            Dim ctx As New ExecContext(result.Outcomes)
             Try
                 Dim args As New List(Of ProcArg)
                 If params IsNot Nothing Then
@@ -336,121 +336,18 @@ Partial Public Class Engine
                                                 Throw Fail(ex)
                                             End Try
                                         End Function, True)
-        _db.CreateFunction("__datediff", Function(part As String, a As Object, b As Object) As Object
-                                             If IsNull(a) OrElse IsNull(b) Then Return DBNull.Value
-                                             Try
-                                                 Return DateDiff(part, AsDate(a), AsDate(b))
-                                             Catch ex As SqlServerError
-                                                 Throw Fail(ex)
-                                             End Try
-                                         End Function, True)
-        _db.CreateFunction("__datepart", Function(part As String, a As Object) As Object
-                                             If IsNull(a) Then Return DBNull.Value
-                                             Try
-                                                 Return DatePart(part, AsDate(a))
-                                             Catch ex As SqlServerError
-                                                 Throw Fail(ex)
-                                             End Try
-                                         End Function, True)
         _db.CreateFunction("__space", Function(n As Object) As Object
                                           If IsNull(n) OrElse Convert.ToInt64(n) < 0 Then Return DBNull.Value
                                           Return New String(" "c, CInt(Convert.ToInt64(n)))
                                       End Function, True)
-        _db.CreateFunction("__replicate", Function(s As Object, n As Object) As Object
-                                              If IsNull(s) OrElse IsNull(n) OrElse Convert.ToInt64(n) < 0 Then Return DBNull.Value
-                                              Return String.Concat(Enumerable.Repeat(AsText(s), CInt(Convert.ToInt64(n))))
-                                          End Function, True)
-        _db.CreateFunction("__len", Function(s As Object) As Object
-                                        If IsNull(s) Then Return DBNull.Value
-                                        If TypeOf s Is Byte() Then Return CLng(CType(s, Byte()).Length)
-                                        Return CLng(AsText(s).TrimEnd(" "c).Length)
-                                    End Function, True)
-        _db.CreateFunction("__upper", Function(s As Object) As Object
-                                          If IsNull(s) Then Return DBNull.Value
-                                          Return AsText(s).ToUpperInvariant()
-                                      End Function, True)
-        _db.CreateFunction("__lower", Function(s As Object) As Object
-                                          If IsNull(s) Then Return DBNull.Value
-                                          Return AsText(s).ToLowerInvariant()
-                                      End Function, True)
-        _db.CreateFunction("__substring", Function(s As Object, start As Object, length As Object) As Object
-                                              If IsNull(s) OrElse IsNull(start) OrElse IsNull(length) Then Return DBNull.Value
-                                              Dim t = AsText(s)
-                                              Dim st = Convert.ToInt64(start), ln = Convert.ToInt64(length)
-                                              If ln < 0 Then Throw Fail(New SqlServerError(537, "Invalid length parameter passed to the LEFT or SUBSTRING function."))
-                                              Dim first = Math.Max(st, 1), last = st + ln - 1
-                                              If last < first OrElse first > t.Length Then Return ""
-                                              last = Math.Min(last, t.Length)
-                                              Return t.Substring(CInt(first - 1), CInt(last - first + 1))
-                                          End Function, True)
-        _db.CreateFunction("__right", Function(s As Object, n As Object) As Object
-                                          If IsNull(s) OrElse IsNull(n) Then Return DBNull.Value
-                                          Dim t = AsText(s), k = CInt(Math.Max(0, Convert.ToInt64(n)))
-                                          Return If(k >= t.Length, t, t.Substring(t.Length - k))
-                                      End Function, True)
-        _db.CreateFunction("__left", Function(s As Object, n As Object) As Object
-                                         If IsNull(s) OrElse IsNull(n) Then Return DBNull.Value
-                                         Dim t = AsText(s), k = CInt(Math.Max(0, Convert.ToInt64(n)))
-                                         Return If(k >= t.Length, t, t.Substring(0, k))
-                                     End Function, True)
-        _db.CreateFunction("__charindex", Function(find As Object, s As Object, start As Object) As Object
-                                              If IsNull(find) OrElse IsNull(s) Then Return DBNull.Value
-                                              Dim t = AsText(s), f = AsText(find)
-                                              Dim st = If(IsNull(start), 1, Math.Max(1, CInt(Convert.ToInt64(start))))
-                                              If f = "" OrElse st > t.Length Then Return 0L
-                                              Return CLng(Globalization.CultureInfo.InvariantCulture.CompareInfo.IndexOf(t, f, st - 1, Globalization.CompareOptions.IgnoreCase) + 1)
-                                          End Function, True)
-        _db.CreateFunction("__replace", Function(s As Object, a As Object, b As Object) As Object
-                                            If IsNull(s) OrElse IsNull(a) OrElse IsNull(b) Then Return DBNull.Value
-                                            If AsText(a) = "" Then Return AsText(s)
-                                            Return Regex.Replace(AsText(s), Regex.Escape(AsText(a)), AsText(b).Replace("$", "$$"), RegexOptions.IgnoreCase)
-                                        End Function, True)
-        _db.CreateFunction("__floor", Function(x As Object) As Object
-                                          If IsNull(x) Then Return DBNull.Value
-                                          If TypeOf x Is Long Then Return x
-                                          Return Math.Floor(Convert.ToDouble(x))
-                                      End Function, True)
-        _db.CreateFunction("__ceiling", Function(x As Object) As Object
-                                            If IsNull(x) Then Return DBNull.Value
-                                            If TypeOf x Is Long Then Return x
-                                            Return Math.Ceiling(Convert.ToDouble(x))
-                                        End Function, True)
-        _db.CreateFunction("__round", Function(x As Object, n As Object) As Object
-                                          If IsNull(x) OrElse IsNull(n) Then Return DBNull.Value
-                                          Dim k = CInt(Convert.ToInt64(n))
-                                          If TypeOf x Is Long Then
-                                              If k >= 0 Then Return x
-                                              Dim f = CLng(Math.Pow(10, -k))
-                                              Return CLng(Math.Round(CDec(CLng(x)) / f, MidpointRounding.AwayFromZero)) * f
-                                          End If
-                                          Dim d = CDec(Convert.ToDouble(x))
-                                          If k >= 0 Then Return CDbl(Math.Round(d, Math.Min(k, 28), MidpointRounding.AwayFromZero))
-                                          Dim p = CDec(Math.Pow(10, -k))
-                                          Return CDbl(Math.Round(d / p, MidpointRounding.AwayFromZero) * p)
-                                      End Function, True)
-        _db.CreateFunction("__power", Function(x As Object, y As Object) As Object
-                                          If IsNull(x) OrElse IsNull(y) Then Return DBNull.Value
-                                          Return Math.Pow(Convert.ToDouble(x), Convert.ToDouble(y))
-                                      End Function, True)
-        _db.CreateFunction("__sqrt", Function(x As Object) As Object
-                                         If IsNull(x) Then Return DBNull.Value
-                                         Return Math.Sqrt(Convert.ToDouble(x))
-                                     End Function, True)
         _db.CreateFunction("__objname", Function(s As Object) As Object
                                             If IsNull(s) Then Return DBNull.Value
                                             Return ProcName(AsText(s))
                                         End Function, True)
-        _db.CreateFunction("__isnumeric", Function(s As Object) As Object
-                                              If IsNull(s) Then Return 0L
-                                              If TypeOf s Is Long OrElse TypeOf s Is Double Then Return 1L
-                                              Dim d As Decimal
-                                              Return If(Decimal.TryParse(AsText(s).Trim(), Globalization.NumberStyles.Float Or Globalization.NumberStyles.AllowThousands Or Globalization.NumberStyles.AllowCurrencySymbol, Inv, d), 1L, 0L)
-                                          End Function, True)
         _db.CreateFunction("__div0", Function(x As Object) As Object
                                          If Not IsNull(x) AndAlso Convert.ToDouble(x) = 0 Then Throw Fail(New SqlServerError(8134, "Divide by zero error encountered."))
                                          Return x
                                      End Function, True)
-        _db.CreateFunction("__newid", Function() Guid.NewGuid().ToString().ToUpperInvariant(), False)
     End Sub
 
     Private Shared Function DatePartName(part As String) As String
@@ -481,41 +378,6 @@ Partial Public Class Engine
             Case "minute" : Return d.AddMinutes(n)
             Case "second" : Return d.AddSeconds(n)
             Case Else : Return d.AddMilliseconds(n)
-        End Select
-    End Function
-
-    Private Shared Function DateDiff(part As String, a As Date, b As Date) As Long
-        Select Case DatePartName(part)
-            Case "year" : Return b.Year - a.Year
-            Case "quarter" : Return (b.Year - a.Year) * 4 + ((b.Month - 1) \ 3 - (a.Month - 1) \ 3)
-            Case "month" : Return (b.Year - a.Year) * 12 + b.Month - a.Month
-            Case "dayofyear", "day", "weekday" : Return CLng((b.Date - a.Date).TotalDays)
-            Case "week"
-                Return CLng((b.Date.AddDays(-CInt(b.DayOfWeek)) - a.Date.AddDays(-CInt(a.DayOfWeek))).TotalDays) \ 7
-            Case "hour" : Return CLng(Math.Floor((Trunc(b, TimeSpan.TicksPerHour) - Trunc(a, TimeSpan.TicksPerHour)).TotalHours))
-            Case "minute" : Return CLng(Math.Floor((Trunc(b, TimeSpan.TicksPerMinute) - Trunc(a, TimeSpan.TicksPerMinute)).TotalMinutes))
-            Case "second" : Return CLng(Math.Floor((Trunc(b, TimeSpan.TicksPerSecond) - Trunc(a, TimeSpan.TicksPerSecond)).TotalSeconds))
-            Case Else : Return CLng((b - a).TotalMilliseconds)
-        End Select
-    End Function
-
-    Private Shared Function Trunc(d As Date, unit As Long) As Date
-        Return New Date(d.Ticks - d.Ticks Mod unit)
-    End Function
-
-    Private Shared Function DatePart(part As String, d As Date) As Long
-        Select Case DatePartName(part)
-            Case "year" : Return d.Year
-            Case "quarter" : Return (d.Month - 1) \ 3 + 1
-            Case "month" : Return d.Month
-            Case "dayofyear" : Return d.DayOfYear
-            Case "day" : Return d.Day
-            Case "week" : Return Globalization.CultureInfo.InvariantCulture.Calendar.GetWeekOfYear(d, Globalization.CalendarWeekRule.FirstDay, DayOfWeek.Sunday)
-            Case "weekday" : Return CInt(d.DayOfWeek) + 1
-            Case "hour" : Return d.Hour
-            Case "minute" : Return d.Minute
-            Case "second" : Return d.Second
-            Case Else : Return d.Millisecond
         End Select
     End Function
 

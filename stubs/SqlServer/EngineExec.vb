@@ -12,25 +12,17 @@ Public Class Variable
     Public Value As Object = DBNull.Value
 End Class
 
-''' <summary>What lasts for one client call: @@IDENTITY, @@ROWCOUNT.</summary>
-Public Class SessionState
-    Public LastIdentity As Object = DBNull.Value
-    Public RowCount As Long
-End Class
-
 ''' <summary>One scope: a batch or a procedure body.</summary>
 Public Class ExecContext
     Public ReadOnly Vars As New Dictionary(Of String, Variable)(StringComparer.OrdinalIgnoreCase)
     Public ReadOnly Outcomes As List(Of SqlOutcome)
-    Public ReadOnly Session As SessionState
     Public NoCount As Boolean
     Public ScopeIdentity As Object = DBNull.Value
     Public Returned As Boolean
     Public ReturnValue As Integer
     Public Line As Integer = 1
-    Public Sub New(outcomes As List(Of SqlOutcome), session As SessionState)
+    Public Sub New(outcomes As List(Of SqlOutcome))
         Me.Outcomes = outcomes
-        Me.Session = session
     End Sub
 End Class
 
@@ -183,7 +175,6 @@ Partial Public Class Engine
                     Next
                     rs.Rows.Add(row)
                 End While
-                ctx.Session.RowCount = rs.Rows.Count
                 ctx.Outcomes.Add(New SqlOutcome With {.Kind = SqlOutcomeKind.ResultSet, .ResultSet = rs, .RowCount = rs.Rows.Count, .NoCount = ctx.NoCount})
             End Using
         End Using
@@ -205,7 +196,6 @@ Partial Public Class Engine
     End Function
 
     Private Sub AddCount(ctx As ExecContext, n As Long)
-        ctx.Session.RowCount = n
         ctx.Outcomes.Add(New SqlOutcome With {.Kind = SqlOutcomeKind.RowCount, .RowCount = n, .NoCount = ctx.NoCount})
     End Sub
 
@@ -281,7 +271,6 @@ Partial Public Class Engine
         End Select
         If ident IsNot Nothing AndAlso Not IsNull(lastIdent) AndAlso count > 0 Then
             ctx.ScopeIdentity = lastIdent
-            ctx.Session.LastIdentity = lastIdent
         End If
         AddCount(ctx, count)
     End Sub
@@ -345,8 +334,8 @@ Partial Public Class Engine
             If cd.IdentityOptions IsNot Nothing Then
                 c.IsIdentity = True
                 c.Nullable = False
-                If cd.IdentityOptions.IdentitySeed IsNot Nothing Then seed = CLng(Evaluate(cd.IdentityOptions.IdentitySeed, TsType.BigInt, New ExecContext(New List(Of SqlOutcome), New SessionState)))
-                If cd.IdentityOptions.IdentityIncrement IsNot Nothing Then incr = CLng(Evaluate(cd.IdentityOptions.IdentityIncrement, TsType.BigInt, New ExecContext(New List(Of SqlOutcome), New SessionState)))
+                If cd.IdentityOptions.IdentitySeed IsNot Nothing Then seed = CLng(Evaluate(cd.IdentityOptions.IdentitySeed, TsType.BigInt, New ExecContext(New List(Of SqlOutcome))))
+                If cd.IdentityOptions.IdentityIncrement IsNot Nothing Then incr = CLng(Evaluate(cd.IdentityOptions.IdentityIncrement, TsType.BigInt, New ExecContext(New List(Of SqlOutcome))))
             End If
             For Each con In cd.Constraints
                 Select Case True
@@ -449,7 +438,7 @@ Partial Public Class Engine
     Friend Function RunProcedure(name As String, args As List(Of ProcArg), caller As ExecContext) As Integer
         Dim body = GetProcedure(name)
         Dim procName = body.ProcedureReference.Name.BaseIdentifier.Value
-        Dim ctx As New ExecContext(caller.Outcomes, caller.Session) With {.NoCount = caller.NoCount}
+        Dim ctx As New ExecContext(caller.Outcomes) With {.NoCount = caller.NoCount}
         Dim used As New HashSet(Of ProcArg)
         Dim position = 0
         Dim bound As New List(Of (Param As ProcedureParameter, Arg As ProcArg))

@@ -546,25 +546,15 @@ Public Class Translator
                 Dim s = If(dot < 0, 0, v.Length - dot - 1)
                 Dim digits = v.Replace(".", "").TrimStart("0"c).Length
                 Return New TExpr(If(dot = v.Length - 1, v & "0", If(dot = 0, "0" & v, v)), New TsType("numeric", 17, Math.Max(digits, s) + If(digits <= s, 1, 0), s), False)
-            Case TypeOf e Is RealLiteral
-                Return New TExpr(CType(e, RealLiteral).Value, TsType.Float, False)
-            Case TypeOf e Is MoneyLiteral
-                Return New TExpr(CType(e, MoneyLiteral).Value.TrimStart("$"c), New TsType("money", 8, 19, 4), False)
             Case TypeOf e Is StringLiteral
                 Dim s = CType(e, StringLiteral)
                 Return New TExpr(Lit(s.Value), New TsType(If(s.IsNational, "nvarchar", "varchar"), Math.Max(1, s.Value.Length)), False)
             Case TypeOf e Is NullLiteral
                 Return New TExpr("NULL", TsType.NullType)
-            Case TypeOf e Is BinaryLiteral
-                Dim hex = CType(e, BinaryLiteral).Value
-                If hex.StartsWith("0x", StringComparison.OrdinalIgnoreCase) Then hex = hex.Substring(2)
-                Return New TExpr("X'" & If(hex.Length Mod 2 = 1, "0", "") & hex & "'", New TsType("varbinary", Math.Max(1, hex.Length \ 2)), False)
             Case TypeOf e Is VariableReference
                 Dim name = CType(e, VariableReference).Name
                 Dim v = Eng.GetVar(name, Ctx)
                 Return New TExpr(AddParam(v.Value), v.Type)
-            Case TypeOf e Is GlobalVariableExpression
-                Return GlobalVar(CType(e, GlobalVariableExpression).Name)
             Case TypeOf e Is ParenthesisExpression
                 Dim x = Expr(CType(e, ParenthesisExpression).Expression, sc)
                 Return New TExpr("(" & x.Sql & ")", x.Type, x.Nullable)
@@ -573,8 +563,7 @@ Public Class Translator
                 Dim x = Expr(u.Expression, sc)
                 Select Case u.UnaryExpressionType
                     Case UnaryExpressionType.Negative : Return New TExpr("(-" & x.Sql & ")", x.Type, x.Nullable)
-                    Case UnaryExpressionType.Positive : Return x
-                    Case Else : Return New TExpr("(~" & x.Sql & ")", x.Type, x.Nullable)
+                    Case Else : Return x
                 End Select
             Case TypeOf e Is BinaryExpression
                 Return Binary(CType(e, BinaryExpression), sc)
@@ -582,26 +571,8 @@ Public Class Translator
                 Dim c = CType(e, CastCall)
                 Dim t = TsType.FromReference(c.DataType, True)
                 Return Cast(Expr(c.Parameter, sc), t, 0)
-            Case TypeOf e Is ConvertCall
-                Dim c = CType(e, ConvertCall)
-                Dim t = TsType.FromReference(c.DataType, True)
-                Dim style = 0
-                If c.Style IsNot Nothing Then style = CInt(CLng(Eng.Evaluate(c.Style, TsType.Int, Ctx)))
-                Return Cast(Expr(c.Parameter, sc), t, style)
             Case TypeOf e Is FunctionCall
                 Return FunctionCall(CType(e, FunctionCall), sc)
-            Case TypeOf e Is LeftFunctionCall
-                Dim ps = CType(e, LeftFunctionCall).Parameters
-                Dim s = Expr(ps(0), sc)
-                Return New TExpr("__left(" & s.Sql & ", " & Expr(ps(1), sc).Sql & ")", StrResult(s.Type))
-            Case TypeOf e Is RightFunctionCall
-                Dim ps = CType(e, RightFunctionCall).Parameters
-                Dim s = Expr(ps(0), sc)
-                Return New TExpr("__right(" & s.Sql & ", " & Expr(ps(1), sc).Sql & ")", StrResult(s.Type))
-            Case TypeOf e Is ParameterlessCall
-                Dim pc = CType(e, ParameterlessCall)
-                If pc.ParameterlessCallType = ParameterlessCallType.CurrentTimestamp Then Return New TExpr("__getdate()", TsType.DateTime, False)
-                Return New TExpr("'dbo'", New TsType("nvarchar", 128), False)
             Case TypeOf e Is SearchedCaseExpression
                 Dim c = CType(e, SearchedCaseExpression)
                 Dim results = c.WhenClauses.Select(Function(w) Expr(w.ThenExpression, sc)).ToList()
@@ -628,20 +599,6 @@ Public Class Translator
                 If elseX IsNot Nothing Then sb.Append(" ELSE ").Append(ConvertTo(elseX, t).Sql)
                 sb.Append(" END)")
                 Return New TExpr(sb.ToString(), t)
-            Case TypeOf e Is IIfCall
-                Dim c = CType(e, IIfCall)
-                Dim a = Expr(c.ThenExpression, sc), b = Expr(c.ElseExpression, sc)
-                Dim t = Dominant(a.Type, b.Type)
-                Return New TExpr("(CASE WHEN " & Bool(c.Predicate, sc) & " THEN " & ConvertTo(a, t).Sql & " ELSE " & ConvertTo(b, t).Sql & " END)", t)
-            Case TypeOf e Is CoalesceExpression
-                Dim xs = CType(e, CoalesceExpression).Expressions.Select(Function(x) Expr(x, sc)).ToList()
-                Dim t = xs.Select(Function(x) x.Type).Aggregate(AddressOf Dominant)
-                Return New TExpr("COALESCE(" & String.Join(", ", xs.Select(Function(x) ConvertTo(x, t).Sql)) & ")", t, xs.All(Function(x) x.Nullable))
-            Case TypeOf e Is NullIfExpression
-                Dim n = CType(e, NullIfExpression)
-                Dim a = Expr(n.FirstExpression, sc)
-                Dim cmp = Comparable(a, Expr(n.SecondExpression, sc))
-                Return New TExpr("(CASE WHEN " & cmp.A & " = " & cmp.B & " THEN NULL ELSE " & a.Sql & " END)", a.Type)
             Case TypeOf e Is ScalarSubquery
                 Dim qr = Query(CType(e, ScalarSubquery).QueryExpression, sc)
                 If qr.Columns.Count <> 1 Then Throw Err(116, "Only one expression can be specified in the select list when the subquery is not introduced with EXISTS.")
@@ -664,18 +621,6 @@ Public Class Translator
 
     Private Function Cast(x As TExpr, t As TsType, style As Integer) As TExpr
         Return New TExpr(CvSql(x, t, style), t, x.Nullable)
-    End Function
-
-    Private Function GlobalVar(name As String) As TExpr
-        Select Case name.ToUpperInvariant()
-            Case "@@IDENTITY" : Return New TExpr(AddParam(Ctx.Session.LastIdentity), TsType.Numeric380)
-            Case "@@ROWCOUNT" : Return New TExpr(AddParam(Ctx.Session.RowCount), TsType.Int, False)
-            Case "@@ERROR", "@@TRANCOUNT" : Return New TExpr("0", TsType.Int, False)
-            Case "@@SPID" : Return New TExpr("51", New TsType("smallint", 2, 5, 0), False)
-            Case "@@VERSION" : Return New TExpr(Lit("Microsoft SQL Server (stand-in over SQLite)"), New TsType("nvarchar", 300), False)
-            Case "@@SERVERNAME" : Return New TExpr(Lit("localhost"), New TsType("nvarchar", 128), False)
-            Case Else : Throw Err(137, "Must declare the scalar variable """ & name & """.")
-        End Select
     End Function
 
     Private Function Binary(b As BinaryExpression, sc As Scope) As TExpr
@@ -728,43 +673,7 @@ Public Class Translator
         Return New TExpr("(" & a.Sql & " " & op & " " & c.Sql & ")", t, nullable)
     End Function
 
-    ''' <summary>A function with OVER (…): ranking functions and aggregates as SQLite window functions.</summary>
-    Private Function WindowCall(f As FunctionCall, sc As Scope) As TExpr
-        Dim name = f.FunctionName.Value.ToLowerInvariant()
-        Dim over = f.OverClause
-        Dim parts As New List(Of String)
-        If over.Partitions IsNot Nothing AndAlso over.Partitions.Count > 0 Then
-            parts.Add("PARTITION BY " & String.Join(", ", over.Partitions.Select(Function(p)
-                                                                                  Dim x = Expr(p, sc)
-                                                                                  Return x.Sql & If(x.Type.IsString, " COLLATE SQLSRV", "")
-                                                                              End Function)))
-        End If
-        If over.OrderByClause IsNot Nothing Then
-            parts.Add("ORDER BY " & String.Join(", ", over.OrderByClause.OrderByElements.Select(Function(o)
-                                                                                                 Dim x = Expr(o.Expression, sc)
-                                                                                                 Return x.Sql & If(x.Type.IsString, " COLLATE SQLSRV", "") & If(o.SortOrder = SortOrder.Descending, " DESC", "")
-                                                                                             End Function)))
-        End If
-        Dim overSql = " OVER (" & String.Join(" ", parts) & ")"
-        Select Case name
-            Case "row_number", "rank", "dense_rank"
-                Return New TExpr(name & "()" & overSql, TsType.BigInt, False)
-            Case "ntile"
-                Return New TExpr("ntile(" & Expr(f.Parameters(0), sc).Sql & ")" & overSql, TsType.BigInt, False)
-            Case "count", "count_big", "sum", "avg", "min", "max"
-                Dim copy As New FunctionCall With {.FunctionName = f.FunctionName, .UniqueRowFilter = f.UniqueRowFilter}
-                For Each p In f.Parameters
-                    copy.Parameters.Add(p)
-                Next
-                Dim x = FunctionCall(copy, sc)
-                Return New TExpr(x.Sql & overSql, x.Type, x.Nullable)
-            Case Else
-                Throw Err(50000, "The SQL Server stand-in does not support " & f.FunctionName.Value & " with OVER.")
-        End Select
-    End Function
-
     Private Function FunctionCall(f As FunctionCall, sc As Scope) As TExpr
-        If f.OverClause IsNot Nothing Then Return WindowCall(f, sc)
         Dim name = f.FunctionName.Value.ToLowerInvariant()
         Dim ps = f.Parameters
         If f.CallTarget IsNot Nothing Then Throw Err(50000, "The SQL Server stand-in does not support " & f.FunctionName.Value & " with a call target.")
@@ -783,8 +692,8 @@ Public Class Translator
                            Throw Err(155, "Invalid datepart.")
                        End Function
         Select Case name
-            Case "count", "count_big"
-                Dim t = If(name = "count", TsType.Int, TsType.BigInt)
+            Case "count"
+                Dim t = TsType.Int
                 Dim cr = If(ps.Count > 0, TryCast(ps(0), ColumnReferenceExpression), Nothing)
                 If cr IsNot Nothing AndAlso cr.ColumnType = ColumnType.Wildcard Then Return New TExpr("count(*)", t, False)
                 need(1)
@@ -819,126 +728,24 @@ Public Class Translator
                 need(1)
                 Dim x = arg(0)
                 Return New TExpr(name & "(" & x.Sql & If(x.Type.IsString, " COLLATE SQLSRV", "") & ")", x.Type)
-            Case "isnull"
-                need(2)
-                Dim a = arg(0), b = arg(1)
-                Dim t = If(a.Type.Name = "null", b.Type, a.Type)
-                Return New TExpr("ifnull(" & a.Sql & ", " & If(b.Type.Name = "null", b.Sql, CvSql(b, t, 0)) & ")", t, b.Nullable)
-            Case "getdate", "sysdatetime", "current_timestamp"
+            Case "getdate"
                 Return New TExpr("__getdate()", TsType.DateTime, False)
-            Case "getutcdate", "sysutcdatetime"
-                Return New TExpr(Lit(FormatDate(Date.UtcNow)), TsType.DateTime, False)
             Case "dateadd"
                 need(3)
                 Dim d = arg(2)
                 Dim t = If(d.Type.IsDate, d.Type, TsType.DateTime)
                 Return New TExpr("__dateadd(" & partName(0) & ", " & arg(1).Sql & ", " & ConvertTo(d, t).Sql & ")", t)
-            Case "datediff"
-                need(3)
-                Return New TExpr("__datediff(" & partName(0) & ", " & ConvertTo(arg(1), TsType.DateTime).Sql & ", " & ConvertTo(arg(2), TsType.DateTime).Sql & ")", TsType.Int)
-            Case "datepart"
-                need(2)
-                Return New TExpr("__datepart(" & partName(0) & ", " & ConvertTo(arg(1), TsType.DateTime).Sql & ")", TsType.Int)
-            Case "year", "month", "day"
-                need(1)
-                Return New TExpr("__datepart('" & name & "', " & ConvertTo(arg(0), TsType.DateTime).Sql & ")", TsType.Int)
             Case "space"
                 need(1)
                 Dim x = arg(0)
                 Dim len = 8000
                 If TypeOf ps(0) Is IntegerLiteral Then len = Math.Max(1, Integer.Parse(CType(ps(0), IntegerLiteral).Value))
                 Return New TExpr("__space(" & x.Sql & ")", New TsType("varchar", len))
-            Case "replicate"
-                need(2)
-                Return New TExpr("__replicate(" & arg(0).Sql & ", " & arg(1).Sql & ")", StrResult(New TsType(If(arg(0).Type.IsUnicode, "nvarchar", "varchar"), If(arg(0).Type.IsUnicode, 4000, 8000))))
-            Case "len"
-                need(1)
-                Return New TExpr("__len(" & AsText(arg(0)) & ")", TsType.Int)
-            Case "datalength"
-                need(1)
-                Dim x = arg(0)
-                If x.Type.IsUnicode Then Return New TExpr("(length(" & x.Sql & ") * 2)", TsType.Int)
-                Return New TExpr("length(CAST(" & x.Sql & " AS BLOB))", TsType.Int)
-            Case "substring"
-                need(3)
-                Dim s = arg(0)
-                Return New TExpr("__substring(" & AsText(s) & ", " & arg(1).Sql & ", " & arg(2).Sql & ")", StrResult(s.Type))
-            Case "ltrim", "rtrim", "trim"
-                need(1)
-                Dim s = arg(0)
-                Return New TExpr(name & "(" & AsText(s) & ", ' ')", StrResult(s.Type))
-            Case "upper", "lower"
-                need(1)
-                Dim s = arg(0)
-                Return New TExpr("__" & name & "(" & AsText(s) & ")", StrResult(s.Type))
-            Case "replace"
-                need(3)
-                Dim s = arg(0)
-                Return New TExpr("__replace(" & AsText(s) & ", " & AsText(arg(1)) & ", " & AsText(arg(2)) & ")", New TsType(If(s.Type.IsUnicode, "nvarchar", "varchar"), If(s.Type.IsUnicode, 4000, 8000)))
-            Case "charindex"
-                need(2)
-                Return New TExpr("__charindex(" & AsText(arg(0)) & ", " & AsText(arg(1)) & ", " & If(ps.Count > 2, arg(2).Sql, "NULL") & ")", TsType.Int)
-            Case "left", "right"
-                need(2)
-                Dim s = arg(0)
-                Return New TExpr("__" & name & "(" & AsText(s) & ", " & arg(1).Sql & ")", StrResult(s.Type))
-            Case "concat"
-                Return New TExpr("(" & String.Join(" || ", ps.Select(Function(p) "ifnull(" & AsText(Expr(p, sc)) & ", '')")) & ")", New TsType("nvarchar", 4000), False)
-            Case "abs"
-                need(1)
-                Dim x = arg(0)
-                Return New TExpr("abs(" & x.Sql & ")", x.Type)
-            Case "round"
-                need(2)
-                Dim x = arg(0)
-                Return New TExpr("__round(" & x.Sql & ", " & arg(1).Sql & ")", If(x.Type.IsInteger, TsType.Int, x.Type))
-            Case "floor", "ceiling"
-                need(1)
-                Dim x = arg(0)
-                Dim t = If(x.Type.IsExact AndAlso Not x.Type.Name.EndsWith("money"), New TsType("decimal", 17, x.Type.Precision, 0), x.Type)
-                Return New TExpr("__" & name & "(" & x.Sql & ")", t)
-            Case "power"
-                need(2)
-                Return New TExpr("__power(" & arg(0).Sql & ", " & arg(1).Sql & ")", If(arg(0).Type.IsApprox, TsType.Float, arg(0).Type))
-            Case "sqrt"
-                need(1)
-                Return New TExpr("__sqrt(" & arg(0).Sql & ")", TsType.Float)
-            Case "sign"
-                need(1)
-                Dim x = arg(0)
-                Return New TExpr("(CASE WHEN " & x.Sql & " > 0 THEN 1 WHEN " & x.Sql & " < 0 THEN -1 WHEN " & x.Sql & " = 0 THEN 0 END)", x.Type)
             Case "ident_current"
                 need(1)
                 Return New TExpr("(SELECT CASE WHEN ident_col IS NULL THEN NULL ELSE COALESCE(ident_current, ident_seed) END FROM __objects WHERE type = 'U' AND name = __objname(" & AsText(arg(0)) & "))", TsType.Numeric380)
-            Case "ident_seed", "ident_incr"
-                need(1)
-                Return New TExpr("(SELECT " & name.Replace("ident_", "ident_") & " FROM __objects WHERE type = 'U' AND name = __objname(" & AsText(arg(0)) & "))", TsType.Numeric380)
             Case "scope_identity"
                 Return New TExpr(AddParam(Ctx.ScopeIdentity), TsType.Numeric380)
-            Case "object_id"
-                need(1)
-                Return New TExpr("(SELECT id FROM __objects WHERE name = __objname(" & AsText(arg(0)) & ")" &
-                                 If(ps.Count > 1, " AND type = trim(" & AsText(arg(1)) & ")", "") & ")", TsType.Int)
-            Case "object_name"
-                need(1)
-                Return New TExpr("(SELECT name FROM __objects WHERE id = " & arg(0).Sql & ")", New TsType("nvarchar", 128))
-            Case "db_name"
-                Return New TExpr(Lit(Engine.DatabaseName), New TsType("nvarchar", 128))
-            Case "schema_name", "user_name", "suser_sname"
-                Return New TExpr(Lit("dbo"), New TsType("nvarchar", 128))
-            Case "newid"
-                Return New TExpr("__newid()", New TsType("uniqueidentifier", 16), False)
-            Case "isnumeric"
-                need(1)
-                Return New TExpr("__isnumeric(" & arg(0).Sql & ")", TsType.Int, False)
-            Case "columnproperty"
-                ' no sparse, column-set or filestream columns here
-                Return New TExpr("0", TsType.Int)
-            Case "str"
-                need(1)
-                Dim len = If(ps.Count > 1, arg(1).Sql, "10")
-                Dim dec = If(ps.Count > 2, arg(2).Sql, "0")
-                Return New TExpr("printf('%*.*f', " & len & ", " & dec & ", " & arg(0).Sql & ")", New TsType("varchar", 8000))
             Case Else
                 Throw Err(195, "'" & f.FunctionName.Value & "' is not a recognized built-in function name.")
         End Select
