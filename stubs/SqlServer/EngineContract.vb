@@ -5,9 +5,8 @@
 ''' <summary>A column of a result set, or the declared type of a parameter.</summary>
 Public Class SqlColumn
     Public Name As String = ""
-    ''' <summary>Lower-case T-SQL type name: int, bigint, smallint, tinyint, bit, decimal,
-    ''' numeric, money, float, real, datetime, smalldatetime, date, char, varchar, nchar,
-    ''' nvarchar, text, ntext, image, binary, varbinary, timestamp, uniqueidentifier.</summary>
+    ''' <summary>Lower-case T-SQL type name; the TDS layer carries int, bigint, smallint, tinyint,
+    ''' decimal, numeric, datetime, char, varchar, nvarchar, text, binary and timestamp.</summary>
     Public TypeName As String = "nvarchar"
     ''' <summary>Characters for the character types, bytes for the binary ones, -1 for (max).</summary>
     Public MaxLength As Integer = 4000
@@ -17,7 +16,7 @@ Public Class SqlColumn
 End Class
 
 ''' <summary>Rows hold DBNull.Value for NULL, else a value of the column's .NET type
-''' (Integer, Long, Short, Byte, Boolean, Decimal, Double, Single, DateTime, String, Byte(), Guid).</summary>
+''' (Integer, Long, Short, Byte, Decimal, DateTime, String, Byte()).</summary>
 Public Class SqlResultSet
     Public Columns As New List(Of SqlColumn)
     Public Rows As New List(Of Object())

@@ -57,35 +57,10 @@ Friend Class TdsReader
         Return v
     End Function
 
-    Public Function ReadUInt32() As UInteger
-        Need(4)
-        Dim v = BitConverter.ToUInt32(_data, Position)
-        Position += 4
-        Return v
-    End Function
-
-    Public Function ReadInt64() As Long
-        Need(8)
-        Dim v = BitConverter.ToInt64(_data, Position)
-        Position += 8
-        Return v
-    End Function
-
     Public Function ReadUInt64() As ULong
         Need(8)
         Dim v = BitConverter.ToUInt64(_data, Position)
         Position += 8
-        Return v
-    End Function
-
-    ''' <summary>An unsigned little-endian integer of 1 to 8 bytes.</summary>
-    Public Function ReadUnsigned(count As Integer) As ULong
-        Need(count)
-        Dim v As ULong = 0
-        For i = count - 1 To 0 Step -1
-            v = (v << 8) Or _data(Position + i)
-        Next
-        Position += count
         Return v
     End Function
 
@@ -99,11 +74,6 @@ Friend Class TdsReader
     ''' <summary>B_VARCHAR: a byte of length in characters, then UCS-2.</summary>
     Public Function ReadBVarChar() As String
         Return ReadUnicode(ReadByte())
-    End Function
-
-    ''' <summary>US_VARCHAR: two bytes of length in characters, then UCS-2.</summary>
-    Public Function ReadUSVarChar() As String
-        Return ReadUnicode(ReadUInt16())
     End Function
 
     ''' <summary>Skips ALL_HEADERS (TDS 7.2 and later; its first four bytes give its whole length).</summary>

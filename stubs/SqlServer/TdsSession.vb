@@ -249,7 +249,7 @@ Friend Class TdsSession
             End If
 
             Dim failedAt = execution.Outcomes.FindIndex(Function(o) o.Kind = SqlOutcomeKind.Error)
-            Dim unreported = WriteOutcomes(w, execution, TdsWriter.TokenDoneInProc, procName)
+            WriteOutcomes(w, execution, TdsWriter.TokenDoneInProc, procName)
             w.ReturnStatus(If(execution.ReturnStatus, 0))
             For Each output In execution.OutputParams
                 Dim i = params.FindIndex(Function(p) String.Equals(p.Name, output.Name, StringComparison.OrdinalIgnoreCase))
@@ -259,8 +259,7 @@ Friend Class TdsSession
             Next
             Dim doneStatus = TdsWriter.DoneMore
             If failedAt >= 0 Then doneStatus = doneStatus Or TdsWriter.DoneError
-            If unreported.HasValue Then doneStatus = doneStatus Or TdsWriter.DoneCount
-            w.Done(TdsWriter.TokenDoneProc, doneStatus, TdsWriter.CmdExecute, If(unreported, 0L))
+            w.Done(TdsWriter.TokenDoneProc, doneStatus, TdsWriter.CmdExecute, 0)
         Loop
         If Not w.MakeLastDoneFinal() Then w.Done(TdsWriter.TokenDone, TdsWriter.DoneFinal, 0, 0)
         Return w.ToArray()
@@ -288,10 +287,8 @@ Friend Class TdsSession
 
     ''' <summary>Writes the outcomes in order: result sets (COLMETADATA, ROW..., DONE), row counts
     ''' (DONE with the count unless NOCOUNT) and an error (ERROR, DONE with the error bit), every
-    ''' DONE with the "more" bit. Returns the rows changed under NOCOUNT (Nothing when none ran),
-    ''' which the DONEPROC of an RPC reports so that the caller still sees the rows affected.</summary>
-    Private Function WriteOutcomes(w As TdsWriter, execution As SqlExecution, doneToken As Byte, procName As String) As Long?
-        Dim unreported As Long? = Nothing
+    ''' DONE with the "more" bit.</summary>
+    Private Sub WriteOutcomes(w As TdsWriter, execution As SqlExecution, doneToken As Byte, procName As String)
         For Each o In execution.Outcomes
             Select Case o.Kind
                 Case SqlOutcomeKind.ResultSet
@@ -312,20 +309,14 @@ Friend Class TdsSession
                     Next
                     w.Done(doneToken, TdsWriter.DoneMore Or If(o.NoCount, 0, TdsWriter.DoneCount), TdsWriter.CmdSelect, rs.Rows.Count)
                 Case SqlOutcomeKind.RowCount
-                    If o.NoCount Then
-                        unreported = If(unreported, 0L) + o.RowCount
-                        w.Done(doneToken, TdsWriter.DoneMore, TdsWriter.CmdUpdate, 0)
-                    Else
-                        w.Done(doneToken, TdsWriter.DoneMore Or TdsWriter.DoneCount, TdsWriter.CmdUpdate, o.RowCount)
-                    End If
+                    w.Done(doneToken, TdsWriter.DoneMore Or If(o.NoCount, 0, TdsWriter.DoneCount), TdsWriter.CmdUpdate, If(o.NoCount, 0, o.RowCount))
                 Case SqlOutcomeKind.Error
                     w.Message(True, o.ErrorNumber, o.ErrorState, o.ErrorSeverity, o.ErrorMessage, _serverName, procName, o.ErrorLine)
                     w.Done(doneToken, TdsWriter.DoneMore Or TdsWriter.DoneError, 0, 0)
                     Exit For
             End Select
         Next
-        Return unreported
-    End Function
+    End Sub
 
     Private Function ErrorAnswer(number As Integer, text As String) As Byte()
         Dim w As New TdsWriter()

@@ -1,7 +1,8 @@
 ' Stand-in for Microsoft SQL Server (see Program.vb): TDS TYPE_INFO and values. Maps the
-' engine's T-SQL column types to the types on the wire (always the nullable forms: INTN,
-' BITN, DECIMALN, FLTN, MONEYN, DATETIMN, ...), writes values in them, and reads the
-' parameter types and values that System.Data.SqlClient sends in RPC calls.
+' engine's T-SQL column types to the types on the wire (the nullable forms INTN, DECIMALN,
+' DATETIMN, ...; INT4 and DATETIME for columns without NULLs), writes values in them, and reads
+' the parameter types and values that System.Data.SqlClient sends in RPC calls. The types are
+' those of the schema's columns and parameters and of the GetSchema query's result.
 Imports System.Data.SqlTypes
 Imports System.Globalization
 Imports System.Numerics
@@ -9,38 +10,28 @@ Imports System.Text
 
 Friend Enum TdsKind
     Int
-    Bit
     Dec
-    Flt
-    Money
     DateTime
-    [Date]
-    Time
-    DateTime2
-    DateTimeOffset
     Ansi
     Unicode
     Binary
-    Guid
 End Enum
 
 Friend Class TdsType
     Public Token As Byte
     Public Kind As TdsKind
     ''' <summary>Fixed types: bytes of the value. Character and binary types: the most bytes
-    ''' (&amp;HFFFF for the (max) types sent as PLP). text/ntext/image: the four-byte maximum.</summary>
+    ''' (&amp;HFFFF for the (max) types sent as PLP). text: the four-byte maximum.</summary>
     Public Size As Integer
     Public Precision As Byte
     Public Scale As Byte
     Public IsPlp As Boolean
-    ''' <summary>text, ntext, image.</summary>
+    ''' <summary>text.</summary>
     Public IsLong As Boolean
-    ''' <summary>Fixed-length token (INT4, FLT8, ...): the value has no length byte.</summary>
+    ''' <summary>Fixed-length token (INT4, DATETIME, ...): the value has no length byte.</summary>
     Public IsFixed As Boolean
     Public UserType As Integer
     Public TypeName As String = ""
-
-    Private Shared ReadOnly SqlBaseDate As New Date(1900, 1, 1)
 
     Private Shared Function Make(token As Byte, kind As TdsKind, size As Integer, typeName As String) As TdsType
         Return New TdsType With {.Token = token, .Kind = kind, .Size = size, .TypeName = typeName}
@@ -55,7 +46,6 @@ Friend Class TdsType
             Case "bigint" : Return Make(&H26, TdsKind.Int, 8, name)
             Case "smallint" : Return Make(&H26, TdsKind.Int, 2, name)
             Case "tinyint" : Return Make(&H26, TdsKind.Int, 1, name)
-            Case "bit" : Return Make(&H68, TdsKind.Bit, 1, name)
             Case "decimal", "numeric"
                 Dim t = Make(If(name = "decimal", CByte(&H6A), CByte(&H6C)), TdsKind.Dec, 0, name)
                 t.Precision = If(col.Precision = 0, CByte(18), col.Precision)
@@ -63,38 +53,15 @@ Friend Class TdsType
                 If t.Scale > t.Precision Then t.Precision = t.Scale
                 t.Size = DecimalLength(t.Precision)
                 Return t
-            Case "float" : Return Make(&H6D, TdsKind.Flt, 8, name)
-            Case "real" : Return Make(&H6D, TdsKind.Flt, 4, name)
-            Case "money" : Return Make(&H6E, TdsKind.Money, 8, name)
-            Case "smallmoney" : Return Make(&H6E, TdsKind.Money, 4, name)
             Case "datetime" : Return Make(&H6F, TdsKind.DateTime, 8, name)
-            Case "smalldatetime" : Return Make(&H6F, TdsKind.DateTime, 4, name)
-            Case "date" : Return Make(&H28, TdsKind.Date, 3, name)
-            Case "time"
-                Dim t = Make(&H29, TdsKind.Time, 5, name)
-                t.Scale = 7
-                Return t
-            Case "datetime2"
-                Dim t = Make(&H2A, TdsKind.DateTime2, 8, name)
-                t.Scale = 7
-                Return t
-            Case "uniqueidentifier" : Return Make(&H24, TdsKind.Guid, 16, name)
-            Case "timestamp", "rowversion"
+            Case "timestamp"
                 Dim t = Make(&HAD, TdsKind.Binary, 8, "timestamp")
                 t.UserType = 80
                 Return t
             Case "text" : Return LongType(&H23, TdsKind.Ansi, name)
-            Case "ntext" : Return LongType(&H63, TdsKind.Unicode, name)
-            Case "image" : Return LongType(&H22, TdsKind.Binary, name)
             Case "char", "varchar"
                 If len <= 0 OrElse len > 8000 Then Return MaxType(&HA7, TdsKind.Ansi, "varchar")
                 Return Make(If(name = "char", CByte(&HAF), CByte(&HA7)), TdsKind.Ansi, len, name)
-            Case "binary", "varbinary"
-                If len <= 0 OrElse len > 8000 Then Return MaxType(&HA5, TdsKind.Binary, "varbinary")
-                Return Make(If(name = "binary", CByte(&HAD), CByte(&HA5)), TdsKind.Binary, len, name)
-            Case "nchar"
-                If len <= 0 OrElse len > 4000 Then Return MaxType(&HE7, TdsKind.Unicode, "nvarchar")
-                Return Make(&HEF, TdsKind.Unicode, len * 2, name)
             Case Else ' nvarchar, and anything else as text
                 If len <= 0 OrElse len > 4000 Then Return MaxType(&HE7, TdsKind.Unicode, "nvarchar")
                 Return Make(&HE7, TdsKind.Unicode, len * 2, "nvarchar")
@@ -102,16 +69,13 @@ Friend Class TdsType
     End Function
 
     ''' <summary>The type for a column that holds no NULL: SqlClient reads a column whose
-    ''' nullable flag is off in the fixed-length form (INT4, FLT8, DATETIME, ...), as SQL
+    ''' nullable flag is off in the fixed-length form (INT4, DATETIME, ...), as SQL
     ''' Server sends it; the other types stay as they are.</summary>
     Public Function NotNullable() As TdsType
         Dim fixedToken As Integer = 0
         Select Case Kind
             Case TdsKind.Int : fixedToken = If(Size = 1, &H30, If(Size = 2, &H34, If(Size = 4, &H38, &H7F)))
-            Case TdsKind.Bit : fixedToken = &H32
-            Case TdsKind.Flt : fixedToken = If(Size = 4, &H3B, &H3E)
-            Case TdsKind.Money : fixedToken = If(Size = 4, &H7A, &H3C)
-            Case TdsKind.DateTime : fixedToken = If(Size = 4, &H3A, &H3D)
+            Case TdsKind.DateTime : fixedToken = &H3D
         End Select
         If fixedToken <> 0 Then
             Token = CByte(fixedToken)
@@ -121,7 +85,7 @@ Friend Class TdsType
     End Function
 
     Private Shared Function LongType(token As Byte, kind As TdsKind, name As String) As TdsType
-        Dim t = Make(token, kind, If(token = &H63, &H7FFFFFFE, &H7FFFFFFF), name)
+        Dim t = Make(token, kind, &H7FFFFFFF, name)
         t.IsLong = True
         Return t
     End Function
@@ -153,59 +117,25 @@ Friend Class TdsType
             Case &H26 ' INTN
                 Dim len = r.ReadByte()
                 t = Make(token, TdsKind.Int, len, If(len = 1, "tinyint", If(len = 2, "smallint", If(len = 8, "bigint", "int"))))
-            Case &H30 : t = Fixed(token, TdsKind.Int, 1, "tinyint")
-            Case &H34 : t = Fixed(token, TdsKind.Int, 2, "smallint")
-            Case &H38 : t = Fixed(token, TdsKind.Int, 4, "int")
-            Case &H7F : t = Fixed(token, TdsKind.Int, 8, "bigint")
-            Case &H68 ' BITN
-                t = Make(token, TdsKind.Bit, r.ReadByte(), "bit")
-            Case &H32 : t = Fixed(token, TdsKind.Bit, 1, "bit")
             Case &H6A, &H6C ' DECIMALN, NUMERICN
                 t = Make(token, TdsKind.Dec, r.ReadByte(), "decimal")
                 t.Precision = r.ReadByte()
                 t.Scale = r.ReadByte()
-            Case &H6D ' FLTN
-                Dim len = r.ReadByte()
-                t = Make(token, TdsKind.Flt, len, If(len = 4, "real", "float"))
-            Case &H3B : t = Fixed(token, TdsKind.Flt, 4, "real")
-            Case &H3E : t = Fixed(token, TdsKind.Flt, 8, "float")
-            Case &H6E ' MONEYN
-                Dim len = r.ReadByte()
-                t = Make(token, TdsKind.Money, len, If(len = 4, "smallmoney", "money"))
-            Case &H3C : t = Fixed(token, TdsKind.Money, 8, "money")
-            Case &H7A : t = Fixed(token, TdsKind.Money, 4, "smallmoney")
             Case &H6F ' DATETIMN
-                Dim len = r.ReadByte()
-                t = Make(token, TdsKind.DateTime, len, If(len = 4, "smalldatetime", "datetime"))
-            Case &H3D : t = Fixed(token, TdsKind.DateTime, 8, "datetime")
-            Case &H3A : t = Fixed(token, TdsKind.DateTime, 4, "smalldatetime")
-            Case &H28 : t = Make(token, TdsKind.Date, 3, "date")
-            Case &H29, &H2A, &H2B ' TIMEN, DATETIME2N, DATETIMEOFFSETN
-                Dim kind = If(token = &H29, TdsKind.Time, If(token = &H2A, TdsKind.DateTime2, TdsKind.DateTimeOffset))
-                t = Make(token, kind, 0, If(token = &H29, "time", If(token = &H2A, "datetime2", "datetimeoffset")))
-                t.Scale = r.ReadByte()
-            Case &H24 ' GUID
-                t = Make(token, TdsKind.Guid, r.ReadByte(), "uniqueidentifier")
-            Case &HA7, &HAF, &HE7, &HEF, &HA5, &HAD ' BIGVARCHR, BIGCHAR, NVARCHAR, NCHAR, BIGVARBIN, BIGBINARY
-                Dim kind = If(token = &HA7 OrElse token = &HAF, TdsKind.Ansi, If(token = &HE7 OrElse token = &HEF, TdsKind.Unicode, TdsKind.Binary))
-                Dim name = If(token = &HA7, "varchar", If(token = &HAF, "char", If(token = &HE7, "nvarchar", If(token = &HEF, "nchar", If(token = &HA5, "varbinary", "binary")))))
+                t = Make(token, TdsKind.DateTime, r.ReadByte(), "datetime")
+            Case &HA7, &HAF, &HE7, &HAD ' BIGVARCHR, BIGCHAR, NVARCHAR, BIGBINARY
+                Dim kind = If(token = &HA7 OrElse token = &HAF, TdsKind.Ansi, If(token = &HE7, TdsKind.Unicode, TdsKind.Binary))
+                Dim name = If(token = &HA7, "varchar", If(token = &HAF, "char", If(token = &HE7, "nvarchar", "binary")))
                 t = Make(token, kind, r.ReadUInt16(), name)
                 t.IsPlp = (t.Size = &HFFFF)
                 If t.HasCollation Then r.ReadBytes(5)
-            Case &H23, &H63, &H22 ' TEXT, NTEXT, IMAGE
-                t = Make(token, If(token = &H23, TdsKind.Ansi, If(token = &H63, TdsKind.Unicode, TdsKind.Binary)), r.ReadInt32(),
-                         If(token = &H23, "text", If(token = &H63, "ntext", "image")))
+            Case &H23 ' TEXT
+                t = Make(token, TdsKind.Ansi, r.ReadInt32(), "text")
                 t.IsLong = True
-                If t.HasCollation Then r.ReadBytes(5)
+                r.ReadBytes(5)
             Case Else
                 Throw New NotSupportedException("TDS parameter type 0x" & token.ToString("X2") & " is not supported")
         End Select
-        Return t
-    End Function
-
-    Private Shared Function Fixed(token As Byte, kind As TdsKind, size As Integer, name As String) As TdsType
-        Dim t = Make(token, kind, size, name)
-        t.IsFixed = True
         Return t
     End Function
 
@@ -223,19 +153,16 @@ Friend Class TdsType
         Return c
     End Function
 
-    ''' <summary>TYPE_INFO; text/ntext/image in COLMETADATA carry a table name.</summary>
+    ''' <summary>TYPE_INFO; text in COLMETADATA carries a table name.</summary>
     Public Sub WriteInfo(w As TdsWriter, inColMetadata As Boolean)
         w.WriteByte(Token)
         If IsFixed Then Return
         Select Case Kind
-            Case TdsKind.Int, TdsKind.Bit, TdsKind.Flt, TdsKind.Money, TdsKind.DateTime, TdsKind.Guid
+            Case TdsKind.Int, TdsKind.DateTime
                 w.WriteByte(Size)
             Case TdsKind.Dec
                 w.WriteByte(Size)
                 w.WriteByte(Precision)
-                w.WriteByte(Scale)
-            Case TdsKind.Date
-            Case TdsKind.Time, TdsKind.DateTime2, TdsKind.DateTimeOffset
                 w.WriteByte(Scale)
             Case Else ' character and binary
                 If IsLong Then
@@ -272,59 +199,14 @@ Friend Class TdsType
                 For i = 0 To Size - 1
                     w.WriteByte(b(i))
                 Next
-            Case TdsKind.Bit
-                If Not IsFixed Then w.WriteByte(1)
-                w.WriteByte(If(ToBool(value), 1, 0))
             Case TdsKind.Dec
                 WriteDecimal(w, Convert.ToDecimal(value, CultureInfo.InvariantCulture))
-            Case TdsKind.Flt
-                If Not IsFixed Then w.WriteByte(Size)
-                If Size = 4 Then
-                    w.WriteBytes(BitConverter.GetBytes(Convert.ToSingle(value, CultureInfo.InvariantCulture)))
-                Else
-                    w.WriteBytes(BitConverter.GetBytes(Convert.ToDouble(value, CultureInfo.InvariantCulture)))
-                End If
-            Case TdsKind.Money
-                Dim m = CLng(Decimal.Round(Convert.ToDecimal(value, CultureInfo.InvariantCulture) * 10000D, MidpointRounding.AwayFromZero))
-                If Not IsFixed Then w.WriteByte(Size)
-                If Size = 4 Then
-                    w.WriteInt32(CInt(m))
-                Else
-                    w.WriteInt32(CInt(m >> 32))
-                    w.WriteUInt32(CUInt(m And &HFFFFFFFFL))
-                End If
             Case TdsKind.DateTime
                 Dim d = ToDate(value)
                 If Not IsFixed Then w.WriteByte(Size)
-                If Size = 4 Then
-                    Dim minutes = CInt(Math.Round(d.TimeOfDay.TotalSeconds / 60.0, MidpointRounding.AwayFromZero))
-                    Dim days = CInt((d.Date - SqlBaseDate).TotalDays)
-                    If minutes >= 1440 Then
-                        minutes -= 1440
-                        days += 1
-                    End If
-                    w.WriteUInt16(days)
-                    w.WriteUInt16(minutes)
-                Else
-                    Dim s As New SqlDateTime(d)
-                    w.WriteInt32(s.DayTicks)
-                    w.WriteInt32(s.TimeTicks)
-                End If
-            Case TdsKind.Date
-                w.WriteByte(3)
-                w.WriteUnsigned(CULng(ToDate(value).Date.Ticks \ TimeSpan.TicksPerDay), 3)
-            Case TdsKind.Time
-                Dim ts = If(TypeOf value Is TimeSpan, DirectCast(value, TimeSpan), ToDate(value).TimeOfDay)
-                w.WriteByte(5)
-                w.WriteUnsigned(CULng(ts.Ticks), 5)
-            Case TdsKind.DateTime2
-                Dim d = ToDate(value)
-                w.WriteByte(8)
-                w.WriteUnsigned(CULng(d.TimeOfDay.Ticks), 5)
-                w.WriteUnsigned(CULng(d.Date.Ticks \ TimeSpan.TicksPerDay), 3)
-            Case TdsKind.Guid
-                w.WriteByte(16)
-                w.WriteBytes(ToGuid(value).ToByteArray())
+                Dim s As New SqlDateTime(d)
+                w.WriteInt32(s.DayTicks)
+                w.WriteInt32(s.TimeTicks)
             Case Else
                 Dim bytes = ToBytes(value)
                 If IsPlp Then
@@ -372,7 +254,6 @@ Friend Class TdsType
             value = If(Kind = TdsKind.Unicode, Encoding.Unicode.GetString(b), TdsWriter.Ansi.GetString(b))
         End If
         If Kind = TdsKind.Binary Then
-            If TypeOf value Is Guid Then Return DirectCast(value, Guid).ToByteArray()
             If TypeOf value Is Long OrElse TypeOf value Is Integer Then
                 Dim b = BitConverter.GetBytes(Convert.ToInt64(value))
                 Array.Reverse(b)
@@ -389,31 +270,14 @@ Friend Class TdsType
         Return If(Kind = TdsKind.Unicode, Encoding.Unicode.GetBytes(s), TdsWriter.Ansi.GetBytes(s))
     End Function
 
-    Private Shared Function ToBool(value As Object) As Boolean
-        If TypeOf value Is Boolean Then Return DirectCast(value, Boolean)
-        If TypeOf value Is String Then
-            Dim s = DirectCast(value, String).Trim()
-            Return Not (s = "" OrElse s = "0" OrElse s.Equals("false", StringComparison.OrdinalIgnoreCase))
-        End If
-        Return Convert.ToDecimal(value, CultureInfo.InvariantCulture) <> 0D
-    End Function
-
     Private Shared Function ToDate(value As Object) As Date
         If TypeOf value Is Date Then Return DirectCast(value, Date)
-        If TypeOf value Is DateTimeOffset Then Return DirectCast(value, DateTimeOffset).DateTime
         If TypeOf value Is String Then Return Date.Parse(DirectCast(value, String), CultureInfo.InvariantCulture)
         Return Convert.ToDateTime(value, CultureInfo.InvariantCulture)
     End Function
 
-    Private Shared Function ToGuid(value As Object) As Guid
-        If TypeOf value Is Guid Then Return DirectCast(value, Guid)
-        If TypeOf value Is Byte() Then Return New Guid(DirectCast(value, Byte()))
-        Return Guid.Parse(Convert.ToString(value, CultureInfo.InvariantCulture))
-    End Function
-
     ''' <summary>Reads an RPC parameter's value: DBNull.Value for NULL, else the .NET value
-    ''' (Byte, Short, Integer, Long, Boolean, Decimal, Single, Double, DateTime, TimeSpan,
-    ''' DateTimeOffset, String, Byte(), Guid).</summary>
+    ''' (Byte, Short, Integer, Long, Decimal, DateTime, String, Byte()).</summary>
     Public Function ReadValue(r As TdsReader) As Object
         If IsPlp Then
             Dim total = r.ReadUInt64()
@@ -447,50 +311,16 @@ Friend Class TdsType
                     Case 4 : Return BitConverter.ToInt32(b, 0)
                     Case Else : Return BitConverter.ToInt64(b, 0)
                 End Select
-            Case TdsKind.Bit
-                Return r.ReadUnsigned(n) <> 0UL
             Case TdsKind.Dec
                 Dim positive = r.ReadByte() = 1
                 Dim mag As New BigInteger(r.ReadBytes(n - 1), isUnsigned:=True, isBigEndian:=False)
                 Return ToDecimal(mag, positive, Scale)
-            Case TdsKind.Flt
-                Dim b = r.ReadBytes(n)
-                If n = 4 Then Return BitConverter.ToSingle(b, 0)
-                Return BitConverter.ToDouble(b, 0)
-            Case TdsKind.Money
-                If n = 4 Then Return CDec(r.ReadInt32()) / 10000D
-                Dim hi = CLng(r.ReadInt32())
-                Dim lo = CLng(r.ReadUInt32())
-                Return CDec((hi << 32) Or lo) / 10000D
             Case TdsKind.DateTime
-                If n = 4 Then
-                    Dim days = r.ReadUInt16()
-                    Dim minutes = r.ReadUInt16()
-                    Return SqlBaseDate.AddDays(days).AddMinutes(minutes)
-                End If
                 Dim dayTicks = r.ReadInt32()
                 Dim timeTicks = r.ReadInt32()
                 Return New SqlDateTime(dayTicks, timeTicks).Value
-            Case TdsKind.Date
-                Return New Date(CLng(r.ReadUnsigned(3)) * TimeSpan.TicksPerDay)
-            Case TdsKind.Time
-                Return New TimeSpan(TimeTicks(r.ReadUnsigned(n), Scale))
-            Case TdsKind.DateTime2
-                Dim time = TimeTicks(r.ReadUnsigned(n - 3), Scale)
-                Return New Date(CLng(r.ReadUnsigned(3)) * TimeSpan.TicksPerDay + time)
-            Case TdsKind.DateTimeOffset
-                Dim time = TimeTicks(r.ReadUnsigned(n - 5), Scale)
-                Dim utc = New Date(CLng(r.ReadUnsigned(3)) * TimeSpan.TicksPerDay + time)
-                Dim offset = TimeSpan.FromMinutes(BitConverter.ToInt16(r.ReadBytes(2), 0))
-                Return New DateTimeOffset(utc.Add(offset), offset)
-            Case TdsKind.Guid
-                Return New Guid(r.ReadBytes(n))
         End Select
         Throw New NotSupportedException("TDS value of type " & TypeName)
-    End Function
-
-    Private Shared Function TimeTicks(units As ULong, scale As Integer) As Long
-        Return CLng(units) * CLng(Math.Pow(10, 7 - scale))
     End Function
 
     Private Function FromBytes(b As Byte()) As Object

@@ -69,13 +69,6 @@ Friend Class TdsWriter
         WriteBytes(BitConverter.GetBytes(v))
     End Sub
 
-    ''' <summary>The low count bytes of v, little-endian.</summary>
-    Public Sub WriteUnsigned(v As ULong, count As Integer)
-        For i = 0 To count - 1
-            WriteByte(CInt((v >> (8 * i)) And &HFFUL))
-        Next
-    End Sub
-
     ''' <summary>B_VARCHAR: a byte of length in characters, then UCS-2.</summary>
     Public Sub WriteBVarChar(s As String)
         If s Is Nothing Then s = ""
