@@ -303,7 +303,7 @@ Partial Public Class Engine
 
     Private Shared Function AsText(v As Object) As String
         If TypeOf v Is String Then Return CStr(v)
-        Return ValueToText(v, Nothing, 0)
+        Return ValueToText(v, Nothing)
     End Function
 
     Private Shared Function AsDate(v As Object) As Date
@@ -320,9 +320,9 @@ Partial Public Class Engine
                                          If IsNull(v) OrElse IsNull(p) Then Return DBNull.Value
                                          Return If(LikeMatch(AsText(v), AsText(p), If(IsNull(e), Nothing, AsText(e))), 1L, 0L)
                                      End Function, True)
-        _db.CreateFunction("__cv", Function(v As Object, target As String, src As String, style As Long, store As Long, col As Object) As Object
+        _db.CreateFunction("__cv", Function(v As Object, target As String, src As String, store As Long, col As Object) As Object
                                        Try
-                                           Return ToStorage(v, TsType.Parse(target), If(src = "", Nothing, TsType.Parse(src)), CInt(style), store <> 0, If(IsNull(col), Nothing, CStr(col)))
+                                           Return ToStorage(v, TsType.Parse(target), If(src = "", Nothing, TsType.Parse(src)), store <> 0, If(IsNull(col), Nothing, CStr(col)))
                                        Catch ex As SqlServerError
                                            Throw Fail(ex)
                                        End Try

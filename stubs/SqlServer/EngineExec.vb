@@ -192,7 +192,7 @@ Partial Public Class Engine
 
     ''' <summary>A value expression converted for storage in a column.</summary>
     Private Shared Function StoreExpr(x As TExpr, c As ColumnMeta) As String
-        Return "__cv(" & x.Sql & ", '" & c.Type.ToString() & "', '" & If(x.Type Is Nothing OrElse x.Type.Name = "null", "", x.Type.ToString()) & "', 0, 1, '" & (DatabaseName & ".dbo." & c.Table & "|" & c.Name).Replace("'", "''") & "')"
+        Return "__cv(" & x.Sql & ", '" & c.Type.ToString() & "', '" & If(x.Type Is Nothing OrElse x.Type.Name = "null", "", x.Type.ToString()) & "', 1, '" & (DatabaseName & ".dbo." & c.Table & "|" & c.Name).Replace("'", "''") & "')"
     End Function
 
     Private Sub AddCount(ctx As ExecContext, n As Long)
@@ -392,20 +392,17 @@ Partial Public Class Engine
         Dim charMax As Object = DBNull.Value, octet As Object = DBNull.Value, prec As Object = DBNull.Value
         Dim radix As Object = DBNull.Value, scale As Object = DBNull.Value, dtPrec As Object = DBNull.Value
         Dim charset As Object = DBNull.Value, collation As Object = DBNull.Value
-        If t.IsString AndAlso t.Name <> "uniqueidentifier" OrElse t.IsBinary AndAlso t.Name <> "timestamp" Then
+        If t.IsString OrElse t.IsBinary AndAlso t.Name <> "timestamp" Then
             charMax = t.Length
-            octet = If(t.Length < 0, -1, If(t.IsUnicode AndAlso t.Name <> "ntext", t.Length * 2, t.Length))
-            If t.Name = "ntext" Then octet = Integer.MaxValue - 1
+            octet = If(t.Length < 0, -1, If(t.IsUnicode, t.Length * 2, t.Length))
             If t.IsString Then
                 charset = If(t.IsUnicode, "UNICODE", "iso_1")
                 collation = "SQL_Latin1_General_CP1_CI_AS"
             End If
-        ElseIf t.IsInteger AndAlso t.Name <> "bit" OrElse t.IsExact Then
+        ElseIf t.IsInteger OrElse t.IsExact Then
             prec = t.Precision : radix = 10 : scale = t.Scale
-        ElseIf t.IsApprox Then
-            prec = t.Precision : radix = 2
         ElseIf t.IsDate Then
-            dtPrec = If(t.Name = "datetime", 3, If(t.Name = "datetime2", 7, 0))
+            dtPrec = 3
         End If
         NonQuery("INSERT INTO __columns VALUES (@t, @c, @o, NULL, @n, @dt, @cm, @ol, @p, @r, @s, @dp, @cs, @co, @tt, @id)",
                  Prm("@t", table, "@c", c.Name, "@o", ordinal,

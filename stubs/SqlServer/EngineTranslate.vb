@@ -336,30 +336,17 @@ Public Class Translator
 
     Private Shared Function Rank(t As TsType) As Integer
         Select Case t.Name
-            Case "datetime2" : Return 30
             Case "datetime" : Return 29
-            Case "smalldatetime" : Return 28
-            Case "date" : Return 27
-            Case "float" : Return 26
-            Case "real" : Return 25
             Case "decimal", "numeric" : Return 24
-            Case "money" : Return 23
-            Case "smallmoney" : Return 22
             Case "bigint" : Return 21
             Case "int" : Return 20
             Case "smallint" : Return 19
             Case "tinyint" : Return 18
-            Case "bit" : Return 17
-            Case "ntext" : Return 16
             Case "text" : Return 15
-            Case "image" : Return 14
             Case "timestamp" : Return 13
-            Case "uniqueidentifier" : Return 12
             Case "nvarchar" : Return 11
-            Case "nchar" : Return 10
             Case "varchar" : Return 9
             Case "char" : Return 8
-            Case "varbinary" : Return 7
             Case "binary" : Return 6
             Case Else : Return 0
         End Select
@@ -375,8 +362,6 @@ Public Class Translator
             Return New TsType(If(uni, "nvarchar", "varchar"), len)
         End If
         If a.IsExact AndAlso b.IsExact OrElse a.IsExact AndAlso b.IsInteger OrElse a.IsInteger AndAlso b.IsExact Then
-            If a.Name.EndsWith("money") AndAlso (b.IsInteger OrElse b.Name.EndsWith("money")) Then Return a
-            If b.Name.EndsWith("money") AndAlso a.IsInteger Then Return b
             Dim x = a.AsDecimal(), y = b.AsDecimal()
             Dim s = Math.Max(x.S, y.S)
             Dim p = Math.Min(38, Math.Max(x.P - x.S, y.P - y.S) + s)
@@ -401,14 +386,10 @@ Public Class Translator
     Private Shared Function ArithType(op As BinaryExpressionType, a As TsType, b As TsType) As TsType
         If a.Name = "null" Then a = TsType.Int
         If b.Name = "null" Then b = TsType.Int
-        If a.IsApprox OrElse b.IsApprox Then Return If(a.Name = "float" OrElse b.Name = "float", TsType.Float, New TsType("real", 4, 24, 0))
         If a.IsInteger AndAlso b.IsInteger Then
             Dim w = If(Rank(a) >= Rank(b), a, b)
-            If w.Name = "bit" OrElse w.Name = "tinyint" OrElse w.Name = "smallint" Then Return TsType.Int
+            If w.Name = "tinyint" OrElse w.Name = "smallint" Then Return TsType.Int
             Return w
-        End If
-        If (a.Name.EndsWith("money") OrElse a.IsInteger) AndAlso (b.Name.EndsWith("money") OrElse b.IsInteger) AndAlso op <> BinaryExpressionType.Divide Then
-            Return New TsType("money", 8, 19, 4)
         End If
         Dim x = a.AsDecimal(), y = b.AsDecimal()
         Select Case op
@@ -430,19 +411,19 @@ Public Class Translator
     Private Shared Function ConvertTo(x As TExpr, t As TsType) As TExpr
         If x.Type.Name = "null" OrElse t.Name = "null" Then Return x
         If x.Type.IsString = t.IsString AndAlso x.Type.IsDate = t.IsDate AndAlso x.Type.IsNumeric = t.IsNumeric Then Return x
-        Return New TExpr(CvSql(x, t, 0), t, x.Nullable)
+        Return New TExpr(CvSql(x, t), t, x.Nullable)
     End Function
 
-    Private Shared Function CvSql(x As TExpr, t As TsType, style As Integer) As String
-        Return "__cv(" & x.Sql & ", '" & t.ToString() & "', '" & If(x.Type.Name = "null", "", x.Type.ToString()) & "', " & style & ", 0, NULL)"
+    Private Shared Function CvSql(x As TExpr, t As TsType) As String
+        Return "__cv(" & x.Sql & ", '" & t.ToString() & "', '" & If(x.Type.Name = "null", "", x.Type.ToString()) & "', 0, NULL)"
     End Function
 
     ''' <summary>Both sides of a comparison brought to a common kind, with the collation for strings.</summary>
     Private Function Comparable(a As TExpr, b As TExpr) As (A As String, B As String, IsString As Boolean)
         Dim ta = a.Type, tb = b.Type
         If ta.IsString AndAlso tb.IsString Then Return ("(" & a.Sql & ") COLLATE SQLSRV", b.Sql, True)
-        If ta.IsString AndAlso ta.Name <> "uniqueidentifier" AndAlso tb.Name <> "null" Then a = ConvertTo(a, tb)
-        If tb.IsString AndAlso tb.Name <> "uniqueidentifier" AndAlso ta.Name <> "null" Then b = ConvertTo(b, ta)
+        If ta.IsString AndAlso tb.Name <> "null" Then a = ConvertTo(a, tb)
+        If tb.IsString AndAlso ta.Name <> "null" Then b = ConvertTo(b, ta)
         If ta.IsString AndAlso tb.Name = "null" Then Return ("(" & a.Sql & ") COLLATE SQLSRV", b.Sql, True)
         Return (a.Sql, b.Sql, False)
     End Function
@@ -522,7 +503,7 @@ Public Class Translator
 
     Private Shared Function AsText(x As TExpr) As String
         If x.Type.IsString OrElse x.Type.Name = "null" Then Return x.Sql
-        Return CvSql(x, New TsType("varchar", 8000), 0)
+        Return CvSql(x, New TsType("varchar", 8000))
     End Function
 
     ' ================================================================ scalar expressions
@@ -570,7 +551,7 @@ Public Class Translator
             Case TypeOf e Is CastCall
                 Dim c = CType(e, CastCall)
                 Dim t = TsType.FromReference(c.DataType, True)
-                Return Cast(Expr(c.Parameter, sc), t, 0)
+                Return Cast(Expr(c.Parameter, sc), t)
             Case TypeOf e Is FunctionCall
                 Return FunctionCall(CType(e, FunctionCall), sc)
             Case TypeOf e Is SearchedCaseExpression
@@ -615,12 +596,12 @@ Public Class Translator
     End Function
 
     Private Shared Function StrResult(t As TsType) As TsType
-        If t.IsString AndAlso t.Name <> "uniqueidentifier" Then Return New TsType(If(t.IsUnicode, "nvarchar", "varchar"), If(t.Name = "text" OrElse t.Name = "ntext", -1, t.Length))
+        If t.IsString Then Return New TsType(If(t.IsUnicode, "nvarchar", "varchar"), If(t.Name = "text", -1, t.Length))
         Return New TsType("varchar", 8000)
     End Function
 
-    Private Function Cast(x As TExpr, t As TsType, style As Integer) As TExpr
-        Return New TExpr(CvSql(x, t, style), t, x.Nullable)
+    Private Function Cast(x As TExpr, t As TsType) As TExpr
+        Return New TExpr(CvSql(x, t), t, x.Nullable)
     End Function
 
     Private Function Binary(b As BinaryExpression, sc As Scope) As TExpr
@@ -706,9 +687,7 @@ Public Class Translator
                 Select Case True
                     Case x.Type.Name = "bigint" : t = TsType.BigInt
                     Case x.Type.IsInteger, x.Type.Name = "null" : t = TsType.Int
-                    Case x.Type.IsExact AndAlso Not x.Type.Name.EndsWith("money") : t = New TsType("decimal", 17, 38, x.Type.Scale)
-                    Case x.Type.Name.EndsWith("money") : t = New TsType("money", 8, 19, 4)
-                    Case x.Type.IsApprox : t = TsType.Float
+                    Case x.Type.IsExact : t = New TsType("decimal", 17, 38, x.Type.Scale)
                     Case Else : Throw Err(8117, "Operand data type " & x.Type.Name & " is invalid for sum operator.")
                 End Select
                 Return New TExpr("sum(" & distinct & x.Sql & ")", t)
@@ -718,10 +697,8 @@ Public Class Translator
                 Select Case True
                     Case x.Type.IsInteger
                         Return New TExpr("(sum(" & distinct & x.Sql & ") / count(" & distinct & x.Sql & "))", If(x.Type.Name = "bigint", TsType.BigInt, TsType.Int))
-                    Case x.Type.IsExact AndAlso Not x.Type.Name.EndsWith("money")
+                    Case x.Type.IsExact
                         Return New TExpr("avg(" & distinct & x.Sql & ")", New TsType("decimal", 17, 38, Math.Max(6, x.Type.Scale)))
-                    Case x.Type.Name.EndsWith("money") : Return New TExpr("avg(" & distinct & x.Sql & ")", New TsType("money", 8, 19, 4))
-                    Case x.Type.IsApprox : Return New TExpr("avg(" & distinct & x.Sql & ")", TsType.Float)
                     Case Else : Throw Err(8117, "Operand data type " & x.Type.Name & " is invalid for avg operator.")
                 End Select
             Case "min", "max"

@@ -31,20 +31,14 @@ Public Class TsType
 
     Public Shared ReadOnly Int As New TsType("int", 4, 10, 0)
     Public Shared ReadOnly BigInt As New TsType("bigint", 8, 19, 0)
-    Public Shared ReadOnly Bit As New TsType("bit", 1, 1, 0)
-    Public Shared ReadOnly Float As New TsType("float", 8, 53, 0)
     Public Shared ReadOnly DateTime As New TsType("datetime", 8, 23, 3)
     Public Shared ReadOnly Numeric380 As New TsType("numeric", 17, 38, 0)
     Public Shared ReadOnly NullType As New TsType("null", 4, 10, 0)
 
-    Public Shared Function Str(name As String, length As Integer) As TsType
-        Return New TsType(name, length)
-    End Function
-
     Public ReadOnly Property IsString As Boolean
         Get
             Select Case Name
-                Case "char", "varchar", "nchar", "nvarchar", "text", "ntext", "sysname", "uniqueidentifier"
+                Case "char", "varchar", "nvarchar", "text"
                     Return True
             End Select
             Return False
@@ -52,18 +46,18 @@ Public Class TsType
     End Property
     Public ReadOnly Property IsUnicode As Boolean
         Get
-            Return Name = "nchar" OrElse Name = "nvarchar" OrElse Name = "ntext" OrElse Name = "sysname"
+            Return Name = "nvarchar"
         End Get
     End Property
     Public ReadOnly Property IsFixedChar As Boolean
         Get
-            Return Name = "char" OrElse Name = "nchar"
+            Return Name = "char"
         End Get
     End Property
     Public ReadOnly Property IsInteger As Boolean
         Get
             Select Case Name
-                Case "int", "bigint", "smallint", "tinyint", "bit"
+                Case "int", "bigint", "smallint", "tinyint"
                     Return True
             End Select
             Return False
@@ -71,27 +65,22 @@ Public Class TsType
     End Property
     Public ReadOnly Property IsExact As Boolean
         Get
-            Return Name = "decimal" OrElse Name = "numeric" OrElse Name = "money" OrElse Name = "smallmoney"
-        End Get
-    End Property
-    Public ReadOnly Property IsApprox As Boolean
-        Get
-            Return Name = "float" OrElse Name = "real"
+            Return Name = "decimal" OrElse Name = "numeric"
         End Get
     End Property
     Public ReadOnly Property IsNumeric As Boolean
         Get
-            Return IsInteger OrElse IsExact OrElse IsApprox OrElse Name = "null"
+            Return IsInteger OrElse IsExact OrElse Name = "null"
         End Get
     End Property
     Public ReadOnly Property IsDate As Boolean
         Get
-            Return Name = "datetime" OrElse Name = "smalldatetime" OrElse Name = "date" OrElse Name = "datetime2"
+            Return Name = "datetime"
         End Get
     End Property
     Public ReadOnly Property IsBinary As Boolean
         Get
-            Return Name = "binary" OrElse Name = "varbinary" OrElse Name = "image" OrElse Name = "timestamp" OrElse Name = "rowversion"
+            Return Name = "binary" OrElse Name = "timestamp"
         End Get
     End Property
 
@@ -102,9 +91,6 @@ Public Class TsType
             Case "bigint" : Return (19, 0)
             Case "smallint" : Return (5, 0)
             Case "tinyint" : Return (3, 0)
-            Case "bit" : Return (1, 0)
-            Case "money" : Return (19, 4)
-            Case "smallmoney" : Return (10, 4)
             Case "decimal", "numeric" : Return (Precision, Scale)
             Case Else : Return (18, 0)
         End Select
@@ -113,7 +99,7 @@ Public Class TsType
     ''' <summary>The SQLite column declaration (affinity and collation).</summary>
     Public Function SqliteDecl() As String
         If IsInteger Then Return "INT"
-        If IsExact OrElse IsApprox Then Return "REAL"
+        If IsExact Then Return "REAL"
         If IsBinary Then Return "BLOB"
         If IsDate Then Return "TEXT"
         If IsString Then Return "TEXT COLLATE SQLSRV"
@@ -122,7 +108,7 @@ Public Class TsType
 
     Public Overrides Function ToString() As String
         Select Case Name
-            Case "char", "varchar", "nchar", "nvarchar", "binary", "varbinary"
+            Case "char", "varchar", "nvarchar", "binary"
                 Return Name & "(" & If(Length < 0, "max", Length.ToString(CultureInfo.InvariantCulture)) & ")"
             Case "decimal", "numeric"
                 Return Name & "(" & Precision & "," & Scale & ")"
@@ -158,29 +144,15 @@ Public Class TsType
             Case "bigint" : Return New TsType("bigint", 8, 19, 0)
             Case "smallint" : Return New TsType("smallint", 2, 5, 0)
             Case "tinyint" : Return New TsType("tinyint", 1, 3, 0)
-            Case "bit" : Return New TsType("bit", 1, 1, 0)
             Case "decimal", "numeric", "dec"
                 If name = "dec" Then name = "decimal"
                 Return New TsType(name, 17, If(given, n, 18), If(given, s, 0))
-            Case "money" : Return New TsType("money", 8, 19, 4)
-            Case "smallmoney" : Return New TsType("smallmoney", 4, 10, 4)
-            Case "float"
-                If given AndAlso n <= 24 Then Return New TsType("real", 4, 24, 0)
-                Return New TsType("float", 8, 53, 0)
-            Case "real" : Return New TsType("real", 4, 24, 0)
             Case "datetime" : Return New TsType("datetime", 8, 23, 3)
-            Case "smalldatetime" : Return New TsType("smalldatetime", 4, 16, 0)
-            Case "date" : Return New TsType("date", 3, 10, 0)
-            Case "datetime2" : Return New TsType("datetime2", 8, 27, 7)
-            Case "char", "nchar", "binary", "varchar", "nvarchar", "varbinary"
-                ' no length: 30 in CAST and CONVERT, 1 in declarations
+            Case "char", "varchar", "nvarchar"
+                ' no length: 30 in CAST, 1 in declarations
                 Return New TsType(name, If(given, n, If(inCast, 30, 1)))
-            Case "sysname" : Return New TsType("nvarchar", 128)
             Case "text" : Return New TsType("text", Integer.MaxValue)
-            Case "ntext" : Return New TsType("ntext", 1073741823)
-            Case "image" : Return New TsType("image", Integer.MaxValue)
-            Case "timestamp", "rowversion" : Return New TsType("timestamp", 8)
-            Case "uniqueidentifier" : Return New TsType("uniqueidentifier", 16)
+            Case "timestamp" : Return New TsType("timestamp", 8)
             Case Else
                 Throw New SqlServerError(2715, "Column, parameter, or variable: Cannot find data type " & name & ".")
         End Select
@@ -208,8 +180,7 @@ Public Class TsType
         Dim c As New SqlColumn With {.Name = colName, .Nullable = nullable}
         Dim t = If(Name = "null", Int, Me)
         c.TypeName = t.Name
-        c.MaxLength = If(t.IsString OrElse t.IsBinary, t.Length, t.Length)
-        If t.Name = "uniqueidentifier" Then c.MaxLength = 16
+        c.MaxLength = t.Length
         c.Precision = CByte(Math.Min(t.Precision, 38))
         c.Scale = CByte(Math.Min(t.Scale, 38))
         Return c
@@ -221,7 +192,7 @@ Public Class TsType
         Select Case name
             Case "decimal", "numeric"
                 Return New TsType(name, 17, If(c.Precision = 0, 38, CInt(c.Precision)), c.Scale)
-            Case "char", "varchar", "nchar", "nvarchar", "binary", "varbinary"
+            Case "char", "varchar", "nvarchar", "binary"
                 Return New TsType(name, If(c.MaxLength = 0, 4000, c.MaxLength))
             Case Else
                 Return Make(name, 0, 0, False)
@@ -243,22 +214,6 @@ Public Module Conv
         "yyyy-MM-ddTHH:mm:ss.FFFFFFF", "yyyy-MM-ddTHH:mm:ss", "yyyyMMdd", "yyyyMMdd HH:mm:ss", "yyyyMMdd HH:mm:ss.fff",
         "MM/dd/yyyy", "M/d/yyyy", "MM/dd/yyyy HH:mm:ss", "M/d/yyyy H:mm:ss", "M/d/yyyy h:mm:ss tt", "MMM d yyyy h:mmtt", "MMM d yyyy"}
 
-    ''' <summary>CONVERT(datetime, text, style) for the styles that fix the order of day and month.</summary>
-    Private Function ParseDateStyle(s As String, style As Integer, ByRef d As Date) As Boolean
-        Dim fmts As String()
-        Select Case style Mod 100
-            Case 1 : fmts = {"MM/dd/yyyy", "M/d/yyyy", "MM/dd/yy", "MM/dd/yyyy HH:mm:ss"}
-            Case 3 : fmts = {"dd/MM/yyyy", "d/M/yyyy", "dd/MM/yy", "dd/MM/yyyy HH:mm:ss", "dd/MM/yyyy HH:mm"}
-            Case 4 : fmts = {"dd.MM.yyyy", "d.M.yyyy", "dd.MM.yy"}
-            Case 5 : fmts = {"dd-MM-yyyy", "d-M-yyyy", "dd-MM-yy"}
-            Case 10 : fmts = {"MM-dd-yyyy", "MM-dd-yy"}
-            Case 11 : fmts = {"yyyy/MM/dd", "yy/MM/dd"}
-            Case 12 : fmts = {"yyyyMMdd", "yyMMdd"}
-            Case Else : Return False
-        End Select
-        Return Date.TryParseExact(s.Trim(), fmts, Inv, DateTimeStyles.AllowWhiteSpaces, d)
-    End Function
-
     Public Function ParseDate(s As String, ByRef d As Date) As Boolean
         Dim t = Regex.Replace(s.Trim(), "\s+", " ")
         If Date.TryParseExact(t, DateFormats, Inv, DateTimeStyles.AllowWhiteSpaces, d) Then Return True
@@ -278,24 +233,21 @@ Public Module Conv
 
     ''' <summary>
     ''' A value (client .NET value or stored SQLite value) converted to how the engine stores the
-    ''' target type: Long for integer types, Double for decimal/float, String for character and
+    ''' target type: Long for integer types, Double for decimal, String for character and
     ''' date types, Byte() for binary. src is the value's T-SQL type when known (for formatting a
-    ''' decimal's scale or a date); style is CONVERT's style; store = the value goes into a column
-    ''' (too long a string is an error there, CAST truncates).
+    ''' decimal's scale or a date); store = the value goes into a column (too long a string is an
+    ''' error there, CAST truncates).
     ''' </summary>
-    Public Function ToStorage(value As Object, target As TsType, Optional src As TsType = Nothing, Optional style As Integer = 0, Optional store As Boolean = False, Optional colName As String = Nothing) As Object
+    Public Function ToStorage(value As Object, target As TsType, Optional src As TsType = Nothing, Optional store As Boolean = False, Optional colName As String = Nothing) As Object
         If value Is Nothing OrElse TypeOf value Is DBNull Then Return DBNull.Value
         If target.Name = "null" Then Return value
         If target.IsInteger Then
             Dim d As Decimal
             Select Case True
-                Case TypeOf value Is Boolean : d = If(CBool(value), 1D, 0D)
                 Case TypeOf value Is String
                     Dim s = CStr(value).Trim()
                     If s = "" Then
                         d = 0D
-                    ElseIf target.Name = "bit" AndAlso (s.Equals("true", StringComparison.OrdinalIgnoreCase) OrElse s.Equals("false", StringComparison.OrdinalIgnoreCase)) Then
-                        d = If(s.Equals("true", StringComparison.OrdinalIgnoreCase), 1D, 0D)
                     ElseIf Not Decimal.TryParse(s, NumberStyles.AllowLeadingSign, Inv, d) Then
                         Throw ConversionError(value, target)
                     End If
@@ -309,7 +261,6 @@ Public Module Conv
                     End Try
             End Select
             d = Decimal.Truncate(d)
-            If target.Name = "bit" Then Return If(d <> 0D, 1L, 0L)
             Dim min As Decimal, max As Decimal
             Select Case target.Name
                 Case "int" : min = Integer.MinValue : max = Integer.MaxValue
@@ -323,7 +274,6 @@ Public Module Conv
         If target.IsExact Then
             Dim d As Decimal
             Select Case True
-                Case TypeOf value Is Boolean : d = If(CBool(value), 1D, 0D)
                 Case TypeOf value Is String
                     Dim s = CStr(value).Trim()
                     If Not Decimal.TryParse(s, NumberStyles.Float, Inv, d) Then Throw ConversionError(value, target)
@@ -345,36 +295,18 @@ Public Module Conv
             End If
             Return CDbl(d)
         End If
-        If target.IsApprox Then
-            Select Case True
-                Case TypeOf value Is String
-                    Dim f As Double
-                    If Not Double.TryParse(CStr(value).Trim(), NumberStyles.Float, Inv, f) Then Throw ConversionError(value, target)
-                    Return f
-                Case TypeOf value Is Boolean : Return If(CBool(value), 1.0, 0.0)
-                Case Else : Return Convert.ToDouble(value, Inv)
-            End Select
-        End If
         If target.IsDate Then
             Dim d As Date
             Select Case True
                 Case TypeOf value Is Date : d = CDate(value)
                 Case TypeOf value Is String
-                    If Not ParseDateStyle(CStr(value), style, d) AndAlso Not ParseDate(CStr(value), d) Then Throw ConversionError(value, target)
+                    If Not ParseDate(CStr(value), d) Then Throw ConversionError(value, target)
                 Case TypeOf value Is Long, TypeOf value Is Integer, TypeOf value Is Double, TypeOf value Is Decimal
                     d = New Date(1900, 1, 1).AddDays(Convert.ToDouble(value, Inv))
                 Case Else : Throw ConversionError(value, target)
             End Select
-            Select Case target.Name
-                Case "date" : Return FormatDate(d.Date)
-                Case "smalldatetime"
-                    d = New Date(d.Year, d.Month, d.Day, d.Hour, d.Minute, 0).AddMinutes(If(d.Second >= 30, 1, 0))
-                    Return FormatDate(d)
-                Case "datetime"
-                    ' datetime keeps 1/300 s; milliseconds are enough here
-                    Return FormatDate(New Date(d.Ticks - d.Ticks Mod TimeSpan.TicksPerMillisecond))
-                Case Else : Return FormatDate(d)
-            End Select
+            ' datetime keeps 1/300 s; milliseconds are enough here
+            Return FormatDate(New Date(d.Ticks - d.Ticks Mod TimeSpan.TicksPerMillisecond))
         End If
         If target.IsBinary Then
             Select Case True
@@ -385,13 +317,7 @@ Public Module Conv
             End Select
         End If
         ' character types
-        Dim text As String = ValueToText(value, src, style)
-        If target.Name = "uniqueidentifier" Then
-            Dim g As Guid
-            If TypeOf value Is Guid Then Return CType(value, Guid).ToString().ToUpperInvariant()
-            If Not Guid.TryParse(text, g) Then Throw New SqlServerError(8169, "Conversion failed when converting from a character string to uniqueidentifier.")
-            Return g.ToString().ToUpperInvariant()
-        End If
+        Dim text As String = ValueToText(value, src)
         If target.Length > 0 AndAlso text.Length > target.Length Then
             If store Then
                 If text.TrimEnd(" "c).Length > target.Length Then
@@ -413,20 +339,18 @@ Public Module Conv
         Return r
     End Function
 
-    ''' <summary>A value as text, as CAST/CONVERT to a character type writes it.</summary>
-    Public Function ValueToText(value As Object, src As TsType, style As Integer) As String
+    ''' <summary>A value as text, as CAST to a character type writes it.</summary>
+    Public Function ValueToText(value As Object, src As TsType) As String
         Select Case True
             Case TypeOf value Is String
                 Dim s = CStr(value)
                 If src IsNot Nothing AndAlso src.IsDate Then
                     Dim d As Date
-                    If ParseDate(s, d) Then Return DateToText(d, src, style)
+                    If ParseDate(s, d) Then Return DateToText(d)
                 End If
                 Return s
             Case TypeOf value Is Date
-                Return DateToText(CDate(value), If(src, TsType.DateTime), style)
-            Case TypeOf value Is Boolean
-                Return If(CBool(value), "1", "0")
+                Return DateToText(CDate(value))
             Case TypeOf value Is Double, TypeOf value Is Single, TypeOf value Is Decimal
                 If src IsNot Nothing AndAlso src.IsExact Then
                     Dim d = Math.Round(Convert.ToDecimal(value, Inv), Math.Min(src.Scale, 28), MidpointRounding.AwayFromZero)
@@ -443,24 +367,8 @@ Public Module Conv
         End Select
     End Function
 
-    Public Function DateToText(d As Date, src As TsType, style As Integer) As String
-        Select Case style Mod 100
-            Case 1 : Return d.ToString(If(style >= 100, "MM/dd/yyyy", "MM/dd/yy"), Inv)
-            Case 3 : Return d.ToString(If(style >= 100, "dd/MM/yyyy", "dd/MM/yy"), Inv)
-            Case 4 : Return d.ToString(If(style >= 100, "dd.MM.yyyy", "dd.MM.yy"), Inv)
-            Case 5 : Return d.ToString(If(style >= 100, "dd-MM-yyyy", "dd-MM-yy"), Inv)
-            Case 8 : Return d.ToString("HH:mm:ss", Inv)
-            Case 10 : Return d.ToString(If(style >= 100, "MM-dd-yyyy", "MM-dd-yy"), Inv)
-            Case 11 : Return d.ToString(If(style >= 100, "yyyy/MM/dd", "yy/MM/dd"), Inv)
-            Case 12 : Return d.ToString(If(style >= 100, "yyyyMMdd", "yyMMdd"), Inv)
-            Case 20 : Return d.ToString("yyyy-MM-dd HH:mm:ss", Inv)
-            Case 21 : Return d.ToString("yyyy-MM-dd HH:mm:ss.fff", Inv)
-            Case 23 : Return d.ToString("yyyy-MM-dd", Inv)
-            Case 26 : Return d.ToString("yyyy-MM-dd HH:mm:ss.fff", Inv)
-        End Select
-        If style = 126 Then Return d.ToString("yyyy-MM-ddTHH:mm:ss.fff", Inv)
-        If src IsNot Nothing AndAlso src.Name = "date" Then Return d.ToString("yyyy-MM-dd", Inv)
-        ' style 0: "Jan  5 2024 12:00AM"
+    ''' <summary>A datetime as CAST to a character type writes it: "Jan  5 2024 12:00AM".</summary>
+    Public Function DateToText(d As Date) As String
         Dim h = d.Hour Mod 12
         If h = 0 Then h = 12
         Return d.ToString("MMM", Inv) & " " & d.Day.ToString(Inv).PadLeft(2) & " " & d.Year.ToString(Inv) & " " &
@@ -475,8 +383,7 @@ Public Module Conv
             Case "bigint" : Return CLng(ToStorage(value, TsType.BigInt))
             Case "smallint" : Return CShort(CLng(ToStorage(value, t)))
             Case "tinyint" : Return CByte(CLng(ToStorage(value, t)))
-            Case "bit" : Return CLng(ToStorage(value, t)) <> 0
-            Case "decimal", "numeric", "money", "smallmoney"
+            Case "decimal", "numeric"
                 Dim d As Decimal
                 If TypeOf value Is String Then
                     If Not Decimal.TryParse(CStr(value), NumberStyles.Float, Inv, d) Then Throw ConversionError(value, t)
@@ -484,18 +391,15 @@ Public Module Conv
                     d = Convert.ToDecimal(value, Inv)
                 End If
                 Return WithScale(d, Math.Min(t.Scale, 28))
-            Case "float" : Return CDbl(ToStorage(value, t))
-            Case "real" : Return CSng(CDbl(ToStorage(value, t)))
-            Case "datetime", "smalldatetime", "date", "datetime2"
+            Case "datetime"
                 Dim d As Date
                 If TypeOf value Is String AndAlso ParseDate(CStr(value), d) Then Return d
                 Return Date.Parse(CStr(ToStorage(value, t)), Inv)
-            Case "uniqueidentifier" : Return Guid.Parse(CStr(ToStorage(value, t)))
-            Case "binary", "varbinary", "image", "timestamp", "rowversion"
+            Case "binary", "timestamp"
                 Return CType(ToStorage(value, t), Byte())
             Case Else
                 If TypeOf value Is String Then Return value
-                Return ValueToText(value, Nothing, 0)
+                Return ValueToText(value, Nothing)
         End Select
     End Function
 
@@ -505,20 +409,6 @@ Public Module Conv
         Dim current = (Decimal.GetBits(d)(3) >> 16) And &HFF
         If current < scale Then d += New Decimal(0, 0, 0, False, CByte(scale))
         Return d
-    End Function
-
-    ''' <summary>The T-SQL type of a client value whose declared type is unknown.</summary>
-    Public Function TypeOfValue(v As Object) As TsType
-        Select Case True
-            Case TypeOf v Is Integer, TypeOf v Is Short, TypeOf v Is Byte : Return TsType.Int
-            Case TypeOf v Is Long : Return TsType.BigInt
-            Case TypeOf v Is Boolean : Return TsType.Bit
-            Case TypeOf v Is Decimal : Return New TsType("decimal", 17, 38, Math.Min(28, CInt((Decimal.GetBits(CDec(v))(3) >> 16) And &HFF)))
-            Case TypeOf v Is Double, TypeOf v Is Single : Return TsType.Float
-            Case TypeOf v Is Date : Return TsType.DateTime
-            Case TypeOf v Is Byte() : Return New TsType("varbinary", -1)
-            Case Else : Return New TsType("nvarchar", 4000)
-        End Select
     End Function
 
     ''' <summary>SQL Server's comparison of character data (case-insensitive, trailing spaces ignored).</summary>
