@@ -22,7 +22,6 @@ Public Class TableMeta
     Public SqliteName As String
     Public Columns As New List(Of ColumnMeta)
     Public PrimaryKey As New List(Of String)
-    Public IsSystem As Boolean
 
     Public Function Column(name As String) As ColumnMeta
         Return Columns.FirstOrDefault(Function(c) String.Equals(c.Name, name, StringComparison.OrdinalIgnoreCase))
@@ -276,7 +275,7 @@ Partial Public Class Engine
 
     Private Function SystemViews() As List(Of TableMeta)
         Dim s128 = New TsType("nvarchar", 128)
-        Dim cols As New TableMeta With {.Name = "COLUMNS", .SqliteName = "INFORMATION_SCHEMA.COLUMNS", .IsSystem = True}
+        Dim cols As New TableMeta With {.Name = "COLUMNS", .SqliteName = "INFORMATION_SCHEMA.COLUMNS"}
         For Each c In {("TABLE_CATALOG", s128), ("TABLE_SCHEMA", s128), ("TABLE_NAME", s128), ("COLUMN_NAME", s128),
                        ("ORDINAL_POSITION", TsType.Int), ("COLUMN_DEFAULT", New TsType("nvarchar", 4000)), ("IS_NULLABLE", New TsType("varchar", 3)),
                        ("DATA_TYPE", s128), ("CHARACTER_MAXIMUM_LENGTH", TsType.Int), ("CHARACTER_OCTET_LENGTH", TsType.Int),

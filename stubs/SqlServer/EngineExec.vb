@@ -26,7 +26,7 @@ Public Class ExecContext
     End Sub
 End Class
 
-''' <summary>An argument of a procedure call (RPC): by name or position, with the client's value.</summary>
+''' <summary>An argument of a procedure call (RPC): by name, with the client's value.</summary>
 Public Class ProcArg
     Public Name As String = ""
     Public ClientValue As Object = DBNull.Value
@@ -186,7 +186,6 @@ Partial Public Class Engine
         Dim nt = TryCast(t, NamedTableReference)
         If nt Is Nothing Then Throw New SqlServerError(50000, "The SQL Server stand-in supports only named tables as targets.")
         Dim meta = TableOrError(nt.SchemaObject)
-        If meta.IsSystem Then Throw New SqlServerError(259, "Ad hoc updates to system catalogs are not allowed.")
         Return meta
     End Function
 
@@ -436,24 +435,17 @@ Partial Public Class Engine
         Dim body = GetProcedure(name)
         Dim procName = body.ProcedureReference.Name.BaseIdentifier.Value
         Dim ctx As New ExecContext(caller.Outcomes) With {.NoCount = caller.NoCount}
-        Dim used As New HashSet(Of ProcArg)
-        Dim position = 0
         Dim bound As New List(Of (Param As ProcedureParameter, Arg As ProcArg))
         For Each dp In body.Parameters
             Dim pname = dp.VariableName.Value
             Dim t = TsType.FromReference(dp.DataType)
-            Dim arg = args.FirstOrDefault(Function(a) a.Name <> "" AndAlso String.Equals(a.Name, pname, StringComparison.OrdinalIgnoreCase))
-            If arg Is Nothing AndAlso position < args.Count AndAlso args(position).Name = "" Then arg = args(position)
-            position += 1
+            Dim arg = args.FirstOrDefault(Function(a) String.Equals(a.Name, pname, StringComparison.OrdinalIgnoreCase))
             Dim v As New Variable With {.Type = t}
             If arg IsNot Nothing AndAlso arg.IsOutput AndAlso dp.Modifier <> ParameterModifier.Output Then
                 Throw New SqlServerError(8162, "The formal parameter """ & pname & """ was not declared as an OUTPUT parameter, but the actual parameter passed in requested output.")
             End If
             If arg IsNot Nothing Then
-                used.Add(arg)
                 v.Value = ToStorage(arg.ClientValue, t)
-            ElseIf dp.Value IsNot Nothing Then
-                v.Value = Evaluate(dp.Value, t, ctx)
             Else
                 Throw New SqlServerError(201, "Procedure or function '" & procName & "' expects parameter '" & pname & "', which was not supplied.")
             End If
@@ -461,9 +453,8 @@ Partial Public Class Engine
             If arg IsNot Nothing Then bound.Add((dp, arg))
         Next
         For Each a In args
-            If Not used.Contains(a) AndAlso Not bound.Any(Function(b) b.Arg Is a) Then
-                If a.Name <> "" Then Throw New SqlServerError(8145, a.Name & " is not a parameter for procedure " & procName & ".")
-                Throw New SqlServerError(8144, "Procedure or function " & procName & " has too many arguments specified.")
+            If Not bound.Any(Function(b) b.Arg Is a) Then
+                Throw New SqlServerError(8145, a.Name & " is not a parameter for procedure " & procName & ".")
             End If
         Next
         RunStatements(body.StatementList, ctx, "")

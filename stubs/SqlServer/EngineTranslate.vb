@@ -94,51 +94,9 @@ Public Class Translator
         Select Case True
             Case TypeOf qe Is QuerySpecification
                 Return Spec(CType(qe, QuerySpecification), parent)
-            Case TypeOf qe Is QueryParenthesisExpression
-                Dim inner = Query(CType(qe, QueryParenthesisExpression).QueryExpression, parent)
-                Return WithOrder(inner, qe)
-            Case TypeOf qe Is BinaryQueryExpression
-                Dim b = CType(qe, BinaryQueryExpression)
-                Dim a = Query(b.FirstQueryExpression, parent)
-                Dim c = Query(b.SecondQueryExpression, parent)
-                If a.Columns.Count <> c.Columns.Count Then
-                    Throw Err(205, "All queries combined using a UNION, INTERSECT or EXCEPT operator must have an equal number of expressions in their target lists.")
-                End If
-                Dim op As String
-                Select Case b.BinaryQueryExpressionType
-                    Case BinaryQueryExpressionType.Union : op = If(b.All, " UNION ALL ", " UNION ")
-                    Case BinaryQueryExpressionType.Except : op = " EXCEPT "
-                    Case Else : op = " INTERSECT "
-                End Select
-                Dim r As New QueryResult
-                For i = 0 To a.Columns.Count - 1
-                    r.Columns.Add(New OutCol With {.Name = a.Columns(i).Name, .Alias_ = a.Columns(i).Alias_, .Type = Dominant(a.Columns(i).Type, c.Columns(i).Type),
-                                  .Nullable = a.Columns(i).Nullable OrElse c.Columns(i).Nullable, .Sql = Q(a.Columns(i).Alias_)})
-                Next
-                r.Sql = "SELECT * FROM (" & a.Sql & ")" & op & "SELECT * FROM (" & c.Sql & ")"
-                Return WithOrder(r, qe)
             Case Else
                 Throw Err(50000, "The SQL Server stand-in does not support " & qe.GetType().Name & ".")
         End Select
-    End Function
-
-    ''' <summary>ORDER BY on a union or parenthesised query: over its output columns.</summary>
-    Private Function WithOrder(r As QueryResult, qe As QueryExpression) As QueryResult
-        If qe.OrderByClause Is Nothing Then Return r
-        Dim parts As New List(Of String)
-        For Each o In qe.OrderByClause.OrderByElements
-            Dim idx As Integer = -1
-            If TypeOf o.Expression Is IntegerLiteral Then
-                idx = Integer.Parse(CType(o.Expression, IntegerLiteral).Value) - 1
-            ElseIf TypeOf o.Expression Is ColumnReferenceExpression Then
-                Dim n = CType(o.Expression, ColumnReferenceExpression).MultiPartIdentifier.Identifiers.Last().Value
-                idx = r.Columns.FindIndex(Function(c) String.Equals(c.Name, n, StringComparison.OrdinalIgnoreCase))
-            End If
-            If idx < 0 OrElse idx >= r.Columns.Count Then Throw Err(207, "Invalid column name in ORDER BY.")
-            parts.Add(Q(r.Columns(idx).Alias_) & If(r.Columns(idx).Type.IsString, " COLLATE SQLSRV", "") & If(o.SortOrder = SortOrder.Descending, " DESC", ""))
-        Next
-        r.Sql = "SELECT * FROM (" & r.Sql & ") ORDER BY " & String.Join(", ", parts)
-        Return r
     End Function
 
     Private Function Spec(qs As QuerySpecification, parent As Scope) As QueryResult
@@ -222,16 +180,7 @@ Public Class Translator
             sb.Append(" ORDER BY ").Append(String.Join(", ", parts))
         End If
         If qs.TopRowFilter IsNot Nothing Then
-            If qs.TopRowFilter.Percent Then
-                Dim x = Expr(qs.TopRowFilter.Expression, New Scope(Nothing))
-                sb.Append(" LIMIT (SELECT CAST(((" & x.Sql & ") * count(*) + 99) / 100 AS INTEGER) FROM (SELECT 1 FROM " & fromSql & "))")
-            Else
-                sb.Append(" LIMIT ").Append(Expr(qs.TopRowFilter.Expression, New Scope(Nothing)).Sql)
-            End If
-        End If
-        If qs.OffsetClause IsNot Nothing Then
-            sb.Append(If(qs.TopRowFilter Is Nothing, " LIMIT " & Expr(qs.OffsetClause.FetchExpression, New Scope(Nothing)).Sql, ""))
-            sb.Append(" OFFSET ").Append(Expr(qs.OffsetClause.OffsetExpression, New Scope(Nothing)).Sql)
+            sb.Append(" LIMIT ").Append(Expr(qs.TopRowFilter.Expression, New Scope(Nothing)).Sql)
         End If
         r.Sql = sb.ToString()
         Return r

@@ -205,7 +205,7 @@ Friend Class TdsSession
         Return w.ToArray()
     End Function
 
-    ''' <summary>One or more RPC calls: sp_executesql (by id 10 or by name) or a stored procedure.</summary>
+    ''' <summary>One or more RPC calls: sp_executesql (by id 10) or a stored procedure.</summary>
     Private Function RpcAnswer(message As Byte()) As Byte()
         Dim r As New TdsReader(message)
         r.SkipAllHeaders()
@@ -237,7 +237,7 @@ Friend Class TdsSession
             Loop
 
             Dim execution As SqlExecution
-            If procId = ProcIdExecuteSql OrElse (procId = 0 AndAlso IsExecuteSql(procName)) Then
+            If procId = ProcIdExecuteSql Then
                 procName = "sp_executesql"
                 Dim stmt = If(params.Count > 0, Convert.ToString(params(0).Value), "")
                 Dim rest = If(params.Count > 2, params.GetRange(2, params.Count - 2), New List(Of SqlParam))
@@ -263,11 +263,6 @@ Friend Class TdsSession
         Loop
         If Not w.MakeLastDoneFinal() Then w.Done(TdsWriter.TokenDone, TdsWriter.DoneFinal, 0, 0)
         Return w.ToArray()
-    End Function
-
-    Private Shared Function IsExecuteSql(name As String) As Boolean
-        Dim n = name.Replace("[", "").Replace("]", "").Trim().ToLowerInvariant()
-        Return n = "sp_executesql" OrElse n = "sys.sp_executesql" OrElse n = "dbo.sp_executesql"
     End Function
 
     ''' <summary>Runs an engine call; an exception from it becomes an error outcome.</summary>
