@@ -194,11 +194,6 @@ Public Class Translator
         Return cols.FirstOrDefault(Function(c) c.Sql <> Nothing AndAlso String.Equals(c.Name, n, StringComparison.OrdinalIgnoreCase) AndAlso Not c.Sql.EndsWith("." & Q(c.Name)))
     End Function
 
-    ''' <summary>A FROM clause: its SQLite text; its sources are added to sc.</summary>
-    Public Function FromSql(refs As IList(Of TableReference), sc As Scope) As String
-        Return String.Join(", ", refs.Select(Function(t) TableRef(t, sc)))
-    End Function
-
     Private Function TableRef(t As TableReference, sc As Scope) As String
         Select Case True
             Case TypeOf t Is NamedTableReference
@@ -301,7 +296,7 @@ Public Class Translator
         End Select
     End Function
 
-    ''' <summary>The type of a CASE/COALESCE/UNION over values of two types (SQL Server's precedence).</summary>
+    ''' <summary>The type of a CASE or an IN list over values of two types (SQL Server's precedence).</summary>
     Public Shared Function Dominant(a As TsType, b As TsType) As TsType
         If a.Name = "null" Then Return b
         If b.Name = "null" Then Return a
@@ -542,11 +537,6 @@ Public Class Translator
         Dim t = results.Select(Function(x) x.Type).Aggregate(AddressOf Dominant)
         If elseX IsNot Nothing Then t = Dominant(t, elseX.Type)
         Return t
-    End Function
-
-    Private Shared Function StrResult(t As TsType) As TsType
-        If t.IsString Then Return New TsType(If(t.IsUnicode, "nvarchar", "varchar"), If(t.Name = "text", -1, t.Length))
-        Return New TsType("varchar", 8000)
     End Function
 
     Private Function Cast(x As TExpr, t As TsType) As TExpr
