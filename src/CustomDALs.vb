@@ -477,10 +477,14 @@ Inherits _ordenesprod1_2000
         ' 120 seconds, so a wide LIKE scan is given longer than the 30-second default.
         MyCommand.CommandTimeout = 120
         MyDataAdapter.SelectCommand = MyCommand
-        ' The filled table is named TBLFACTURASN. The return on the next line looks it up by that
-        ' same name, so the two must match.
-        MyDataAdapter.Fill(MyDataSet, "TBLFACTURASN")
-        Return MyDataSet.Tables("TBLFACTURASN")
+        Try
+            ' The filled table is named TBLFACTURASN. The return on the next line looks it up by that
+            ' same name, so the two must match.
+            MyDataAdapter.Fill(MyDataSet, "TBLFACTURASN")
+            Return MyDataSet.Tables("TBLFACTURASN")
+        Finally
+            MyConnection.Close()
+        End Try
     End Function	
      
 End Class
