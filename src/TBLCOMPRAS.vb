@@ -22,7 +22,11 @@ Public Class TBLCOMPRAS
         Sql.ConnectionString = Cadena
         Sql.Open()
         Dim comando = New SqlCommand("SELECT IDENT_CURRENT('TBLCOMPRAS')", Sql)
-        Resultado = comando.ExecuteScalar()
+        Try
+            Resultado = comando.ExecuteScalar()
+        Finally
+            Sql.Close()
+        End Try
         If IsDBNull(Resultado) Then
             Return 0
         Else
@@ -46,7 +50,11 @@ Public Class TBLCOMPRAS
         Dim Columnas(3) As String
         Columnas(2) = NombreTabla
         Dim cols As DataTable
-        cols = Sql.GetSchema("Columns", Columnas)
+        Try
+            cols = Sql.GetSchema("Columns", Columnas)
+        Finally
+            Sql.Close()
+        End Try
 
         Return cols
     End Function
@@ -75,7 +83,11 @@ Public Class TBLCOMPRAS
         Comm.CommandType = CommandType.Text
         Comm.CommandTimeout = 120
         Adapt.SelectCommand = Comm
-        Adapt.Fill(Tabla, "compras1_2000")
+        Try
+            Adapt.Fill(Tabla, "compras1_2000")
+        Finally
+            Sql.Close()
+        End Try
 
         Return (Tabla.Tables("compras1_2000"))
 
@@ -101,7 +113,11 @@ Public Class TBLCOMPRAS
         Adapt.SelectCommand = Comm
         ' Extra result sets land in NombreTabla1, NombreTabla2 and so on; only the first is
         ' returned.
-        Adapt.Fill(Tabla, NombreTabla)
+        Try
+            Adapt.Fill(Tabla, NombreTabla)
+        Finally
+            Conecction.Close()
+        End Try
 
         Return (Tabla.Tables(NombreTabla))
 
