@@ -38,7 +38,11 @@ Public Class TBLCOTIZACIONES
         Adapt.SelectCommand = Comm
         ' Filled and read back under "TBLCOTIZACIONES"; both names must stay equal or Nothing is
         ' returned.
-        Adapt.Fill(Tabla, "TBLCOTIZACIONES")
+        Try
+            Adapt.Fill(Tabla, "TBLCOTIZACIONES")
+        Finally
+            Sql.Close()
+        End Try
 
         Return (Tabla.Tables("TBLCOTIZACIONES"))
     End Function
