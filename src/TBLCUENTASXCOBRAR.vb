@@ -24,22 +24,26 @@ Public Class TBLCUENTASXCOBRAR
         Sql = New SqlConnection
         Sql.ConnectionString = Cadena
         Sql.Open()
-        Dim comando = New SqlCommand("SELECT SUM(valor + saldo_ini_mes + debitos - (creditos)) AS SALDO1 " & _
-                                     "FROM TBLCUENTASXCOBRAR WHERE nit=@Nit " & _
-                                     "AND mes=@Mes and   (valor + saldo_ini_mes + debitos - (creditos)) > 0 ", Sql)
-        comando.Parameters.AddWithValue("@Nit", If(Nit, ""))
-        comando.Parameters.AddWithValue("@Mes", If(Mes, ""))
+        Try
+            Dim comando = New SqlCommand("SELECT SUM(valor + saldo_ini_mes + debitos - (creditos)) AS SALDO1 " & _
+                                         "FROM TBLCUENTASXCOBRAR WHERE nit=@Nit " & _
+                                         "AND mes=@Mes and   (valor + saldo_ini_mes + debitos - (creditos)) > 0 ", Sql)
+            comando.Parameters.AddWithValue("@Nit", If(Nit, ""))
+            comando.Parameters.AddWithValue("@Mes", If(Mes, ""))
 
-        Resultado = comando.ExecuteScalar()
+            Resultado = comando.ExecuteScalar()
 
-        ' SUM over no matching rows returns NULL, so an account with nothing open yields 0.
-        If IsDBNull(Resultado) Then
-            Resultado = 0
-        End If
+            ' SUM over no matching rows returns NULL, so an account with nothing open yields 0.
+            If IsDBNull(Resultado) Then
+                Resultado = 0
+            End If
 
-        Maximo = CDec(Resultado)
+            Maximo = CDec(Resultado)
 
-        Return Maximo
+            Return Maximo
+        Finally
+            Sql.Close()
+        End Try
 
     End Function
 
@@ -54,18 +58,22 @@ Public Class TBLCUENTASXCOBRAR
         Conecction = New SqlConnection
         Conecction.ConnectionString = Cadena
         Conecction.Open()
+        Try
 
-        Dim Consulta As String = Sql
-        Dim Tabla As DataSet = New DataSet
-        Dim Adapt As SqlDataAdapter = New SqlDataAdapter
-        Dim Comm As SqlCommand = New SqlCommand
-        Comm.Connection = Conecction
-        Comm.CommandText = Consulta
-        Comm.CommandTimeout = 120
-        Adapt.SelectCommand = Comm
-        Adapt.Fill(Tabla, NombreTabla)
+            Dim Consulta As String = Sql
+            Dim Tabla As DataSet = New DataSet
+            Dim Adapt As SqlDataAdapter = New SqlDataAdapter
+            Dim Comm As SqlCommand = New SqlCommand
+            Comm.Connection = Conecction
+            Comm.CommandText = Consulta
+            Comm.CommandTimeout = 120
+            Adapt.SelectCommand = Comm
+            Adapt.Fill(Tabla, NombreTabla)
 
-        Return (Tabla.Tables(NombreTabla))
+            Return (Tabla.Tables(NombreTabla))
+        Finally
+            Conecction.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -81,18 +89,21 @@ Public Class TBLCUENTASXCOBRAR
         Sql = New SqlConnection
         Sql.ConnectionString = Cadena
         Sql.Open()
-        ' GETDATE() reads the database server's clock, not the client's.
-        Dim comando = New SqlCommand("SELECT COUNT(*) FROM TBLCUENTASXCOBRAR WHERE DATEADD(day,10,TBLCUENTASXCOBRAR.VENCIMIENTO) < GETDATE() AND nit=@Nit and mes=@Mes and  (valor + saldo_ini_mes + debitos - (creditos)) > 0", Sql)
-        comando.Parameters.AddWithValue("@Nit", If(Nit, ""))
-        comando.Parameters.AddWithValue("@Mes", If(Mes, ""))
-        Resultado = comando.ExecuteScalar()
+        Try
+            ' GETDATE() reads the database server's clock, not the client's.
+            Dim comando = New SqlCommand("SELECT COUNT(*) FROM TBLCUENTASXCOBRAR WHERE DATEADD(day,10,TBLCUENTASXCOBRAR.VENCIMIENTO) < GETDATE() AND nit=@Nit and mes=@Mes and  (valor + saldo_ini_mes + debitos - (creditos)) > 0", Sql)
+            comando.Parameters.AddWithValue("@Nit", If(Nit, ""))
+            comando.Parameters.AddWithValue("@Mes", If(Mes, ""))
+            Resultado = comando.ExecuteScalar()
 
-        If IsDBNull(Resultado) Then
-            Resultado = 0
-        End If
-        Maximo = CDec(Resultado)
-        Sql.Close()
-        Return Convert.ToInt32(Maximo)
+            If IsDBNull(Resultado) Then
+                Resultado = 0
+            End If
+            Maximo = CDec(Resultado)
+            Return Convert.ToInt32(Maximo)
+        Finally
+            Sql.Close()
+        End Try
 
     End Function
 
