@@ -26,29 +26,33 @@ Public Class TBLCUENTASXPAGAR
         Sql = New SqlConnection
         Sql.ConnectionString = Cadena
         Sql.Open()
-        Dim comando = New SqlCommand("SELECT SUM(saldo_ini_mes -(debitos + creditos)) AS SALDO1 " & _
-                                     "FROM TBLCUENTASXPAGAR WHERE(saldo_inicial = 1) AND nit=@Nit " & _
-                                     "AND mes=@Mes and saldo_ini_mes > 0", Sql)
-        comando.Parameters.AddWithValue("@Nit", If(Nit, ""))
-        comando.Parameters.AddWithValue("@Mes", If(Mes, ""))
-        Resultado = comando.ExecuteScalar()
-        ' Each sum is NULL when its group is empty; zeroing both keeps one empty group from
-        ' nulling the total.
-        If IsDBNull(Resultado) Then
-            Resultado = 0
-        End If
-        Dim comando2 = New SqlCommand("SELECT SUM(valor-(debitos + creditos)) AS SALDO1 " & _
-                                     "FROM TBLCUENTASXPAGAR WHERE(saldo_inicial = 0) AND nit=@Nit " & _
-                                     "AND mes=@Mes ", Sql)
-        comando2.Parameters.AddWithValue("@Nit", If(Nit, ""))
-        comando2.Parameters.AddWithValue("@Mes", If(Mes, ""))
-        Resultado2 = comando2.ExecuteScalar()
-        If IsDBNull(Resultado2) Then
-            Resultado2 = 0
-        End If
-        ' Object + Object is added late-bound at run time before CDec.
-        Maximo = CDec(Resultado + Resultado2)
-        Return Maximo
+        Try
+            Dim comando = New SqlCommand("SELECT SUM(saldo_ini_mes -(debitos + creditos)) AS SALDO1 " & _
+                                         "FROM TBLCUENTASXPAGAR WHERE(saldo_inicial = 1) AND nit=@Nit " & _
+                                         "AND mes=@Mes and saldo_ini_mes > 0", Sql)
+            comando.Parameters.AddWithValue("@Nit", If(Nit, ""))
+            comando.Parameters.AddWithValue("@Mes", If(Mes, ""))
+            Resultado = comando.ExecuteScalar()
+            ' Each sum is NULL when its group is empty; zeroing both keeps one empty group from
+            ' nulling the total.
+            If IsDBNull(Resultado) Then
+                Resultado = 0
+            End If
+            Dim comando2 = New SqlCommand("SELECT SUM(valor-(debitos + creditos)) AS SALDO1 " & _
+                                         "FROM TBLCUENTASXPAGAR WHERE(saldo_inicial = 0) AND nit=@Nit " & _
+                                         "AND mes=@Mes ", Sql)
+            comando2.Parameters.AddWithValue("@Nit", If(Nit, ""))
+            comando2.Parameters.AddWithValue("@Mes", If(Mes, ""))
+            Resultado2 = comando2.ExecuteScalar()
+            If IsDBNull(Resultado2) Then
+                Resultado2 = 0
+            End If
+            ' Object + Object is added late-bound at run time before CDec.
+            Maximo = CDec(Resultado + Resultado2)
+            Return Maximo
+        Finally
+            Sql.Close()
+        End Try
 
     End Function
 
@@ -60,17 +64,21 @@ Public Class TBLCUENTASXPAGAR
         Conecction = New SqlConnection
         Conecction.ConnectionString = Cadena
         Conecction.Open()
+        Try
 
-        Dim Consulta As String = Sql
-        Dim Tabla As DataSet = New DataSet
-        Dim Adapt As SqlDataAdapter = New SqlDataAdapter
-        Dim Comm As SqlCommand = New SqlCommand
-        Comm.Connection = Conecction
-        Comm.CommandText = Consulta
-        Comm.CommandTimeout = 120
-        Adapt.SelectCommand = Comm
-        Adapt.Fill(Tabla, NombreTabla)
+            Dim Consulta As String = Sql
+            Dim Tabla As DataSet = New DataSet
+            Dim Adapt As SqlDataAdapter = New SqlDataAdapter
+            Dim Comm As SqlCommand = New SqlCommand
+            Comm.Connection = Conecction
+            Comm.CommandText = Consulta
+            Comm.CommandTimeout = 120
+            Adapt.SelectCommand = Comm
+            Adapt.Fill(Tabla, NombreTabla)
 
-        Return (Tabla.Tables(NombreTabla))
+            Return (Tabla.Tables(NombreTabla))
+        Finally
+            Conecction.Close()
+        End Try
     End Function
 End Class
