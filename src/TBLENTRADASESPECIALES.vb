@@ -25,15 +25,19 @@ Public Class TBLENTRADASESPECIALES
         Sql = New SqlConnection
         Sql.ConnectionString = Cadena
         Sql.Open()
-        Dim comando = New SqlCommand("SELECT IDENT_CURRENT('TBLENTRADASESPECIALES')", Sql)
-        Resultado = comando.ExecuteScalar()
+        Try
+            Dim comando = New SqlCommand("SELECT IDENT_CURRENT('TBLENTRADASESPECIALES')", Sql)
+            Resultado = comando.ExecuteScalar()
 
-        If IsDBNull(Resultado) Then
-            Return 0
-        Else
-            Maximo = Resultado
-            Return Maximo
-        End If
+            If IsDBNull(Resultado) Then
+                Return 0
+            Else
+                Maximo = Resultado
+                Return Maximo
+            End If
+        Finally
+            Sql.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -49,15 +53,19 @@ Public Class TBLENTRADASESPECIALES
         Sql = New SqlConnection
         Sql.ConnectionString = Cadena
         Sql.Open()
-        Dim comando = New SqlCommand("SELECT IDENT_CURRENT('TBLENTRADASESPECIALES')", Sql)
-        Resultado = comando.ExecuteScalar()
-        If IsDBNull(Resultado) Then
-            Return 0
-        Else
-            ' Narrowing to Integer throws OverflowException past Int32.MaxValue.
-            Maximo = Resultado
-            Return Maximo
-        End If
+        Try
+            Dim comando = New SqlCommand("SELECT IDENT_CURRENT('TBLENTRADASESPECIALES')", Sql)
+            Resultado = comando.ExecuteScalar()
+            If IsDBNull(Resultado) Then
+                Return 0
+            Else
+                ' Narrowing to Integer throws OverflowException past Int32.MaxValue.
+                Maximo = Resultado
+                Return Maximo
+            End If
+        Finally
+            Sql.Close()
+        End Try
     End Function
 
     Public Function NombreColumnasGenerico(ByVal NombreTabla As String) As DataTable
@@ -67,14 +75,18 @@ Public Class TBLENTRADASESPECIALES
         Sql = New SqlConnection
         Sql.ConnectionString = Cadena
         Sql.Open()
-        ' Slot 2 is the table in catalog, schema, table, column order; the other slots stay
-        ' Nothing and match anything.
-        Dim Columnas(3) As String
-        Columnas(2) = NombreTabla
-        Dim cols As DataTable
-        cols = Sql.GetSchema("Columns", Columnas)
+        Try
+            ' Slot 2 is the table in catalog, schema, table, column order; the other slots stay
+            ' Nothing and match anything.
+            Dim Columnas(3) As String
+            Columnas(2) = NombreTabla
+            Dim cols As DataTable
+            cols = Sql.GetSchema("Columns", Columnas)
 
-        Return cols
+            Return cols
+        Finally
+            Sql.Close()
+        End Try
     End Function
 
     Public Function CargarDataTableGenerico(ByVal Sql As String, ByVal NombreTabla As String) As DataTable
@@ -85,19 +97,23 @@ Public Class TBLENTRADASESPECIALES
         Conecction = New SqlConnection
         Conecction.ConnectionString = Cadena
         Conecction.Open()
+        Try
 
-        Dim Consulta As String = Sql
-        Dim Tabla As DataSet = New DataSet
-        Dim Adapt As SqlDataAdapter = New SqlDataAdapter
-        Dim Comm As SqlCommand = New SqlCommand
-        Comm.Connection = Conecction
-        Comm.CommandText = Consulta
-        Comm.CommandTimeout = 120
-        Adapt.SelectCommand = Comm
-        ' Fill names further result sets NombreTabla1 and onward; only the first comes back.
-        Adapt.Fill(Tabla, NombreTabla)
+            Dim Consulta As String = Sql
+            Dim Tabla As DataSet = New DataSet
+            Dim Adapt As SqlDataAdapter = New SqlDataAdapter
+            Dim Comm As SqlCommand = New SqlCommand
+            Comm.Connection = Conecction
+            Comm.CommandText = Consulta
+            Comm.CommandTimeout = 120
+            Adapt.SelectCommand = Comm
+            ' Fill names further result sets NombreTabla1 and onward; only the first comes back.
+            Adapt.Fill(Tabla, NombreTabla)
 
-        Return (Tabla.Tables(NombreTabla))
+            Return (Tabla.Tables(NombreTabla))
+        Finally
+            Conecction.Close()
+        End Try
 
     End Function
 End Class
