@@ -27,18 +27,22 @@ Public Class TBLFACTURAS
         Sql = New SqlConnection
         Sql.ConnectionString = Cadena
         Sql.Open()
-        Dim comando = New SqlCommand("SELECT IDENT_CURRENT('TBLFACTURASN')", Sql)
-        Resultado = comando.ExecuteScalar()
-        If IsDBNull(Resultado) Then
-            Return 0
-        Else
-            Maximo = Resultado
-            Return Maximo
-        End If
+        Try
+            Dim comando = New SqlCommand("SELECT IDENT_CURRENT('TBLFACTURASN')", Sql)
+            Resultado = comando.ExecuteScalar()
+            If IsDBNull(Resultado) Then
+                Return 0
+            Else
+                Maximo = Resultado
+                Return Maximo
+            End If
+        Finally
+            Sql.Close()
+        End Try
     End Function
     ''' <summary>
-    ''' Partial match on NUMERO; an empty Terminal searches every row, and other values except
-    ''' SINTERMINAL also require DOCUMENTO = Terminal.
+    ''' Partial match on NUMERO; an empty Terminal or SINTERMINAL searches every row, and other
+    ''' values also require DOCUMENTO = Terminal.
     ''' </summary>
     Public Function ListarFacturasPorNumero(ByVal Numero As String, ByVal Terminal As String) As DataTable
         Dim Cadena As String
@@ -47,33 +51,37 @@ Public Class TBLFACTURAS
         Sql = New SqlConnection
         Sql.ConnectionString = Cadena
         Sql.Open()
+        Try
 
-        Dim Consulta As String = Nothing
-        ' VB string equality treats Nothing as "", so a Nothing Terminal also takes this branch.
-        If Terminal = "" Then
-            Consulta = "SELECT * FROM TBLFACTURASN WHERE NUMERO LIKE '%' + @Numero + '%'"
-        ElseIf Terminal <> "SINTERMINAL" Then
-            Consulta = "SELECT * FROM TBLFACTURASN WHERE NUMERO LIKE '%' + @Numero + '%' AND DOCUMENTO=@Terminal "
-        End If
+            Dim Consulta As String = Nothing
+            ' VB string equality treats Nothing as "", so a Nothing Terminal also takes this branch.
+            If Terminal = "" OrElse Terminal = "SINTERMINAL" Then
+                Consulta = "SELECT * FROM TBLFACTURASN WHERE NUMERO LIKE '%' + @Numero + '%'"
+            Else
+                Consulta = "SELECT * FROM TBLFACTURASN WHERE NUMERO LIKE '%' + @Numero + '%' AND DOCUMENTO=@Terminal "
+            End If
 
-        Dim Tabla As DataSet
-        Tabla = New DataSet
-        Dim Adapt As SqlDataAdapter
-        Adapt = New SqlDataAdapter
-        Dim Comm As SqlCommand
-        Comm = New SqlCommand
-        Comm.Connection = Sql
-        Comm.CommandText = Consulta
-        Comm.Parameters.AddWithValue("@Numero", If(Numero, ""))
-        ' Added in both branches; SQL Server accepts a declared parameter the text never
-        ' references.
-        Comm.Parameters.AddWithValue("@Terminal", If(Terminal, ""))
-        Comm.CommandType = CommandType.Text
-        Comm.CommandTimeout = 120
-        Adapt.SelectCommand = Comm
-        Adapt.Fill(Tabla, "TBLFACTURASN")
+            Dim Tabla As DataSet
+            Tabla = New DataSet
+            Dim Adapt As SqlDataAdapter
+            Adapt = New SqlDataAdapter
+            Dim Comm As SqlCommand
+            Comm = New SqlCommand
+            Comm.Connection = Sql
+            Comm.CommandText = Consulta
+            Comm.Parameters.AddWithValue("@Numero", If(Numero, ""))
+            ' Added in both branches; SQL Server accepts a declared parameter the text never
+            ' references.
+            Comm.Parameters.AddWithValue("@Terminal", If(Terminal, ""))
+            Comm.CommandType = CommandType.Text
+            Comm.CommandTimeout = 120
+            Adapt.SelectCommand = Comm
+            Adapt.Fill(Tabla, "TBLFACTURASN")
 
-        Return (Tabla.Tables("TBLFACTURASN"))
+            Return (Tabla.Tables("TBLFACTURASN"))
+        Finally
+            Sql.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -86,25 +94,29 @@ Public Class TBLFACTURAS
         Sql = New SqlConnection
         Sql.ConnectionString = Cadena
         Sql.Open()
+        Try
 
-        Dim Consulta As String
-        Consulta = "SELECT * FROM TBLFACTURASN WHERE NIT LIKE '%' + @Nit + '%'"
+            Dim Consulta As String
+            Consulta = "SELECT * FROM TBLFACTURASN WHERE NIT LIKE '%' + @Nit + '%'"
 
-        Dim Tabla As DataSet
-        Tabla = New DataSet
-        Dim Adapt As SqlDataAdapter
-        Adapt = New SqlDataAdapter
-        Dim Comm As SqlCommand
-        Comm = New SqlCommand
-        Comm.Connection = Sql
-        Comm.CommandText = Consulta
-        Comm.Parameters.AddWithValue("@Nit", If(Nit, ""))
-        Comm.CommandType = CommandType.Text
-        Comm.CommandTimeout = 120
-        Adapt.SelectCommand = Comm
-        Adapt.Fill(Tabla, "TBLFACTURASN")
+            Dim Tabla As DataSet
+            Tabla = New DataSet
+            Dim Adapt As SqlDataAdapter
+            Adapt = New SqlDataAdapter
+            Dim Comm As SqlCommand
+            Comm = New SqlCommand
+            Comm.Connection = Sql
+            Comm.CommandText = Consulta
+            Comm.Parameters.AddWithValue("@Nit", If(Nit, ""))
+            Comm.CommandType = CommandType.Text
+            Comm.CommandTimeout = 120
+            Adapt.SelectCommand = Comm
+            Adapt.Fill(Tabla, "TBLFACTURASN")
 
-        Return (Tabla.Tables("TBLFACTURASN"))
+            Return (Tabla.Tables("TBLFACTURASN"))
+        Finally
+            Sql.Close()
+        End Try
     End Function
     Public Function NombreColumnasGenerico(ByVal NombreTabla As String) As DataTable
         Dim Cadena As String
@@ -113,14 +125,18 @@ Public Class TBLFACTURAS
         Sql = New SqlConnection
         Sql.ConnectionString = Cadena
         Sql.Open()
+        Try
 
-        ' Four slots: catalog, schema, table, column; only the table is restricted.
-        Dim Columnas(3) As String
-        Columnas(2) = NombreTabla
-        Dim cols As DataTable
-        cols = Sql.GetSchema("Columns", Columnas)
+            ' Four slots: catalog, schema, table, column; only the table is restricted.
+            Dim Columnas(3) As String
+            Columnas(2) = NombreTabla
+            Dim cols As DataTable
+            cols = Sql.GetSchema("Columns", Columnas)
 
-        Return cols
+            Return cols
+        Finally
+            Sql.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -135,18 +151,22 @@ Public Class TBLFACTURAS
         Conecction = New SqlConnection
         Conecction.ConnectionString = Cadena
         Conecction.Open()
+        Try
 
-        Dim Consulta As String = Sql
-        Dim Tabla As DataSet = New DataSet
-        Dim Adapt As SqlDataAdapter = New SqlDataAdapter
-        Dim Comm As SqlCommand = New SqlCommand
-        Comm.Connection = Conecction
-        Comm.CommandText = Consulta
-        Comm.CommandTimeout = 120
-        Adapt.SelectCommand = Comm
-        Adapt.Fill(Tabla, NombreTabla)
+            Dim Consulta As String = Sql
+            Dim Tabla As DataSet = New DataSet
+            Dim Adapt As SqlDataAdapter = New SqlDataAdapter
+            Dim Comm As SqlCommand = New SqlCommand
+            Comm.Connection = Conecction
+            Comm.CommandText = Consulta
+            Comm.CommandTimeout = 120
+            Adapt.SelectCommand = Comm
+            Adapt.Fill(Tabla, NombreTabla)
 
-        Return (Tabla.Tables(NombreTabla))
+            Return (Tabla.Tables(NombreTabla))
+        Finally
+            Conecction.Close()
+        End Try
 
     End Function
 End Class

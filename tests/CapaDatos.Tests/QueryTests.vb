@@ -20,8 +20,7 @@ Public Class QueryTests
         Assert.Equal(2, f.ListarFacturasPorNumero("1F-00", "").Rows.Count)
         Dim t1 = f.ListarFacturasPorNumero("1F-00", "T1")
         Assert.Equal("C1F-001", CStr(t1.Rows.Cast(Of DataRow)().Single()("NUMERO")).TrimEnd())
-        ' "SINTERMINAL" leaves the query text empty: the adapter refuses to run it.
-        Assert.Throws(Of InvalidOperationException)(Function() f.ListarFacturasPorNumero("1F-00", "SINTERMINAL"))
+        Assert.Equal(2, f.ListarFacturasPorNumero("1F-00", "SINTERMINAL").Rows.Count)
         Assert.Equal(2, f.ListarFacturasPorNit("NIT77").Rows.Count)
         Assert.Equal(0, f.ListarFacturasPorNit("NIT78").Rows.Count)
     End Sub
