@@ -19,26 +19,30 @@ Public Class TBLGASTOS
         Sql = New SqlConnection
         Sql.ConnectionString = Cadena
         Sql.Open()
+        Try
 
-        Dim Consulta As String
-        ' numero matches anywhere; Nothing or "" yields '%%' and returns all rows.
-        Consulta = "SELECT * FROM gastos1_2000 WHERE numero LIKE '%' + @Numero + '%'"
+            Dim Consulta As String
+            ' numero matches anywhere; Nothing or "" yields '%%' and returns all rows.
+            Consulta = "SELECT * FROM gastos1_2000 WHERE numero LIKE '%' + @Numero + '%'"
 
-        Dim Tabla As DataSet
-        Tabla = New DataSet
-        Dim Adapt As SqlDataAdapter
-        Adapt = New SqlDataAdapter
-        Dim Comm As SqlCommand
-        Comm = New SqlCommand
-        Comm.Connection = Sql
-        Comm.CommandText = Consulta
-        Comm.Parameters.AddWithValue("@Numero", If(Numero, ""))
-        Comm.CommandType = CommandType.Text
-        Comm.CommandTimeout = 120
-        Adapt.SelectCommand = Comm
-        ' Stored and returned under "gastos1_2000"; both strings must match or Nothing comes back.
-        Adapt.Fill(Tabla, "gastos1_2000")
+            Dim Tabla As DataSet
+            Tabla = New DataSet
+            Dim Adapt As SqlDataAdapter
+            Adapt = New SqlDataAdapter
+            Dim Comm As SqlCommand
+            Comm = New SqlCommand
+            Comm.Connection = Sql
+            Comm.CommandText = Consulta
+            Comm.Parameters.AddWithValue("@Numero", If(Numero, ""))
+            Comm.CommandType = CommandType.Text
+            Comm.CommandTimeout = 120
+            Adapt.SelectCommand = Comm
+            ' Stored and returned under "gastos1_2000"; both strings must match or Nothing comes back.
+            Adapt.Fill(Tabla, "gastos1_2000")
 
-        Return (Tabla.Tables("gastos1_2000"))
+            Return (Tabla.Tables("gastos1_2000"))
+        Finally
+            Sql.Dispose()
+        End Try
     End Function
 End Class
