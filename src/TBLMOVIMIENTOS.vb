@@ -57,7 +57,11 @@ Public Class TBLMOVIMIENTOS
         da.SelectCommand = CMD
         ' The table is named "Productos" in the DataSet and returned by that name. When no
         ' movement matches, the result is an empty table, not Nothing.
-        da.Fill(DT, "Productos")
+        Try
+            da.Fill(DT, "Productos")
+        Finally
+            objconexion.Close()
+        End Try
         Return DT.Tables("Productos")
     End Function
 
@@ -94,7 +98,11 @@ Public Class TBLMOVIMIENTOS
         CMD.CommandTimeout = 120
 
         da.SelectCommand = CMD
-        da.Fill(DT, "Productos")
+        Try
+            da.Fill(DT, "Productos")
+        Finally
+            objconexion.Close()
+        End Try
         Return DT.Tables("Productos")
     End Function
 
@@ -130,7 +138,11 @@ Public Class TBLMOVIMIENTOS
         CMD.CommandTimeout = 120
 
         da.SelectCommand = CMD
-        da.Fill(DT, "Productos")
+        Try
+            da.Fill(DT, "Productos")
+        Finally
+            objconexion.Close()
+        End Try
         Dim Saldo As Decimal = 0
         ' With no matching rows the loop never runs and 0 is returned.
         For Each DRow As DataRow In DT.Tables("Productos").Rows()
@@ -175,9 +187,13 @@ Public Class TBLMOVIMIENTOS
         Dim Saldo As Decimal = 0
         ' ExecuteScalar gives Nothing when no row matches, and Saldo then stays 0. A DBNull SALDO
         ' makes Convert.ToDecimal throw.
-        Dim resultado As Object = CMD.ExecuteScalar()
-        ' The value is already in resultado, so the connection can be closed before converting it.
-        objconexion.Close()
+        Dim resultado As Object
+        Try
+            resultado = CMD.ExecuteScalar()
+        Finally
+            ' Closed before the value is converted, whether or not ExecuteScalar succeeded.
+            objconexion.Close()
+        End Try
         If resultado Is Nothing Then
         Else
             Saldo = Convert.ToDecimal(resultado)
@@ -213,7 +229,12 @@ Public Class TBLMOVIMIENTOS
         CMD.Parameters.AddWithValue("BODEGA", If(Bodega, String.Empty))
 
         Dim Saldo As Decimal = 0
-        Dim resultado As Object = CMD.ExecuteScalar()
+        Dim resultado As Object
+        Try
+            resultado = CMD.ExecuteScalar()
+        Finally
+            objconexion.Close()
+        End Try
         If resultado Is Nothing Then
         Else
             Saldo = Convert.ToDecimal(resultado)
@@ -254,7 +275,11 @@ Public Class TBLMOVIMIENTOS
         CMD.CommandTimeout = 120
 
         da.SelectCommand = CMD
-        da.Fill(DT, "Productos")
+        Try
+            da.Fill(DT, "Productos")
+        Finally
+            objconexion.Close()
+        End Try
         Return DT.Tables("Productos")
     End Function
 
@@ -291,7 +316,11 @@ Public Class TBLMOVIMIENTOS
         CMD.CommandTimeout = 120
 
         da.SelectCommand = CMD
-        da.Fill(DT, "Productos")
+        Try
+            da.Fill(DT, "Productos")
+        Finally
+            objconexion.Close()
+        End Try
         Return DT.Tables("Productos")
     End Function
 
@@ -326,7 +355,11 @@ Public Class TBLMOVIMIENTOS
         CMD.Parameters.AddWithValue("BODEGA", Bodega)
         CMD.CommandTimeout = 120
         da.SelectCommand = CMD
-        da.Fill(DT, "Productos")
+        Try
+            da.Fill(DT, "Productos")
+        Finally
+            objconexion.Close()
+        End Try
         Return DT.Tables("Productos")
     End Function
 
@@ -362,7 +395,11 @@ Public Class TBLMOVIMIENTOS
         CMD.CommandTimeout = 120
 
         da.SelectCommand = CMD
-        da.Fill(DT, "Productos")
+        Try
+            da.Fill(DT, "Productos")
+        Finally
+            objconexion.Close()
+        End Try
         Return DT.Tables("Productos")
     End Function
 
