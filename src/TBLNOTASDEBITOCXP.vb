@@ -20,25 +20,26 @@ Public Class TBLNOTASDEBITOCXP
         '*********************************************************************
         '***** creando cadena de conexión y accediendo a la base original inicial
         Dim CadenaConexion As String = System.Configuration.ConfigurationManager.ConnectionStrings("MiConnectionString").ToString
-        Dim objconexion As New SqlConnection 'instanciamos un objeto de tipo conexion
-        objconexion.ConnectionString = CadenaConexion
-        objconexion.Open()
-        '*********************************************************************
+        Using objconexion As New SqlConnection 'instanciamos un objeto de tipo conexion
+            objconexion.ConnectionString = CadenaConexion
+            objconexion.Open()
+            '*********************************************************************
 
-        'creamos la instruccion sql que se va a ejecutar 
+            'creamos la instruccion sql que se va a ejecutar 
 
-        Dim Sql As String = "SELECT * FROM nd_cxp1_2000 WHERE numero LIKE '%' + @NUMERO + '%'"
+            Dim Sql As String = "SELECT * FROM nd_cxp1_2000 WHERE numero LIKE '%' + @NUMERO + '%'"
 
-        Dim DT As New DataSet
-        Dim da As New SqlDataAdapter
-        Dim CMD As New SqlCommand
-        CMD.Connection = objconexion
-        CMD.CommandText = Sql
-        CMD.CommandType = CommandType.Text
-        CMD.Parameters.AddWithValue("NUMERO", If(Numero, String.Empty))
-        CMD.CommandTimeout = 120
-        da.SelectCommand = CMD
-        da.Fill(DT, "nd_cxp1_2000")
-        Return DT.Tables("nd_cxp1_2000")
+            Dim DT As New DataSet
+            Dim da As New SqlDataAdapter
+            Dim CMD As New SqlCommand
+            CMD.Connection = objconexion
+            CMD.CommandText = Sql
+            CMD.CommandType = CommandType.Text
+            CMD.Parameters.AddWithValue("NUMERO", If(Numero, String.Empty))
+            CMD.CommandTimeout = 120
+            da.SelectCommand = CMD
+            da.Fill(DT, "nd_cxp1_2000")
+            Return DT.Tables("nd_cxp1_2000")
+        End Using
     End Function
 End Class
