@@ -37,7 +37,11 @@ Public Class TBLORDENESCOMPRAS
         CMD.Parameters.AddWithValue("NUMERO", If(Numero, String.Empty))
         CMD.CommandTimeout = 120
         da.SelectCommand = CMD
-        da.Fill(DT, "pedidosp1_2000")
+        Try
+            da.Fill(DT, "pedidosp1_2000")
+        Finally
+            objconexion.Dispose()
+        End Try
         Return DT.Tables("pedidosp1_2000")
     End Function
 
