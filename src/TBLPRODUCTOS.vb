@@ -22,44 +22,47 @@ Public Class TBLPRODUCTOS
     ''' </summary>
     Public Function ListarRefereciasConNombres() As DataTable
         Dim CadenaConexion As String = System.Configuration.ConfigurationManager.ConnectionStrings("MiConnectionString").ToString
-        Dim objconexion As New SqlConnection 'instanciamos un objeto de tipo conexion
-        objconexion.ConnectionString = CadenaConexion
-        objconexion.Open()
-        Dim Sql As String = "Select TBLPRODUCTOSN.REFERENCIA, (CAST(TBLPRODUCTOSN.REFERENCIA as Nvarchar(39)) + space(10) +  TBLPRODUCTOSN.NOMBRE) as CampoCombo From TBLPRODUCTOSN"
+        Using objconexion As New SqlConnection 'instanciamos un objeto de tipo conexion
+            objconexion.ConnectionString = CadenaConexion
+            objconexion.Open()
+            Dim Sql As String = "Select TBLPRODUCTOSN.REFERENCIA, (CAST(TBLPRODUCTOSN.REFERENCIA as Nvarchar(39)) + space(10) +  TBLPRODUCTOSN.NOMBRE) as CampoCombo From TBLPRODUCTOSN"
 
-        Dim Tabla As New DataTable
-        Dim da As New SqlDataAdapter
-        Dim CMD As New SqlCommand
-        CMD.Connection = objconexion
-        CMD.CommandText = Sql
-        CMD.CommandType = CommandType.Text
-        CMD.CommandTimeout = 120
-        da.SelectCommand = CMD
-        da.Fill(Tabla)
-        Return Tabla
+            Dim Tabla As New DataTable
+            Dim da As New SqlDataAdapter
+            Dim CMD As New SqlCommand
+            CMD.Connection = objconexion
+            CMD.CommandText = Sql
+            CMD.CommandType = CommandType.Text
+            CMD.CommandTimeout = 120
+            da.SelectCommand = CMD
+            da.Fill(Tabla)
+            Return Tabla
+        End Using
     End Function
 
     ''' <summary>
-    ''' Returns the products that remain after the first IntSkip references, limited to TamañoPagina
-    ''' rows. With IntSkip 20 and TamañoPagina 10, the text built is SELECT TOP 10 ... NOT IN
-    ''' (SELECT TOP 20 REFERENCIA ...).
+    ''' Returns the products whose REFERENCIA contains Codigo that remain after the first IntSkip
+    ''' of them in REFERENCIA order, limited to TamañoPagina rows. With IntSkip 20 and TamañoPagina
+    ''' 10, the text built is SELECT TOP 10 ... NOT IN (SELECT TOP 20 REFERENCIA ...).
     ''' </summary>
     Public Function ListarPaginarPorReferencia(ByVal IntSkip As Integer, ByVal TamañoPagina As Integer, ByVal Codigo As String) As DataTable
         Dim CadenaConexion As String = System.Configuration.ConfigurationManager.ConnectionStrings("MiConnectionString").ToString
-        Dim objconexion As New SqlConnection 'instanciamos un objeto de tipo conexion
-        objconexion.ConnectionString = CadenaConexion
-        objconexion.Open()
-        Dim Sql As String = "SELECT TOP " & TamañoPagina & " * FROM TBLPRODUCTOSN WHERE REFERENCIA NOT IN (SELECT TOP " & IntSkip & " REFERENCIA FROM TBLPRODUCTOSN)"
-        Dim Tabla As New DataSet
-        Dim da As New SqlDataAdapter
-        Dim CMD As New SqlCommand
-        CMD.Connection = objconexion
-        CMD.CommandText = Sql
-        CMD.CommandType = CommandType.Text
-        CMD.CommandTimeout = 120
-        da.SelectCommand = CMD
-        da.Fill(Tabla, "TBLPRODUCTOSN")
-        Return Tabla.Tables("TBLPRODUCTOSN")
+        Using objconexion As New SqlConnection 'instanciamos un objeto de tipo conexion
+            objconexion.ConnectionString = CadenaConexion
+            objconexion.Open()
+            Dim Sql As String = "SELECT TOP " & TamañoPagina & " * FROM TBLPRODUCTOSN WHERE REFERENCIA LIKE '%' + @CODIGO + '%' AND REFERENCIA NOT IN (SELECT TOP " & IntSkip & " REFERENCIA FROM TBLPRODUCTOSN WHERE REFERENCIA LIKE '%' + @CODIGO + '%' ORDER BY REFERENCIA) ORDER BY REFERENCIA"
+            Dim Tabla As New DataSet
+            Dim da As New SqlDataAdapter
+            Dim CMD As New SqlCommand
+            CMD.Connection = objconexion
+            CMD.CommandText = Sql
+            CMD.CommandType = CommandType.Text
+            CMD.Parameters.AddWithValue("CODIGO", If(Codigo, String.Empty))
+            CMD.CommandTimeout = 120
+            da.SelectCommand = CMD
+            da.Fill(Tabla, "TBLPRODUCTOSN")
+            Return Tabla.Tables("TBLPRODUCTOSN")
+        End Using
 
     End Function
     ''' <summary>
@@ -68,22 +71,23 @@ Public Class TBLPRODUCTOS
     ''' </summary>
     Public Function ListarProductosPorReferencia(ByVal Codigo As String) As DataTable
         Dim CadenaConexion As String = System.Configuration.ConfigurationManager.ConnectionStrings("MiConnectionString").ToString
-        Dim objconexion As New SqlConnection 'instanciamos un objeto de tipo conexion
-        objconexion.ConnectionString = CadenaConexion
-        objconexion.Open()
-        Dim Sql As String = "SELECT * FROM TBLPRODUCTOSN WHERE REFERENCIA LIKE '%' + @CODIGO + '%'"
-        Dim Tabla As New DataSet
-        Dim da As New SqlDataAdapter
-        Dim CMD As New SqlCommand
-        CMD.Connection = objconexion
-        CMD.CommandText = Sql
-        CMD.CommandType = CommandType.Text
-        CMD.Parameters.AddWithValue("CODIGO", If(Codigo, String.Empty))
-        CMD.CommandTimeout = 120
-        da.SelectCommand = CMD
-        da.Fill(Tabla, "TBLPRODUCTOSN")
+        Using objconexion As New SqlConnection 'instanciamos un objeto de tipo conexion
+            objconexion.ConnectionString = CadenaConexion
+            objconexion.Open()
+            Dim Sql As String = "SELECT * FROM TBLPRODUCTOSN WHERE REFERENCIA LIKE '%' + @CODIGO + '%'"
+            Dim Tabla As New DataSet
+            Dim da As New SqlDataAdapter
+            Dim CMD As New SqlCommand
+            CMD.Connection = objconexion
+            CMD.CommandText = Sql
+            CMD.CommandType = CommandType.Text
+            CMD.Parameters.AddWithValue("CODIGO", If(Codigo, String.Empty))
+            CMD.CommandTimeout = 120
+            da.SelectCommand = CMD
+            da.Fill(Tabla, "TBLPRODUCTOSN")
 
-        Return Tabla.Tables("TBLPRODUCTOSN")
+            Return Tabla.Tables("TBLPRODUCTOSN")
+        End Using
     End Function
 
     ''' <summary>
@@ -92,27 +96,28 @@ Public Class TBLPRODUCTOS
     ''' </summary>
     Public Function TotalRegistros(ByVal IntSkip As Integer, ByVal TamañoPagina As Integer, ByVal Codigo As String) As Integer
         Dim CadenaConexion As String = System.Configuration.ConfigurationManager.ConnectionStrings("MiConnectionString").ToString
-        Dim objconexion As New SqlConnection 'instanciamos un objeto de tipo conexion
-        objconexion.ConnectionString = CadenaConexion
-        objconexion.Open()
-        Dim Sql As String = "SELECT COUNT(*)   FROM TBLPRODUCTOSN WHERE REFERENCIA LIKE '%' + @CODIGO + '%' "
-        Dim Tabla As New DataSet
-        Dim da As New SqlDataAdapter
-        Dim CMD As New SqlCommand
-        CMD.Connection = objconexion
-        CMD.CommandText = Sql
-        CMD.CommandType = CommandType.Text
-        CMD.Parameters.AddWithValue("CODIGO", If(Codigo, String.Empty))
-        Dim cantidadRegistros As Integer = 0
-        Dim resultado As Object = CMD.ExecuteScalar()
-        objconexion.Close()
-        If resultado Is Nothing Then
-        Else
-            ' COUNT(*) is an int, so going through Decimal and back to Integer keeps the value
-            ' exact.
-            cantidadRegistros = Convert.ToDecimal(resultado)
-        End If
-        Return cantidadRegistros
+        Using objconexion As New SqlConnection 'instanciamos un objeto de tipo conexion
+            objconexion.ConnectionString = CadenaConexion
+            objconexion.Open()
+            Dim Sql As String = "SELECT COUNT(*)   FROM TBLPRODUCTOSN WHERE REFERENCIA LIKE '%' + @CODIGO + '%' "
+            Dim Tabla As New DataSet
+            Dim da As New SqlDataAdapter
+            Dim CMD As New SqlCommand
+            CMD.Connection = objconexion
+            CMD.CommandText = Sql
+            CMD.CommandType = CommandType.Text
+            CMD.Parameters.AddWithValue("CODIGO", If(Codigo, String.Empty))
+            Dim cantidadRegistros As Integer = 0
+            Dim resultado As Object = CMD.ExecuteScalar()
+            objconexion.Close()
+            If resultado Is Nothing Then
+            Else
+                ' COUNT(*) is an int, so going through Decimal and back to Integer keeps the value
+                ' exact.
+                cantidadRegistros = Convert.ToDecimal(resultado)
+            End If
+            Return cantidadRegistros
+        End Using
     End Function
 
 End Class

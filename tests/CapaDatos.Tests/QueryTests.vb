@@ -46,6 +46,8 @@ Public Class QueryTests
     <Fact>
     Public Sub C2_ListarPaginarPorReferencia_SaltaYCorta()
         Dim p As New TBLPRODUCTOS()
+        p.AddNew()
+        p.REFERENCIA = "OTRA-1"
         For i = 1 To 5
             p.AddNew()
             p.REFERENCIA = "PAG-" & i
@@ -62,6 +64,8 @@ Public Class QueryTests
         Assert.Equal(total, p.ListarPaginarPorReferencia(0, total + 5, "").Rows.Count)
         Assert.Single(p.ListarPaginarPorReferencia(total - 1, 5, "").Rows)
         Assert.Empty(p.ListarPaginarPorReferencia(total, 5, "").Rows)
+        ' OTRA-1 sorts and was saved before the PAG- rows; Codigo leaves it out of the page.
+        Assert.Equal({"PAG-3", "PAG-4"}, refs(p.ListarPaginarPorReferencia(2, 2, "PAG-")).ToArray())
     End Sub
 
     <Fact>
