@@ -21,18 +21,19 @@ Public Class TBLRECIBOSCAJA
     Public Function UltimoFacturaInsertada() As Integer
         Dim Id As Integer
         Dim Id_Object As Object
-        Dim CN As New SqlConnection
-        CN.ConnectionString = System.Configuration.ConfigurationManager.ConnectionStrings("MiConnectionString").ToString
-        CN.Open()
-        Dim CMD As New SqlCommand("SELECT IDENT_CURRENT('recibos1_2000')", CN)
-        Id_Object = CMD.ExecuteScalar
-        If IsDBNull(Id_Object) Then
-            Return 0
-        Else
-            ' IDENT_CURRENT yields a numeric value; CType fails if it exceeds Integer.MaxValue.
-            Id = CType(Id_Object, Integer)
-            Return Id
-        End If
+        Using CN As New SqlConnection
+            CN.ConnectionString = System.Configuration.ConfigurationManager.ConnectionStrings("MiConnectionString").ToString
+            CN.Open()
+            Dim CMD As New SqlCommand("SELECT IDENT_CURRENT('recibos1_2000')", CN)
+            Id_Object = CMD.ExecuteScalar
+            If IsDBNull(Id_Object) Then
+                Return 0
+            Else
+                ' IDENT_CURRENT yields a numeric value; CType fails if it exceeds Integer.MaxValue.
+                Id = CType(Id_Object, Integer)
+                Return Id
+            End If
+        End Using
     End Function
 
     ''' <summary>
@@ -41,12 +42,13 @@ Public Class TBLRECIBOSCAJA
     ''' </summary>
     Public Function NombreColumnasGenerico(ByVal NombreTabla As String) As DataTable
         Dim CadenaConexion As String = System.Configuration.ConfigurationManager.ConnectionStrings("MiConnectionString").ToString
-        Dim objconexion As New SqlConnection 'instanciamos un objeto de tipo conexion
-        objconexion.ConnectionString = CadenaConexion
-        objconexion.Open()
-        Dim arrRestrictions() As String = New String() {Nothing, Nothing, NombreTabla, Nothing}
-        Dim ColumnsTable As DataTable = objconexion.GetSchema("Columns", arrRestrictions)
-        Return ColumnsTable
+        Using objconexion As New SqlConnection 'instanciamos un objeto de tipo conexion
+            objconexion.ConnectionString = CadenaConexion
+            objconexion.Open()
+            Dim arrRestrictions() As String = New String() {Nothing, Nothing, NombreTabla, Nothing}
+            Dim ColumnsTable As DataTable = objconexion.GetSchema("Columns", arrRestrictions)
+            Return ColumnsTable
+        End Using
     End Function
 
     ''' <summary>
@@ -55,20 +57,21 @@ Public Class TBLRECIBOSCAJA
     ''' </summary>
     Public Function CargarDataTableGenerico(ByVal Sql As String, ByVal NombreTabla As String) As DataTable
         Dim CadenaConexion As String = System.Configuration.ConfigurationManager.ConnectionStrings("MiConnectionString").ToString
-        Dim objconexion As New SqlConnection 'instanciamos un objeto de tipo conexion
-        objconexion.ConnectionString = CadenaConexion
-        objconexion.Open()
-        Dim NombreCampos As New DataSet
+        Using objconexion As New SqlConnection 'instanciamos un objeto de tipo conexion
+            objconexion.ConnectionString = CadenaConexion
+            objconexion.Open()
+            Dim NombreCampos As New DataSet
 
 
-        Dim da As New SqlDataAdapter
-        Dim CMD As New SqlCommand
-        CMD.Connection = objconexion
-        CMD.CommandText = Sql
-        CMD.CommandTimeout = 120
-        da.SelectCommand = CMD
-        da.Fill(NombreCampos, NombreTabla)
-        Return NombreCampos.Tables(NombreTabla)
+            Dim da As New SqlDataAdapter
+            Dim CMD As New SqlCommand
+            CMD.Connection = objconexion
+            CMD.CommandText = Sql
+            CMD.CommandTimeout = 120
+            da.SelectCommand = CMD
+            da.Fill(NombreCampos, NombreTabla)
+            Return NombreCampos.Tables(NombreTabla)
+        End Using
 
 
     End Function
