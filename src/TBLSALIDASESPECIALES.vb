@@ -23,7 +23,12 @@ Partial Public Class TBLSALIDASESPECIALES
         dbCon.Open()
 
         Dim cmd As New SqlCommand("SELECT IDENT_CURRENT('TBLSALIDASESPECIALES')", dbCon)
-        Dim MiVar = cmd.ExecuteScalar
+        Dim MiVar As Object
+        Try
+            MiVar = cmd.ExecuteScalar
+        Finally
+            dbCon.Close()
+        End Try
         If IsDBNull(MiVar) Then
             Return 0
         Else
@@ -49,7 +54,12 @@ Partial Public Class TBLSALIDASESPECIALES
         dbCon.Open()
 
         Dim cmd As New SqlCommand("SELECT IDENT_CURRENT('TBLSALIDASESPECIALES')", dbCon)
-        Dim MiVar = cmd.ExecuteScalar
+        Dim MiVar As Object
+        Try
+            MiVar = cmd.ExecuteScalar
+        Finally
+            dbCon.Close()
+        End Try
         If IsDBNull(MiVar) Then
             Return 0
         Else
@@ -71,7 +81,12 @@ Partial Public Class TBLSALIDASESPECIALES
         ' The restriction order for "Columns" is catalog, schema, table, column. Nothing leaves a
         ' slot open, so same-named tables in different schemas all add rows.
         Dim restricciones As String() = New String() {Nothing, Nothing, NombreTabla, Nothing}
-        Dim tabla As DataTable = dbCon.GetSchema("Columns", restricciones)
+        Dim tabla As DataTable
+        Try
+            tabla = dbCon.GetSchema("Columns", restricciones)
+        Finally
+            dbCon.Close()
+        End Try
         Return tabla
 
     End Function
@@ -93,7 +108,11 @@ Partial Public Class TBLSALIDASESPECIALES
         ' This allows 120 seconds instead of the default 30.
         cmd.CommandTimeout = 120
         da.SelectCommand = cmd
-        da.Fill(ds, NombreTabla)
+        Try
+            da.Fill(ds, NombreTabla)
+        Finally
+            dbCon.Close()
+        End Try
         ' Fill names the first result set NombreTabla and any further ones NombreTabla1,
         ' NombreTabla2 and so on. Only the first is returned.
         Return ds.Tables(NombreTabla)

@@ -221,5 +221,6 @@ Public Class QueryTests
     <Fact>
     Public Sub C7_SqlErroneoDaSqlException()
         Assert.Throws(Of SqlException)(Function() New TBLCUENTASXCOBRAR().CargarDataTableGenerico("SELEC * FORM TBLCUENTASXCOBRAR", "X"))
+        Assert.Throws(Of SqlException)(Function() New TBLSALIDASESPECIALES().CargarDataTableGenerico("SELEC * FORM TBLSALIDASESPECIALES", "X"))
     End Sub
 End Class
