@@ -5,6 +5,17 @@ Imports CapaDatos
 
 <Collection("Base")>
 Public Class QueryTests
+    Implements IDisposable
+
+    ''' <summary>
+    ''' The pool holds one connection (StandIn): a query that leaves its connection open makes this
+    ''' open wait and fail, and so its test.
+    ''' </summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Using conexion As New SqlConnection(Configuration.ConfigurationManager.ConnectionStrings("MiConnectionString").ConnectionString)
+            conexion.Open()
+        End Using
+    End Sub
 
     <Fact>
     Public Sub C1_ListarFacturasPorNumero_RamasDeTerminal_YPorNit()

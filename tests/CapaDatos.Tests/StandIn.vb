@@ -57,7 +57,8 @@ Public Class StandIn
             End If
         Loop
 
-        ConnectionString = $"Data Source=127.0.0.1,{port};Initial Catalog=CapaDatos;User ID=sa;Password=x"
+        ' One pooled connection: a query that leaves its connection open fails the next open.
+        ConnectionString = $"Data Source=127.0.0.1,{port};Initial Catalog=CapaDatos;User ID=sa;Password=x;Max Pool Size=1"
         Dim config = ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.None)
         config.ConnectionStrings.ConnectionStrings.Remove("MiConnectionString")
         config.ConnectionStrings.ConnectionStrings.Add(New ConnectionStringSettings("MiConnectionString", ConnectionString))
