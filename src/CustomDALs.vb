@@ -1,5 +1,6 @@
 ''' <summary>
-''' Each class in this file only forwards to its base constructor and adds no members of its own.
+''' Each class in this file only forwards to its base constructor; TBLORDENESPRODUCCION also adds
+''' ListarFacturasPorNumero.
 ''' </summary>
 Public Class AccionesPreventivasCorrectivasDAL
 Inherits _AccionesPreventivasCorrectivas

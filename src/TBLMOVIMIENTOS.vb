@@ -46,8 +46,8 @@ Public Class TBLMOVIMIENTOS
         CMD.CommandText = Sql
         CMD.CommandType = CommandType.Text
         ' The names match the @MES and @REFERENCIA placeholders. A Nothing argument reaches SQL
-        ' Server as a parameter with no value and the query fails; the B methods pass If(x,
-        ' String.Empty) instead.
+        ' Server as a parameter with no value and the query fails; CargarKardexSaldosPorBodegaB and
+        ' CargarKardexSaldosPorBodegaOrganizado pass If(x, String.Empty) instead.
         CMD.Parameters.AddWithValue("MES", Mes)
         CMD.Parameters.AddWithValue("REFERENCIA", Referencia)
 
