@@ -173,8 +173,6 @@ Public Class TBLMOVIMIENTOS
         " FROM         TBLPRODUCTOSN INNER JOIN " & _
         " TBLMOVIMIENTOS ON TBLPRODUCTOSN.REFERENCIA = TBLMOVIMIENTOS.REFERENCIA WHERE MES=@MES AND TBLMOVIMIENTOS.REFERENCIA=@REFERENCIA AND TBLMOVIMIENTOS.BODEGA=@BODEGA"
 
-        Dim DT As New DataSet
-        Dim da As New SqlDataAdapter
         Dim CMD As New SqlCommand
         CMD.Connection = objconexion
         CMD.CommandText = Sql
@@ -218,8 +216,6 @@ Public Class TBLMOVIMIENTOS
         " FROM         TBLPRODUCTOSN INNER JOIN " & _
         " TBLMOVIMIENTOS ON TBLPRODUCTOSN.REFERENCIA = TBLMOVIMIENTOS.REFERENCIA WHERE MES=@MES AND TBLMOVIMIENTOS.REFERENCIA=@REFERENCIA AND TBLMOVIMIENTOS.BODEGA=@BODEGA"
 
-        Dim DT As New DataSet
-        Dim da As New SqlDataAdapter
         Dim CMD As New SqlCommand
         CMD.Connection = objconexion
         CMD.CommandText = Sql

@@ -100,8 +100,6 @@ Public Class TBLPRODUCTOS
             objconexion.ConnectionString = CadenaConexion
             objconexion.Open()
             Dim Sql As String = "SELECT COUNT(*)   FROM TBLPRODUCTOSN WHERE REFERENCIA LIKE '%' + @CODIGO + '%' "
-            Dim Tabla As New DataSet
-            Dim da As New SqlDataAdapter
             Dim CMD As New SqlCommand
             CMD.Connection = objconexion
             CMD.CommandText = Sql
