@@ -16,7 +16,7 @@ Public Class TBLCUENTASXCOBRAR
     ''' </summary>
     Public Function Saldo(ByVal Nit As String, ByVal Mes As String) As Decimal
 
-        Dim Maximo As Decimal
+        Dim Total As Decimal
         Dim Cadena As String
         Dim Resultado As Object
         Dim Sql As SqlConnection
@@ -38,9 +38,9 @@ Public Class TBLCUENTASXCOBRAR
                 Resultado = 0
             End If
 
-            Maximo = CDec(Resultado)
+            Total = CDec(Resultado)
 
-            Return Maximo
+            Return Total
         Finally
             Sql.Close()
         End Try

@@ -18,7 +18,7 @@ Public Class TBLCUENTASXPAGAR
     ''' </summary>
     Public Function Saldo(ByVal Nit As String, ByVal Mes As String) As Decimal
 
-        Dim Maximo As Decimal
+        Dim Total As Decimal
         Dim Cadena As String
         Dim Resultado, Resultado2 As Object
         Dim Sql As SqlConnection
@@ -48,8 +48,8 @@ Public Class TBLCUENTASXPAGAR
                 Resultado2 = 0
             End If
             ' Object + Object is added late-bound at run time before CDec.
-            Maximo = CDec(Resultado + Resultado2)
-            Return Maximo
+            Total = CDec(Resultado + Resultado2)
+            Return Total
         Finally
             Sql.Close()
         End Try

@@ -39,7 +39,7 @@ Public Class TBLMOVIMIENTOS
         "FROM         TBLPRODUCTOSN INNER JOIN " & _
         " TBLMOVIMIENTOS ON TBLPRODUCTOSN.REFERENCIA = TBLMOVIMIENTOS.REFERENCIA WHERE MES=@MES AND TBLMOVIMIENTOS.REFERENCIA=@REFERENCIA"
 
-        Dim DT As New DataSet
+        Dim DS As New DataSet
         Dim da As New SqlDataAdapter
         Dim CMD As New SqlCommand
         CMD.Connection = objconexion
@@ -58,11 +58,11 @@ Public Class TBLMOVIMIENTOS
         ' The table is named "Productos" in the DataSet and returned by that name. When no
         ' movement matches, the result is an empty table, not Nothing.
         Try
-            da.Fill(DT, "Productos")
+            da.Fill(DS, "Productos")
         Finally
             objconexion.Close()
         End Try
-        Return DT.Tables("Productos")
+        Return DS.Tables("Productos")
     End Function
 
     ''' <summary>
@@ -87,7 +87,7 @@ Public Class TBLMOVIMIENTOS
         " TBLMOVIMIENTOS ON TBLPRODUCTOSN.REFERENCIA = TBLMOVIMIENTOS.REFERENCIA WHERE TBLMOVIMIENTOS.MES=@MES AND TBLMOVIMIENTOS.BODEGA=@BODEGA"
 
 
-        Dim DT As New DataSet
+        Dim DS As New DataSet
         Dim da As New SqlDataAdapter
         Dim CMD As New SqlCommand
         CMD.Connection = objconexion
@@ -99,11 +99,11 @@ Public Class TBLMOVIMIENTOS
 
         da.SelectCommand = CMD
         Try
-            da.Fill(DT, "Productos")
+            da.Fill(DS, "Productos")
         Finally
             objconexion.Close()
         End Try
-        Return DT.Tables("Productos")
+        Return DS.Tables("Productos")
     End Function
 
     ''' <summary>
@@ -126,7 +126,7 @@ Public Class TBLMOVIMIENTOS
         "FROM         TBLPRODUCTOSN INNER JOIN " & _
         " TBLMOVIMIENTOS ON TBLPRODUCTOSN.REFERENCIA = TBLMOVIMIENTOS.REFERENCIA WHERE MES=@MES AND TBLMOVIMIENTOS.REFERENCIA=@REFERENCIA AND TBLMOVIMIENTOS.BODEGA=@BODEGA"
 
-        Dim DT As New DataSet
+        Dim DS As New DataSet
         Dim da As New SqlDataAdapter
         Dim CMD As New SqlCommand
         CMD.Connection = objconexion
@@ -139,13 +139,13 @@ Public Class TBLMOVIMIENTOS
 
         da.SelectCommand = CMD
         Try
-            da.Fill(DT, "Productos")
+            da.Fill(DS, "Productos")
         Finally
             objconexion.Close()
         End Try
         Dim Saldo As Decimal = 0
         ' With no matching rows the loop never runs and 0 is returned.
-        For Each DRow As DataRow In DT.Tables("Productos").Rows()
+        For Each DRow As DataRow In DS.Tables("Productos").Rows()
             ' When several rows match, each one overwrites Saldo, so the last row read wins. A
             ' NULL in any of the five terms makes SALDO DBNull, and the implicit conversion to
             ' Decimal throws.
@@ -259,7 +259,7 @@ Public Class TBLMOVIMIENTOS
         "FROM         TBLPRODUCTOSN INNER JOIN " & _
         " TBLMOVIMIENTOSPRODUCCION ON TBLPRODUCTOSN.REFERENCIA = TBLMOVIMIENTOSPRODUCCION.REFERENCIA WHERE MES=@MES AND TBLMOVIMIENTOSPRODUCCION.REFERENCIA=@REFERENCIA AND TBLMOVIMIENTOSPRODUCCION.BODEGA=@BODEGA"
 
-        Dim DT As New DataSet
+        Dim DS As New DataSet
         Dim da As New SqlDataAdapter
         Dim CMD As New SqlCommand
         CMD.Connection = objconexion
@@ -272,11 +272,11 @@ Public Class TBLMOVIMIENTOS
 
         da.SelectCommand = CMD
         Try
-            da.Fill(DT, "Productos")
+            da.Fill(DS, "Productos")
         Finally
             objconexion.Close()
         End Try
-        Return DT.Tables("Productos")
+        Return DS.Tables("Productos")
     End Function
 
     ''' <summary>
@@ -300,7 +300,7 @@ Public Class TBLMOVIMIENTOS
         "FROM         TBLPRODUCTOSN INNER JOIN " & _
         " TBLMOVIMIENTOS ON TBLPRODUCTOSN.REFERENCIA = TBLMOVIMIENTOS.REFERENCIA WHERE MES=@MES AND TBLMOVIMIENTOS.REFERENCIA=@REFERENCIA AND TBLMOVIMIENTOS.BODEGA=@BODEGA"
 
-        Dim DT As New DataSet
+        Dim DS As New DataSet
         Dim da As New SqlDataAdapter
         Dim CMD As New SqlCommand
         CMD.Connection = objconexion
@@ -313,11 +313,11 @@ Public Class TBLMOVIMIENTOS
 
         da.SelectCommand = CMD
         Try
-            da.Fill(DT, "Productos")
+            da.Fill(DS, "Productos")
         Finally
             objconexion.Close()
         End Try
-        Return DT.Tables("Productos")
+        Return DS.Tables("Productos")
     End Function
 
     ''' <summary>
@@ -341,7 +341,7 @@ Public Class TBLMOVIMIENTOS
         "FROM         TBLPRODUCTOSN INNER JOIN " & _
         " TBLMOVIMIENTOS ON TBLPRODUCTOSN.REFERENCIA = TBLMOVIMIENTOS.REFERENCIA WHERE MES=@MES  AND TBLMOVIMIENTOS.BODEGA=@BODEGA"
 
-        Dim DT As New DataSet
+        Dim DS As New DataSet
         Dim da As New SqlDataAdapter
         Dim CMD As New SqlCommand
         CMD.Connection = objconexion
@@ -352,11 +352,11 @@ Public Class TBLMOVIMIENTOS
         CMD.CommandTimeout = 120
         da.SelectCommand = CMD
         Try
-            da.Fill(DT, "Productos")
+            da.Fill(DS, "Productos")
         Finally
             objconexion.Close()
         End Try
-        Return DT.Tables("Productos")
+        Return DS.Tables("Productos")
     End Function
 
     ''' <summary>
@@ -380,7 +380,7 @@ Public Class TBLMOVIMIENTOS
         "FROM         TBLPRODUCTOSN INNER JOIN " & _
         " TBLMOVIMIENTOSPRODUCCION ON TBLPRODUCTOSN.REFERENCIA = TBLMOVIMIENTOSPRODUCCION.REFERENCIA WHERE MES=@MES AND TBLMOVIMIENTOSPRODUCCION.REFERENCIA=@REFERENCIA "
 
-        Dim DT As New DataSet
+        Dim DS As New DataSet
         Dim da As New SqlDataAdapter
         Dim CMD As New SqlCommand
         CMD.Connection = objconexion
@@ -392,11 +392,11 @@ Public Class TBLMOVIMIENTOS
 
         da.SelectCommand = CMD
         Try
-            da.Fill(DT, "Productos")
+            da.Fill(DS, "Productos")
         Finally
             objconexion.Close()
         End Try
-        Return DT.Tables("Productos")
+        Return DS.Tables("Productos")
     End Function
 
 End Class

@@ -29,7 +29,7 @@ Public Class TBLNOTASDEBITOCXP
 
             Dim Sql As String = "SELECT * FROM nd_cxp1_2000 WHERE numero LIKE '%' + @NUMERO + '%'"
 
-            Dim DT As New DataSet
+            Dim DS As New DataSet
             Dim da As New SqlDataAdapter
             Dim CMD As New SqlCommand
             CMD.Connection = objconexion
@@ -38,8 +38,8 @@ Public Class TBLNOTASDEBITOCXP
             CMD.Parameters.AddWithValue("NUMERO", If(Numero, String.Empty))
             CMD.CommandTimeout = 120
             da.SelectCommand = CMD
-            da.Fill(DT, "nd_cxp1_2000")
-            Return DT.Tables("nd_cxp1_2000")
+            da.Fill(DS, "nd_cxp1_2000")
+            Return DS.Tables("nd_cxp1_2000")
         End Using
     End Function
 End Class

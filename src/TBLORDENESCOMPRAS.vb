@@ -28,7 +28,7 @@ Public Class TBLORDENESCOMPRAS
         'creamos la instruccion sql que se va a ejecutar 
         Dim Sql As String = "SELECT * FROM pedidosp1_2000 WHERE NUMERO LIKE '%' + @NUMERO + '%'"
 
-        Dim DT As New DataSet
+        Dim DS As New DataSet
         Dim da As New SqlDataAdapter
         Dim CMD As New SqlCommand
         CMD.Connection = objconexion
@@ -38,11 +38,11 @@ Public Class TBLORDENESCOMPRAS
         CMD.CommandTimeout = 120
         da.SelectCommand = CMD
         Try
-            da.Fill(DT, "pedidosp1_2000")
+            da.Fill(DS, "pedidosp1_2000")
         Finally
             objconexion.Dispose()
         End Try
-        Return DT.Tables("pedidosp1_2000")
+        Return DS.Tables("pedidosp1_2000")
     End Function
 
 End Class

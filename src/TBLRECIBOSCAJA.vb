@@ -60,7 +60,7 @@ Public Class TBLRECIBOSCAJA
         Using objconexion As New SqlConnection 'instanciamos un objeto de tipo conexion
             objconexion.ConnectionString = CadenaConexion
             objconexion.Open()
-            Dim NombreCampos As New DataSet
+            Dim Datos As New DataSet
 
 
             Dim da As New SqlDataAdapter
@@ -69,8 +69,8 @@ Public Class TBLRECIBOSCAJA
             CMD.CommandText = Sql
             CMD.CommandTimeout = 120
             da.SelectCommand = CMD
-            da.Fill(NombreCampos, NombreTabla)
-            Return NombreCampos.Tables(NombreTabla)
+            da.Fill(Datos, NombreTabla)
+            Return Datos.Tables(NombreTabla)
         End Using
 
 

@@ -23,18 +23,18 @@ Partial Public Class TBLSALIDASESPECIALES
         dbCon.Open()
 
         Dim cmd As New SqlCommand("SELECT IDENT_CURRENT('TBLSALIDASESPECIALES')", dbCon)
-        Dim MiVar As Object
+        Dim Resultado As Object
         Try
-            MiVar = cmd.ExecuteScalar
+            Resultado = cmd.ExecuteScalar
         Finally
             dbCon.Close()
         End Try
-        If IsDBNull(MiVar) Then
+        If IsDBNull(Resultado) Then
             Return 0
         Else
             ' IDENT_CURRENT returns a decimal, which is narrowed to Integer here. A value above
             ' Integer.MaxValue throws OverflowException instead of being truncated.
-            UltimaSalida = MiVar
+            UltimaSalida = Resultado
             Return UltimaSalida
         End If
 
@@ -47,24 +47,24 @@ Partial Public Class TBLSALIDASESPECIALES
     ''' </summary>
     Public Function UltimoEntradaEspecialInsertada2(ByVal Conexion As String) As Integer
 
-        Dim UltimaSalidaEspecialInsertada As Integer
+        Dim UltimaSalida As Integer
 
         Dim dbCon As New SqlConnection()
         dbCon.ConnectionString = Conexion
         dbCon.Open()
 
         Dim cmd As New SqlCommand("SELECT IDENT_CURRENT('TBLSALIDASESPECIALES')", dbCon)
-        Dim MiVar As Object
+        Dim Resultado As Object
         Try
-            MiVar = cmd.ExecuteScalar
+            Resultado = cmd.ExecuteScalar
         Finally
             dbCon.Close()
         End Try
-        If IsDBNull(MiVar) Then
+        If IsDBNull(Resultado) Then
             Return 0
         Else
-            UltimaSalidaEspecialInsertada = MiVar
-            Return UltimaSalidaEspecialInsertada
+            UltimaSalida = Resultado
+            Return UltimaSalida
         End If
 
 
