@@ -81,7 +81,6 @@ Public Class TBLCUENTASXCOBRAR
     ''' clock passes day 10.
     ''' </summary>
     Public Function RetornarFacturasVencidas(ByVal Nit As String, ByVal Mes As String) As Integer
-        Dim Maximo As Decimal
         Dim Cadena As String
         Dim Resultado As Object
         Dim Sql As SqlConnection
@@ -99,8 +98,7 @@ Public Class TBLCUENTASXCOBRAR
             If IsDBNull(Resultado) Then
                 Resultado = 0
             End If
-            Maximo = CDec(Resultado)
-            Return Convert.ToInt32(Maximo)
+            Return Convert.ToInt32(Resultado)
         Finally
             Sql.Close()
         End Try

@@ -110,9 +110,7 @@ Public Class TBLPRODUCTOS
             objconexion.Close()
             If resultado Is Nothing Then
             Else
-                ' COUNT(*) is an int, so going through Decimal and back to Integer keeps the value
-                ' exact.
-                cantidadRegistros = Convert.ToDecimal(resultado)
+                cantidadRegistros = Convert.ToInt32(resultado)
             End If
             Return cantidadRegistros
         End Using
