@@ -1,5 +1,6 @@
-' E1–E8 of JOBS.md on real entity classes: TBLBANCOS (text key) and TBLDETALLESCOMPRAS (identity
-' key written back on insert), then E1–E5 over every concrete entity class.
+' Loads, saves, filters, aggregates and nulls on real entity classes: TBLBANCOS (text key) and
+' TBLDETALLESCOMPRAS (identity key written back on insert), then the round trip over every
+' concrete entity class.
 Imports System.Reflection
 Imports CapaDatos
 Imports MyGeneration.dOOdads
@@ -19,7 +20,7 @@ Public Class EntityTests
     End Function
 
     <Fact>
-    Public Sub E1_LoadAll_LeeLaPrimeraFilaYRecorreLasDemas()
+    Public Sub LoadAll_LeeLaPrimeraFilaYRecorreLasDemas()
         Dim nuevos As New TBLBANCOS()
         For Each codigo In {"K1", "K2"}
             nuevos.AddNew()
@@ -42,7 +43,7 @@ Public Class EntityTests
     End Sub
 
     <Fact>
-    Public Sub E2_LoadByPrimaryKey_EncuentraLaFilaYDaFalseSinElla()
+    Public Sub LoadByPrimaryKey_EncuentraLaFilaYDaFalseSinElla()
         Banco("L1", "Banco L1")
         Dim b As New TBLBANCOS()
         Assert.True(b.LoadByPrimaryKey("L1"))
@@ -52,7 +53,7 @@ Public Class EntityTests
     End Sub
 
     <Fact>
-    Public Sub E3_AddNew_Save_DevuelveLaIdentidadALaFila()
+    Public Sub AddNew_Save_DevuelveLaIdentidadALaFila()
         Dim d As New TBLDETALLESCOMPRAS()
         d.AddNew()
         d.Numero = "E3-1"
@@ -72,7 +73,7 @@ Public Class EntityTests
     End Sub
 
     <Fact>
-    Public Sub E4_CambioGuardadoSeVeAlRecargar()
+    Public Sub CambioGuardadoSeVeAlRecargar()
         Dim b = Banco("M1", "Antes")
         b.NOMBRE = "Despues"
         b.Save()
@@ -82,7 +83,7 @@ Public Class EntityTests
     End Sub
 
     <Fact>
-    Public Sub E5_MarkAsDeleted_Save_BorraLaFila()
+    Public Sub MarkAsDeleted_Save_BorraLaFila()
         Banco("N1", "Borrar")
         Dim b As New TBLBANCOS()
         Assert.True(b.LoadByPrimaryKey("N1"))
@@ -92,7 +93,7 @@ Public Class EntityTests
     End Sub
 
     <Fact>
-    Public Sub E6_Where_RangoConDosCondicionesEnUnaColumna_YWhereClauseReset()
+    Public Sub Where_RangoConDosCondicionesEnUnaColumna_YWhereClauseReset()
         Banco("P1", "Rango", "00000101", "E6")
         Banco("P2", "Rango", "00000105", "E6")
         Banco("P3", "Rango", "00000109", "E6")
@@ -115,7 +116,7 @@ Public Class EntityTests
     End Sub
 
     <Fact>
-    Public Sub E7_Aggregate_SumaLeidaPorLaPropiedad_YAggregateClauseReset()
+    Public Sub Aggregate_SumaLeidaPorLaPropiedad_YAggregateClauseReset()
         Dim d As New TBLDETALLESCOMPRAS()
         For Each cantidad In {2.5D, 4D, 10D}
             d.AddNew()
@@ -137,7 +138,7 @@ Public Class EntityTests
     End Sub
 
     <Fact>
-    Public Sub E8_Nulos_s_IsColumnNull_SetColumnNull_YFlushData()
+    Public Sub Nulos_s_IsColumnNull_SetColumnNull_YFlushData()
         Dim d As New TBLDETALLESCOMPRAS()
         d.AddNew()
         d.s_Numero = "E8"
@@ -159,6 +160,10 @@ Public Class EntityTests
         Assert.Equal(7D, leido.Valor)
         Assert.Equal("E8", leido.s_Numero.TrimEnd())
 
+        ' A second row, so that a load with neither the where nor the aggregate gives more than one.
+        d.AddNew()
+        d.Numero = "E8-2"
+        d.Save()
         leido.Where.Numero.Value = "no existe"
         leido.Aggregate.Cantidad.Function = AggregateParameter.Func.Sum
         leido.FlushData()
@@ -167,11 +172,11 @@ Public Class EntityTests
         Assert.True(leido.RowCount > 1)
     End Sub
 
-    ' E1–E5 over every concrete entity class, a row of its own each: AddNew, every column set
+    ' The round trip over every concrete entity class, a row of its own each: AddNew, every column set
     ' through its typed property, Save, LoadAll, LoadByPrimaryKey (identity keys read back from
     ' the row), one non-key column changed, Save, reload, MarkAsDeleted, Save, key gone.
     <Fact>
-    Public Sub E1_E5_CadaClaseDeEntidad()
+    Public Sub CadaClaseDeEntidad_InsertaCargaCambiaYBorra()
         Dim clases = GetType(TBLBANCOS).Assembly.GetTypes().
             Where(Function(t) Not t.IsAbstract AndAlso t.IsSubclassOf(GetType(SqlClientEntity))).
             OrderBy(Function(t) t.Name).ToList()
@@ -228,7 +233,7 @@ Public Class EntityTests
             End Try
         Next
         Assert.True(fallos.Count = 0, $"{fallos.Count} of {clases.Count} entity classes fail:{vbLf}{String.Join(vbLf, fallos)}")
-        Assert.True(clases.Count = 154, $"{clases.Count} entity classes, JOBS.md names 154: {String.Join(", ", clases.Select(Function(t) t.Name))}")
+        Assert.True(clases.Count = 154, $"{clases.Count} entity classes, expected 154: {String.Join(", ", clases.Select(Function(t) t.Name))}")
     End Sub
 
     ''' <summary>The typed properties named like the class's Parameters, with the parameter's size.</summary>

@@ -1,4 +1,4 @@
-' C1–C7 of JOBS.md: the project's own queries, through the classes that hold them, and the rules
+' The project's own queries, through the classes that hold them, and the rules
 ' they rest on (Terminal branches, paging, IDENT_CURRENT, empty sums, wrong SQL).
 Imports System.Data.SqlClient
 Imports CapaDatos
@@ -18,7 +18,7 @@ Public Class QueryTests
     End Sub
 
     <Fact>
-    Public Sub C1_ListarFacturasPorNumero_RamasDeTerminal_YPorNit()
+    Public Sub ListarFacturasPorNumero_RamasDeTerminal_YPorNit()
         Dim f As New TBLFACTURAS()
         For Each par In {("C1F-001", "T1"), ("C1F-002", "T2")}
             f.AddNew()
@@ -37,7 +37,7 @@ Public Class QueryTests
     End Sub
 
     <Fact>
-    Public Sub C2_Productos_ReferenciasConNombres_BusquedaYTotal()
+    Public Sub Productos_ReferenciasConNombres_BusquedaYTotal()
         Dim p As New TBLPRODUCTOS()
         For i = 1 To 3
             p.AddNew()
@@ -55,7 +55,7 @@ Public Class QueryTests
     End Sub
 
     <Fact>
-    Public Sub C2_ListarPaginarPorReferencia_SaltaYCorta()
+    Public Sub ListarPaginarPorReferencia_SaltaYCorta()
         Dim p As New TBLPRODUCTOS()
         p.AddNew()
         p.REFERENCIA = "OTRA-1"
@@ -80,7 +80,7 @@ Public Class QueryTests
     End Sub
 
     <Fact>
-    Public Sub C3_Kardex_SaldoEsInicialMasEntradasMenosSalidas()
+    Public Sub Kardex_SaldoEsInicialMasEntradasMenosSalidas()
         Const Mes = "203001", Ref = "C3REF"
         Dim p As New TBLPRODUCTOS()
         p.AddNew()
@@ -119,7 +119,7 @@ Public Class QueryTests
     End Sub
 
     <Fact>
-    Public Sub C4_CuentasPorCobrar_SaldoVencidasYConsulta()
+    Public Sub CuentasPorCobrar_SaldoVencidasYConsulta()
         Dim c As New TBLCUENTASXCOBRAR()
         ' valor - creditos: 90 due 30 days ago, -30 due 30 days ago, 50 due 5 days ago (within the 10 days)
         For Each fila In {("C4-1", 100D, 10D, -30), ("C4-2", 0D, 30D, -30), ("C4-3", 50D, 0D, -5)}
@@ -138,7 +138,7 @@ Public Class QueryTests
     End Sub
 
     <Fact>
-    Public Sub C4_CuentasPorPagar_SaldoYConsulta()
+    Public Sub CuentasPorPagar_SaldoYConsulta()
         Dim c As New TBLCUENTASXPAGAR()
         ' opening row: 500 - (100 + 50); row of the month: 200 - (0 + 300)
         For Each fila In {("C4P-1", 1, 0D, 500D, 100D, 50D), ("C4P-2", 0, 200D, 0D, 0D, 300D)}
@@ -154,13 +154,13 @@ Public Class QueryTests
     End Sub
 
     <Fact>
-    Public Sub C4_SaldoSinFilasEsCero()
+    Public Sub SaldoSinFilasEsCero()
         Assert.Equal(0D, New TBLCUENTASXCOBRAR().Saldo("NADIE", "209901"))
         Assert.Equal(0D, New TBLCUENTASXPAGAR().Saldo("NADIE", "209901"))
     End Sub
 
     <Fact>
-    Public Sub C5_UltimaIdentidadEmitida()
+    Public Sub UltimaIdentidadEmitida()
         Dim e As New TBLENTRADASESPECIALES()
         e.AddNew()
         e.MES = "202403"
@@ -180,13 +180,13 @@ Public Class QueryTests
     End Sub
 
     <Fact>
-    Public Sub C5_IdentCurrentDeTablaSinFilasEsLaSemilla()
+    Public Sub IdentCurrentDeTablaSinFilasEsLaSemilla()
         ' TBLCOMPRAS (IDENTITY(1,1)) gets no rows from any class: SQL Server reports the seed.
         Assert.Equal(1, New TBLCOMPRAS().UltimoCompraInsertada())
     End Sub
 
     <Fact>
-    Public Sub C6_BuscarDocumentoPorParteDelNumero()
+    Public Sub BuscarDocumentoPorParteDelNumero()
         Const Numero = "C6X123"
         Dim compra As New TBLCOMPRAS() : compra.AddNew() : compra.Numero = Numero : compra.Save()
         Dim gasto As New TBLGASTOS() : gasto.AddNew() : gasto.Numero = Numero : gasto.Save()
@@ -212,7 +212,7 @@ Public Class QueryTests
     End Sub
 
     <Fact>
-    Public Sub C7_ColumnasDeLaTablaYSqlLibre()
+    Public Sub ColumnasDeLaTablaYSqlLibre()
         Dim clases As New Dictionary(Of String, (Columnas As Func(Of String, DataTable), Sql As Func(Of String, String, DataTable))) From {
             {"compras1_2000", (AddressOf New TBLCOMPRAS().NombreColumnasGenerico, AddressOf New TBLCOMPRAS().CargarDataTableGenerico)},
             {"TBLENTRADASESPECIALES", (AddressOf New TBLENTRADASESPECIALES().NombreColumnasGenerico, AddressOf New TBLENTRADASESPECIALES().CargarDataTableGenerico)},
@@ -230,7 +230,7 @@ Public Class QueryTests
     End Sub
 
     <Fact>
-    Public Sub C7_SqlErroneoDaSqlException()
+    Public Sub SqlErroneoDaSqlException()
         Assert.Throws(Of SqlException)(Function() New TBLCUENTASXCOBRAR().CargarDataTableGenerico("SELEC * FORM TBLCUENTASXCOBRAR", "X"))
         Assert.Throws(Of SqlException)(Function() New TBLSALIDASESPECIALES().CargarDataTableGenerico("SELEC * FORM TBLSALIDASESPECIALES", "X"))
     End Sub
