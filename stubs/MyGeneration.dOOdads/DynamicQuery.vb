@@ -1,6 +1,6 @@
 ' Replaces the dOOdads library that the entity classes of CapaDatos import (namespace
 ' MyGeneration.dOOdads). Written from those classes and their comments: only the members they
-' call and those the jobs need.
+' call and those that loading and saving through them need.
 
 Imports System.Collections.Generic
 Imports System.Collections.Specialized
