@@ -45,7 +45,6 @@ Partial Public Class Engine
         Dim fragment = NewParser().Parse(New StringReader(sql), errors)
         If errors IsNot Nothing AndAlso errors.Count > 0 Then
             Dim e = errors(0)
-            Dim near = e.Message
             Dim m = RegularExpressions.Regex.Match(e.Message, "near (.*)\.$")
             Throw New SqlServerError(102, If(m.Success, "Incorrect syntax near " & m.Groups(1).Value & ".", e.Message))
         End If
@@ -123,7 +122,7 @@ Partial Public Class Engine
                 ctx.Returned = True
             Case TypeOf s Is BeginEndBlockStatement
                 RunStatements(CType(s, BeginEndBlockStatement).StatementList, ctx, source)
-            Case TypeOf s Is CreateTableStatement : CreateTable(CType(s, CreateTableStatement), source)
+            Case TypeOf s Is CreateTableStatement : CreateTable(CType(s, CreateTableStatement))
             Case TypeOf s Is CreateProcedureStatement : CreateProcedure(CType(s, CreateProcedureStatement), source)
             Case Else
                 Throw New SqlServerError(50000, "The SQL Server stand-in does not support " & s.GetType().Name & ".")
@@ -185,8 +184,7 @@ Partial Public Class Engine
     Private Function TargetTable(t As TableReference) As TableMeta
         Dim nt = TryCast(t, NamedTableReference)
         If nt Is Nothing Then Throw New SqlServerError(50000, "The SQL Server stand-in supports only named tables as targets.")
-        Dim meta = TableOrError(nt.SchemaObject)
-        Return meta
+        Return TableOrError(nt.SchemaObject)
     End Function
 
     ''' <summary>A value expression converted for storage in a column.</summary>
@@ -282,8 +280,8 @@ Partial Public Class Engine
         Dim sc As New Scope(Nothing)
         sc.Sources.Add(Source.FromTable(meta, meta.SqliteName))
         Dim sets As New List(Of String)
-        For Each sc0 In spec.SetClauses
-            Dim a = TryCast(sc0, AssignmentSetClause)
+        For Each clause In spec.SetClauses
+            Dim a = TryCast(clause, AssignmentSetClause)
             If a Is Nothing OrElse a.Column Is Nothing OrElse a.AssignmentKind <> AssignmentKind.Equals Then Throw New SqlServerError(50000, "The SQL Server stand-in does not support this SET clause.")
             Dim x = tr.Expr(a.NewValue, sc)
             Dim name = a.Column.MultiPartIdentifier.Identifiers.Last().Value
@@ -320,7 +318,7 @@ Partial Public Class Engine
 
     ' ---------------------------------------------------------------- DDL
 
-    Private Sub CreateTable(s As CreateTableStatement, source As String)
+    Private Sub CreateTable(s As CreateTableStatement)
         Dim name = s.SchemaObjectName.BaseIdentifier.Value
         If Tables.ContainsKey(name) OrElse CLng(Scalar("SELECT count(*) FROM __objects WHERE name = @n", Prm("@n", name))) > 0 Then
             Throw New SqlServerError(2714, "There is already an object named '" & name & "' in the database.")
@@ -450,7 +448,7 @@ Partial Public Class Engine
                 Throw New SqlServerError(201, "Procedure or function '" & procName & "' expects parameter '" & pname & "', which was not supplied.")
             End If
             ctx.Vars(pname) = v
-            If arg IsNot Nothing Then bound.Add((dp, arg))
+            bound.Add((dp, arg))
         Next
         For Each a In args
             If Not bound.Any(Function(b) b.Arg Is a) Then

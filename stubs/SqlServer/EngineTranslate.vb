@@ -39,8 +39,6 @@ End Class
 Public Class Scope
     Public ReadOnly Sources As New List(Of Source)
     Public ReadOnly Parent As Scope
-    ''' <summary>Select-list columns that ORDER BY may name.</summary>
-    Public Output As List(Of OutCol)
     Public Sub New(parent As Scope)
         Me.Parent = parent
     End Sub
@@ -159,7 +157,6 @@ Public Class Translator
         End If
         If qs.HavingClause IsNot Nothing Then sb.Append(" HAVING ").Append(Bool(qs.HavingClause.SearchCondition, sc))
         If qs.OrderByClause IsNot Nothing Then
-            sc.Output = r.Columns
             Dim parts As New List(Of String)
             For Each o In qs.OrderByClause.OrderByElements
                 Dim part As String

@@ -210,7 +210,7 @@ Public Module Conv
     End Function
 
     Private ReadOnly DateFormats As String() = {
-        "yyyy-MM-dd HH:mm:ss.fff", "yyyy-MM-dd HH:mm:ss.FFFFFFF", "yyyy-MM-dd HH:mm:ss", "yyyy-MM-dd HH:mm", "yyyy-MM-dd",
+        DateFormat, "yyyy-MM-dd HH:mm:ss.FFFFFFF", "yyyy-MM-dd HH:mm:ss", "yyyy-MM-dd HH:mm", "yyyy-MM-dd",
         "yyyy-MM-ddTHH:mm:ss.FFFFFFF", "yyyy-MM-ddTHH:mm:ss", "yyyyMMdd", "yyyyMMdd HH:mm:ss", "yyyyMMdd HH:mm:ss.fff",
         "MM/dd/yyyy", "M/d/yyyy", "MM/dd/yyyy HH:mm:ss", "M/d/yyyy H:mm:ss", "M/d/yyyy h:mm:ss tt", "MMM d yyyy h:mmtt", "MMM d yyyy"}
 
@@ -238,7 +238,7 @@ Public Module Conv
     ''' decimal's scale or a date); store = the value goes into a column (too long a string is an
     ''' error there, CAST truncates).
     ''' </summary>
-    Public Function ToStorage(value As Object, target As TsType, Optional src As TsType = Nothing, Optional store As Boolean = False, Optional colName As String = Nothing) As Object
+    Public Function ToStorage(value As Object, target As TsType, Optional src As TsType = Nothing, Optional store As Boolean = False, Optional tableAndColumn As String = Nothing) As Object
         If value Is Nothing OrElse TypeOf value Is DBNull Then Return DBNull.Value
         If target.Name = "null" Then Return value
         If target.IsInteger Then
@@ -321,7 +321,7 @@ Public Module Conv
         If target.Length > 0 AndAlso text.Length > target.Length Then
             If store Then
                 If text.TrimEnd(" "c).Length > target.Length Then
-                    Dim where = If(colName, "|").Split("|"c)
+                    Dim where = If(tableAndColumn, "|").Split("|"c)
                     Throw New SqlServerError(2628, "String or binary data would be truncated in table '" & where(0) & "', column '" & where(1) & "'. Truncated value: '" & text.Substring(0, target.Length) & "'.")
                 End If
             End If

@@ -178,7 +178,7 @@ Friend Class TdsSession
         r.Position = 68
         Dim dbOffset = r.ReadUInt16()
         Dim dbChars = r.ReadUInt16()
-        Dim database = "CapaDatos"
+        Dim database = Engine.DatabaseName
         If dbChars > 0 Then
             r.Position = dbOffset
             database = r.ReadUnicode(dbChars)

@@ -263,7 +263,7 @@ Friend Class TdsType
         End If
         Dim s As String
         If TypeOf value Is Date Then
-            s = DirectCast(value, Date).ToString("yyyy-MM-dd HH:mm:ss.fff", CultureInfo.InvariantCulture)
+            s = FormatDate(DirectCast(value, Date))
         Else
             s = Convert.ToString(value, CultureInfo.InvariantCulture)
         End If

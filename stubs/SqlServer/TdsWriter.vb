@@ -34,12 +34,6 @@ Friend Class TdsWriter
         Return _ms.ToArray()
     End Function
 
-    Public ReadOnly Property Length As Long
-        Get
-            Return _ms.Length
-        End Get
-    End Property
-
     Public Sub WriteByte(b As Integer)
         _ms.WriteByte(CByte(b And &HFF))
     End Sub
